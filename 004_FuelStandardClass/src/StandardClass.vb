@@ -185,6 +185,24 @@ Public MustInherit Class StandardClass
             clsLocalConn = value
         End Set
     End Property
+    ''' <summary>
+    ''' The connection's open SqlConnection, current transaction and company, for the child classes.
+    ''' </summary>
+    Protected ReadOnly Property SQLConnection() As SqlConnection
+        Get
+            Return clsLocalConn.SQLConnection
+        End Get
+    End Property
+    Protected ReadOnly Property SQLTransaction() As SqlTransaction
+        Get
+            Return clsLocalConn.SQLTransaction
+        End Get
+    End Property
+    Protected ReadOnly Property SystemID() As Integer
+        Get
+            Return clsLocalConn.SystemID
+        End Get
+    End Property
     Public Property Criteria() As String
         Get
             Return strCriteria

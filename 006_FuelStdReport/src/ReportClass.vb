@@ -427,6 +427,16 @@ Public Class ReportClass
         End Set
     End Property
 
+    ''' <summary>
+    ''' Parameters of the command that runs SQLCommand, for GetSQLCommand handlers that pass their
+    ''' values as parameters. The command is reused, so such a handler clears them first.
+    ''' </summary>
+    Protected ReadOnly Property SQLParameters() As SqlParameterCollection
+        Get
+            Return sqlCMD.Parameters
+        End Get
+    End Property
+
     Protected Property ReportTitle() As String
         Get
             Return strReportTitle

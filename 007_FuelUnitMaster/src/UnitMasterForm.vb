@@ -26,11 +26,11 @@ Public Class UnitMasterForm
     Me.TutorialText = My.Resources.Tutorial_UnitMasterTable
     Me.levelOne_Browse.SpecialButtonToolTip = clsButtonLabels.ChangeUnitIDTip
     Me.levelOne_Browse.SpecialButtonText = clsButtonLabels.ChangeUnitIDButton
-    FuelConnection.ConnectionClass.CheckOtherSecurity("Can Change Unit ID")
+    ConnectionClass.CheckOtherSecurity("Can Change Unit ID")
 
     ' Granted holds the result of the CheckOtherSecurity call above, so that call must stay first.
     ' Without the permission the Change Unit ID button stays hidden.
-    Me.levelOne_Browse.HasSpecialButton = FuelConnection.ConnectionClass.Granted
+    Me.levelOne_Browse.HasSpecialButton = ConnectionClass.Granted
   End Sub
 
   Private Sub UnitMasterForm_LoadFormSettings() Handles Me.LoadFormSettings

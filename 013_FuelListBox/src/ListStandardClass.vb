@@ -46,6 +46,14 @@ Public MustInherit Class ListStandardClass
             clsConn = value
         End Set
     End Property
+    ''' <summary>
+    ''' The company of the connection, for the command functions.
+    ''' </summary>
+    Protected ReadOnly Property SystemID() As Integer
+        Get
+            Return clsConn.SystemID
+        End Get
+    End Property
 
     Public Property BrowseFormTitle() As String
         Get

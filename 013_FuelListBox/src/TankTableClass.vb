@@ -17,7 +17,7 @@ Inherits ListStandardClass
 
 	Public Overrides Sub CreateFormName(ByVal value As String)
 		FormName = value
-		BrowseFormTitle = TankCodeTable()
+		BrowseFormTitle = clsFormNames.TankCodeTable()
 
 		Filters.Add("ACTIVE")
 		Filters.Add("NO FILTER")
@@ -25,8 +25,8 @@ Inherits ListStandardClass
 		' Active condition.
 		CurrentFilter = "ACTIVE"
 
-		SortOrders.Add(TankCode)
-		CurrentSortOrder = TankCode
+		SortOrders.Add(clsSortOrders.TankCode)
+		CurrentSortOrder = clsSortOrders.TankCode
 
 		TypeSearchs.Add("FIND FIRST")
 		CurrentTypeSearch = "FIND FIRST"

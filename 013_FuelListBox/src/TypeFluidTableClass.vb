@@ -16,14 +16,14 @@ Inherits ListStandardClass
 
 	Public Overrides Sub CreateFormName(ByVal value As String)
 		FormName = value
-		BrowseFormTitle = TypeFluidTable()
+		BrowseFormTitle = clsFormNames.TypeFluidTable()
 
 		Filters.Add("ACTIVE")
 		Filters.Add("NO FILTER")
 		CurrentFilter = "ACTIVE"
 
-		SortOrders.Add(TypeFluidCode)
-		CurrentSortOrder = TypeFluidCode
+		SortOrders.Add(clsSortOrders.TypeFluidCode)
+		CurrentSortOrder = clsSortOrders.TypeFluidCode
 
 		TypeSearchs.Add("FIND FIRST")
 		CurrentTypeSearch = "FIND FIRST"

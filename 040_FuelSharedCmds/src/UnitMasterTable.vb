@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 Imports System.Data.SqlClient
-Imports FuelConnection.SharedConnection
+Imports FuelConnection
 
 ''' <summary>
 ''' Holds one fleet unit's master record joined to its lookup codes. The query, the adapter and the
@@ -72,8 +72,8 @@ Public Class UnitMasterTable
         ' The connection and transaction are set on every call, so the read sees uncommitted
         ' changes made earlier in the same transaction.
         With cmdSQL
-            .Connection = SQLConnection
-            .Transaction = SQLTransaction
+            .Connection = ConnectionClass.SQLConnection
+            .Transaction = ConnectionClass.SQLTransaction
             .Parameters("@UnitID").Value = intValue
         End With
         sqlDA.SelectCommand = cmdSQL
@@ -202,8 +202,8 @@ Public Class UnitMasterTable
     ''' </summary>
     Public Sub UpdateMeters()
         With cmdUpdateMeters
-            .Connection = SQLConnection
-            .Transaction = SQLTransaction
+            .Connection = ConnectionClass.SQLConnection
+            .Transaction = ConnectionClass.SQLTransaction
         End With
         ' Each value is taken from the fields as they stand now. Set the Last* and *Update
         ' properties before calling.

@@ -14,6 +14,7 @@ Public Class CurrentMeterClass
     Private rptUnitMeterList As UNITMETER01
     Private rptUnitMeterByGroup As UNITMETER02
     Private rptUnitMeterBy2Group As UNITMETER06
+    Private crTextObject As CrystalDecisions.CrystalReports.Engine.TextObject
 
 
     '=========================================================================

@@ -152,7 +152,7 @@ Public Class UnitMeterClass
                                     & "ModelCodeTable.ModelCode, UnitMasterTable.ModelYear, Min(PostedFluidTicketTable.LastReading) AS MinimumMeter, Max(PostedFluidTicketTable.NewReading) AS MaximumMeter, Max(PostedFluidTicketTable.NewReading) - Min(PostedFluidTicketTable.LastReading) AS ReadingChange FROM PostedFluidTicketTable INNER JOIN UnitMasterTable ON PostedFluidTicketTable.UnitID = UnitMasterTable.UnitID " _
                                     & strDeptLocTable _
                                     & "INNER JOIN ModelCodeTable ON UnitMasterTable.ModelID = ModelCodeTable.ModelID INNER JOIN TypeFluidCodeTable ON PostedFluidTicketTable.TypeFluidID = TypeFluidCodeTable.TypeFluidID " _
-                                    & " WHERE (UnitMasterTable.SystemID = " & FuelConnection.ConnectionClass.SystemID & ") AND TypeFluidCodeTable.FluidCategory = 'FUEL' AND " _
+                                    & " WHERE (UnitMasterTable.SystemID = " & ConnectionClass.SystemID & ") AND TypeFluidCodeTable.FluidCategory = 'FUEL' AND " _
                                     & "PostedFluidTicketTable.MeterType = '" & strMeterType & "' AND " _
                                     & "(PostedFluidTicketTable.ReadingDate Between '" & Replace(FirstDateString, "'", "''") & "' AND '" & Replace(LastDateString, "'", "''") & "') " _
                                     & strDeptLocationCriteria _

@@ -149,7 +149,7 @@ Public Class ExemptReportClass
 
         Dim rptText As TextObject
 
-        Me.ReportTitleText = ExemptEmployeeLicenseReport.ToUpper
+        Me.ReportTitleText = clsReportNames.ExemptEmployeeLicenseReport.ToUpper
         Me.ReportHeader = Me.rptStd.Section1
         Me.PageHeader = Me.rptStd.Section2
 
@@ -160,13 +160,13 @@ Public Class ExemptReportClass
         rptText.Text = clsCrystalReportColumns.EmployeeCode
 
         rptText = Me.rptStd.Section2.ReportObjects("rptActive")
-        rptText.Text = Active
+        rptText.Text = clsCrystalReportColumns.Active
 
         rptText = Me.rptStd.Section2.ReportObjects("rptTaxLicense")
-        rptText.Text = TaxLicense
+        rptText.Text = clsCrystalReportColumns.TaxLicense
 
         rptText = Me.rptStd.Section2.ReportObjects("rptLicenseNumber")
-        rptText.Text = LicenseNumber
+        rptText.Text = clsCrystalReportColumns.LicenseNumber
 
         rptText = Me.rptStd.Section2.ReportObjects("rptCount")
         rptText.Text = clsCrystalReportLabels.Count
@@ -180,7 +180,7 @@ Public Class ExemptReportClass
         Me.ReportHeader = Me.rptGroup.Section1
         Me.PageHeader = Me.rptGroup.Section2
 
-        Me.ReportTitleText = ExemptEmployeeLicenseReport.ToUpper
+        Me.ReportTitleText = clsReportNames.ExemptEmployeeLicenseReport.ToUpper
 
         Call Me.Format_ReportHeader()
         Call Me.Format_PageHeader()
@@ -191,7 +191,7 @@ Public Class ExemptReportClass
             Case clsSortOrders.LicenseTypeCode
 
                 rptText = Me.rptGroup.Section2.ReportObjects("grpGroupCode")
-                rptText.Text = LicenseCode & ":"
+                rptText.Text = clsCrystalReportColumns.LicenseCode & ":"
 
                 rptText = Me.rptGroup.Section2.ReportObjects("rptTax")
                 rptText.Text = clsCrystalReportColumns.TaxCode
@@ -202,7 +202,7 @@ Public Class ExemptReportClass
                 rptText.Text = clsCrystalReportColumns.TaxCode & ":"
 
                 rptText = Me.rptGroup.Section2.ReportObjects("rptTax")
-                rptText.Text = LicenseCode
+                rptText.Text = clsCrystalReportColumns.LicenseCode
 
         End Select
 
@@ -210,13 +210,13 @@ Public Class ExemptReportClass
         rptText.Text = clsCrystalReportColumns.EmployeeCode
 
         rptText = Me.rptGroup.Section2.ReportObjects("rptActive")
-        rptText.Text = Active
+        rptText.Text = clsCrystalReportColumns.Active
 
         rptText = Me.rptGroup.Section2.ReportObjects("rptExempt")
-        rptText.Text = Exempt
+        rptText.Text = clsCrystalReportColumns.Exempt
 
         rptText = Me.rptGroup.Section2.ReportObjects("rptLicenseNumber")
-        rptText.Text = LicenseNumber
+        rptText.Text = clsCrystalReportColumns.LicenseNumber
 
         rptText = Me.rptGroup.Section2.ReportObjects("rptGroupCount")
         rptText.Text = clsCrystalReportLabels.Count
@@ -231,7 +231,7 @@ Public Class ExemptReportClass
     ''' </summary>
     Private Sub ExemptReportClass_InitializeClass() Handles Me.InitializeClass
 
-        Me.CurrentTypeReport = EmployeeExpirationList
+        Me.CurrentTypeReport = clsReportNames.EmployeeExpirationList
         Me.CurrentSortOrder = clsSortOrders.EmployeeCode
         Me.LastDate = Now
 

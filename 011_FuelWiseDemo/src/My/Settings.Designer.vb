@@ -1,0 +1,135 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace My
+
+    <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
+     Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()),MySettings)
+
+#Region "My.Settings Auto-Save Functionality"
+#If _MyType = "WindowsForms" Then
+    Private Shared addedHandler As Boolean
+
+    Private Shared addedHandlerLockObject As New Object
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+    Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
+        If My.Application.SaveMySettingsOnExit Then
+            My.Settings.Save()
+        End If
+    End Sub
+#End If
+#End Region
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+
+#If _MyType = "WindowsForms" Then
+               If Not addedHandler Then
+                    SyncLock addedHandlerLockObject
+                        If Not addedHandler Then
+                            AddHandler My.Application.Shutdown, AddressOf AutoSaveSettings
+                            addedHandler = True
+                        End If
+                    End SyncLock
+                End If
+#End If
+                Return defaultInstance
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' The servers signed on to before; Nothing until the first good sign-on.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property ServerNames() As Global.System.Collections.Specialized.StringCollection
+            Get
+                Return CType(Me("ServerNames"),Global.System.Collections.Specialized.StringCollection)
+            End Get
+            Set
+                Me("ServerNames") = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The server of the last good sign-on.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property LastServer() As String
+            Get
+                Return CType(Me("LastServer"),String)
+            End Get
+            Set
+                Me("LastServer") = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The company codes signed on to before; Nothing until the first good sign-on.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property CompanyNames() As Global.System.Collections.Specialized.StringCollection
+            Get
+                Return CType(Me("CompanyNames"),Global.System.Collections.Specialized.StringCollection)
+            End Get
+            Set
+                Me("CompanyNames") = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The company of the last good sign-on.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property LastCompany() As String
+            Get
+                Return CType(Me("LastCompany"),String)
+            End Get
+            Set
+                Me("LastCompany") = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Whether the last good sign-on used a SQL Server login.
+        ''' </summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property UseSQLServerSecurity() As Boolean
+            Get
+                Return CType(Me("UseSQLServerSecurity"),Boolean)
+            End Get
+            Set
+                Me("UseSQLServerSecurity") = value
+            End Set
+        End Property
+    End Class
+End Namespace
+
+Namespace My
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.FuelWiseDemo.My.MySettings
+            Get
+                Return Global.FuelWiseDemo.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace

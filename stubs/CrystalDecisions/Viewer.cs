@@ -1,0 +1,67 @@
+// Plain stand-in for the commercial report engine's viewer control, written from the calls the
+// program makes; it is not that product. It shows what the ReportDocument keeps: the text objects
+// of the unsuppressed sections in section order, the parameter values, then the data rows in a
+// read-only grid.
+using System.Linq;
+using System.Windows.Forms;
+using CrystalDecisions.CrystalReports.Engine;
+
+namespace CrystalDecisions.Windows.Forms
+{
+    public enum ToolPanelViewType
+    {
+        None
+    }
+
+    public class CrystalReportViewer : Control
+    {
+        private readonly TextBox header = new TextBox();
+        private readonly DataGridView grid = new DataGridView();
+        private object reportSource;
+
+        public CrystalReportViewer()
+        {
+            header.Multiline = true;
+            header.ReadOnly = true;
+            header.ScrollBars = ScrollBars.Vertical;
+            header.Dock = DockStyle.Top;
+            grid.ReadOnly = true;
+            grid.AllowUserToAddRows = false;
+            grid.AllowUserToDeleteRows = false;
+            grid.Dock = DockStyle.Fill;
+            Controls.Add(grid);
+            Controls.Add(header);
+        }
+
+        public int ActiveViewIndex { get; set; }
+        public BorderStyle BorderStyle { get; set; }
+        public bool DisplayStatusBar { get; set; }
+        public bool DisplayBackgroundEdge { get; set; }
+        public bool DisplayToolbar { get; set; }
+        public bool EnableToolTips { get; set; }
+        public bool ShowCloseButton { get; set; }
+        public bool ShowExportButton { get; set; }
+        public bool ShowGotoPageButton { get; set; }
+        public bool ShowGroupTreeButton { get; set; }
+        public bool ShowPageNavigateButtons { get; set; }
+        public bool ShowPrintButton { get; set; }
+        public bool ShowRefreshButton { get; set; }
+        public bool ShowTextSearchButton { get; set; }
+        public bool ShowZoomButton { get; set; }
+        public ToolPanelViewType ToolPanelView { get; set; }
+
+        public object ReportSource
+        {
+            get { return reportSource; }
+            set
+            {
+                reportSource = value;
+                var report = value as ReportDocument;
+                string[] lines = report == null ? new string[0] : report.ContentLines().ToArray();
+                header.Lines = lines;
+                header.Height = (lines.Length + 1) * header.Font.Height + 8;
+                grid.DataSource = report == null ? null : report.DataSource;
+            }
+        }
+    }
+}
