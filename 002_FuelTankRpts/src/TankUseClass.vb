@@ -2,7 +2,7 @@ Imports FuelStdReport
 
 ''' <summary>
 ''' Tank use list: the posted fluid tickets drawn from each tank in the code and date range, grouped
-''' by tank. The summary level hides the ticket lines and keeps the tank totals.
+''' by tank. Any level other than Detail suppresses the detail section.
 ''' </summary>
 Public Class TankUseClass
     Inherits ReportClass

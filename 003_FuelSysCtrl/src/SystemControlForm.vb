@@ -13,7 +13,7 @@ Public Class SystemControlForm
     ''' on that single row.
     ''' </summary>
     Dim clsData As New SystemControlTable
-    Dim clsFormNames As New FormNames
+    Dim clsFormNames As New FuelStrings.FormNames
     Dim clsFormLabels As New FormLabels
     Dim clsReportColumns As New CrystalReportColumns
     Dim clsReportLabels As New CrystalReportLabels

@@ -8,7 +8,7 @@ Public Class UnitLicenseBrowse
     ''' </summary>
     Private Sub UnitLicenseBrowse_CreateGrid() Handles Me.CreateGrid
         With Me.dataView
-            Dim cols As clsColumns
+            Dim cols As FuelStrings.SetBrowseColumns = clsColumns
             '''<======================> UnitID COlum
             .Columns.Add(cols.UnitID(True))
 
@@ -24,10 +24,10 @@ Public Class UnitLicenseBrowse
             .Columns.Add(cols.LicenseNumber(False))
 
             '''<======================> Expiration Date Colum
-            .Columns.Add(cols.ExpirationDate())
+            .Columns.Add(cols.ExpirationDate(False))
 
             '''<======================> Amount Colum
-            .Columns.Add(cols.Amount())
+            .Columns.Add(cols.Amount(False))
 
         End With
     End Sub

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Fuel vendor report: the posted fluid tickets bought from each vendor in the code and date range,
-''' grouped by vendor. The summary level hides the ticket lines and keeps the vendor totals.
+''' grouped by vendor. Any level other than Detail suppresses the detail section.
 ''' </summary>
 Public Class VendorClass
     Inherits FuelStdReport.ReportClass

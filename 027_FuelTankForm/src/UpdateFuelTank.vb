@@ -82,25 +82,25 @@ Public Class UpdateFuelTank
         lblCurrentTotal.Text = clsFormLabels.TotalCost
 
         numCurrentCost.DecimalPlaces = 3
-        numCurrentCost.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Money
+        numCurrentCost.TypeNumber = 2
         numCurrentCost.Enabled = False
 
         numCurrentQuantity.DecimalPlaces = 2
-        numCurrentQuantity.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Decimal
+        numCurrentQuantity.TypeNumber = 1
         numCurrentQuantity.Enabled = False
 
         numCurrentTotal.DecimalPlaces = 2
-        numCurrentTotal.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Money
+        numCurrentTotal.TypeNumber = 2
         numCurrentTotal.Enabled = False
 
         numNewCost.DecimalPlaces = 3
-        numNewCost.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Money
+        numNewCost.TypeNumber = 2
 
         numNewQuantity.DecimalPlaces = 2
-        numNewQuantity.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Decimal
+        numNewQuantity.TypeNumber = 1
 
         numNewTotal.DecimalPlaces = 2
-        numNewTotal.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Money
+        numNewTotal.TypeNumber = 2
         numNewTotal.Enabled = False
 
         ' The designer leaves this unchecked, so setting it raises CheckedChanged, which runs

@@ -10,7 +10,7 @@ Imports System.Data.OleDb
 ''' databases it used in the registry.
 ''' </summary>
 Public Class clsDatabase
-    Private cnOle As New OleDbConnection 'OLE Connection object for old database
+    Private cnOle As OleDbConnection 'OLE Connection object for old database (opened by OpenOLEConnection)
     Private cnSQL As New SqlConnection  'SQL Connection object for new database
     ''' <summary>
     ''' Events from a table object are handled only while this field holds it. Each step therefore
@@ -204,6 +204,9 @@ Public Class clsDatabase
                 Case 2
                     RaiseEvent UpdateOverall("Creating Unit Meter Table...")
                     clsTable = New clsUnitMeterTable
+                Case 3
+                    RaiseEvent UpdateOverall("Creating Tracker Master Table...")
+                    clsTable = New clsTrackerMasterTable
             End Select
 
             'Process the create
@@ -351,6 +354,9 @@ Public Class clsDatabase
                 Case 2
                     RaiseEvent UpdateOverall("Converting Unit Meter Table...")
                     clsTable = New clsUnitMeterTable
+                Case 3
+                    RaiseEvent UpdateOverall("Converting Tracker Master Table...")
+                    clsTable = New clsTrackerMasterTable
             End Select
 
             'Process the convert
@@ -595,9 +601,9 @@ Public Class clsDatabase
         intMaxSecurityTables = 1
         ' Each intMax value is the inclusive upper bound of a 0-based loop, so a category creates
         ' one table more than it adds to the bar. For example, the basic tables add 4 but create
-        ' 5. The total is 1+4+5+2+2+25 = 39. intOverallProgress is never reset, so each call adds
-        ' another 39, and ConvertDataBase (which calls this and then CreateDataBase) raises a
-        ' maximum of 78.
+        ' 5. The total is 1+4+5+3+2+25 = 40. intOverallProgress is never reset, so each call adds
+        ' another 40, and ConvertDataBase (which calls this and then CreateDataBase) raises a
+        ' maximum of 80.
         intOverallProgress = intOverallProgress + intMaxSecurityTables
 
         intMaxBasicTables = 4
@@ -606,7 +612,7 @@ Public Class clsDatabase
         intMaxMasterTables = 5
         intOverallProgress = intOverallProgress + intMaxMasterTables
 
-        intMaxUnitTables = 2
+        intMaxUnitTables = 3
         intOverallProgress = intOverallProgress + intMaxUnitTables
 
         intMaxFuelTables = 2

@@ -14,9 +14,9 @@ Public MustInherit Class clsTableStandard
 ''' CreateInsertCommand sets the insert text and parameters that ExecuteInsert reuses for every row.
 ''' </summary>
 Protected cmdSQL         As SqlCommand = New SqlCommand()
-Protected cmdOLE         As OleDbCommand = New OleDbCommand()
+Protected cmdOLE         As OleDbCommand
 Protected cnSQL          As SqlConnection = New SqlConnection
-Protected cnOLE          As OleDbConnection = New OleDbConnection
+Protected cnOLE          As OleDbConnection
 Public strFieldName     As String
 Public bCreateEmpty     As Boolean = False
 
@@ -69,6 +69,7 @@ Public Sub ExecuteConvert()
     CreateInsertCommand()
     InitializeTable()
 
+    cmdOLE = New OleDbCommand()
     cmdOLE.CommandType = CommandType.Text
     cmdOLE.Connection = OLEConnection
 

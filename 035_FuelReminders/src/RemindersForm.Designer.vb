@@ -55,6 +55,10 @@ Partial Class RemindersForm
         'tableSummary
         '
         resources.ApplyResources(Me.tableSummary, "tableSummary")
+        ' The three column styles Load sizes (Mono cannot apply a LayoutSettings resource).
+        Me.tableSummary.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.tableSummary.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
+        Me.tableSummary.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.tableSummary.BackColor = System.Drawing.SystemColors.Info
         Me.tableSummary.Controls.Add(Me.linkVehicleLicense, 2, 3)
         Me.tableSummary.Controls.Add(Me.linkEmployeeLicense, 2, 2)

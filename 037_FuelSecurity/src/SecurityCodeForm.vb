@@ -11,7 +11,7 @@ Public Class SecurityCodeForm
         Me.SetLevelOneBrowse = New SecurityCodeBrowse
         Me.SetLevelOneEdit = New SecurityCodeEdit
 
-        Me.Text = SecurityForm()
+        Me.Text = clsFormNames.SecurityForm()
         Me.MinimumWidth = 650
         Me.MinimumHeight = 400
 

@@ -305,7 +305,7 @@ Public Class RecoverFuel
         Finally
 
             ' This runs after both commit and failure.
-            clsConn.SQLTransaction.Dispose()
+            clsConn.DisposeSQLTransaction()
 
             Cursor = Cursors.Default
 

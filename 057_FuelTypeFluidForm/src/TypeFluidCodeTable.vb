@@ -4,7 +4,7 @@ Public Class TypeFluidCodeTable
     Public Sub New()
         ' The strings added below are the exact values tested in GetSqlSelectCommand, so a changed
         ' spelling here stops that search or filter from taking effect.
-        aSortOrders.Add(FuelTypeFluidForm.clsSortOrders.TypeFluidCode)
+        aSortOrders.Add(clsSortOrders.TypeFluidCode)
         aFilters.Add("ACTIVE")
         aFilters.Add("NO FILTER")
 

@@ -27,6 +27,8 @@ partial class Session
         c.Open();
         Sql.RegisterFunctions(c, s);
         Sql.Exec(c, "PRAGMA foreign_keys=ON; PRAGMA busy_timeout=10000;");
+        // The catalog's tables (SysDatabases) can be read from every database, as on SQL Server.
+        if (s != null && Path.GetFullPath(file) != Program.MasterFile) Sql.Exec(c, "ATTACH DATABASE $m AS master", ("$m", Program.MasterFile));
         return c;
     }
 
@@ -142,27 +144,18 @@ partial class Session
         else proc = r.Uni(nameLen);
         r.U16();
         var args = new List<(string name, object value)>();
-        while (r.P < r.D.Length && r.D[r.P] != 0xFF && r.D[r.P] != 0x80)
+        try
         {
-            string n = r.BVarChar(); r.U8(); args.Add((n, r.TypedValue()));
-        }
-        if (proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase))
-        {
-            var ps = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
-            for (int i = 2; i < args.Count; i++) ps[args[i].name] = args[i].value;
-            Batch(Sql.ToText(args[0].value), ps, w, true);
-        }
-        else
-        {
-            // A stored procedure called by name: run it as EXEC with its parameters.
-            var ps = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
-            var text = "EXEC " + proc + " " + string.Join(", ", args.Select((a, i) =>
+            while (r.P < r.D.Length && r.D[r.P] != 0xFF && r.D[r.P] != 0x80)
             {
-                string n = string.IsNullOrEmpty(a.name) ? "@p" + i : a.name; ps[n] = a.value;
-                return (string.IsNullOrEmpty(a.name) ? "" : a.name + " = ") + n;
-            }));
-            Batch(text, ps, w, true);
+                string n = r.BVarChar(); r.U8(); args.Add((n, r.TypedValue()));
+            }
         }
+        catch (SqlError e) { w.Message(true, e.Number, e.Class, e.Message); w.Done(0xFD, TokenWriter.Error, 0, 0); return; }
+        var ps = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
+        for (int i = 2; i < args.Count; i++) ps[args[i].name] = args[i].value;
+        if (proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase)) Batch(Sql.ToText(args[0].value), ps, w, true);
+        else { w.Message(true, 2812, 16, $"Could not find stored procedure '{proc}'."); w.Done(0xFD, TokenWriter.Error, 0, 0); }
     }
 
     void TranManager(TdsReader r, TokenWriter w)

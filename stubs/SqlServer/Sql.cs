@@ -72,7 +72,7 @@ static partial class Sql
         return t;
     }
 
-    static readonly HashSet<string> Starters = new() { "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "EXEC", "EXECUTE", "BACKUP", "DBCC", "USE", "DECLARE", "TRUNCATE", "BEGIN", "COMMIT", "ROLLBACK" };
+    static readonly HashSet<string> Starters = new() { "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "EXEC", "EXECUTE", "BACKUP", "DBCC", "USE" };
 
     /// <summary>Splits a batch into statements at ';' or where a new statement starts.</summary>
     public static List<List<Tok>> Split(List<Tok> toks)
@@ -88,8 +88,7 @@ static partial class Sql
             if (depth == 0 && cur.Count > 0 && k.K == 'w' && prev?.Is("ON") != true)
             {
                 string first = cur[0].U, u = k.U;
-                bool split = Starters.Contains(u) && !(u == "UPDATE" && prev?.Is("FOR") == true)
-                    && !(first == "BEGIN" || first == "COMMIT" || first == "ROLLBACK") ;
+                bool split = Starters.Contains(u);
                 if (u == "SELECT")
                     split = !(prev != null && (prev.Is("UNION") || prev.Is("ALL") || prev.Is("AS") || prev.Is("EXISTS")))
                         && !(first == "INSERT" && !values && !select);
@@ -197,7 +196,6 @@ static partial class Sql
             case "int": case "bigint": { var n = ToNum(v); return n is double d ? (long)d : ToLong(n); }
             case "bit": return ToLong(ToNum(v)) != 0 ? 1L : 0L;
             case "decimal": return (double)Math.Round(ToDecimal(ToNum(v)), c.Scale, MidpointRounding.AwayFromZero);
-            case "money": return (double)Math.Round(ToDecimal(ToNum(v)), 4, MidpointRounding.AwayFromZero);
             case "float": return ToDouble(ToNum(v));
             case "datetime": return FormatDate(ToDate(v));
             case "varchar": case "char":
@@ -206,98 +204,16 @@ static partial class Sql
         }
     }
 
-    /// <summary>CONVERT(type, value, style) and CAST(value AS type).</summary>
-    static object ConvertTo(string type, object v, long style)
-    {
-        if (v == null) return null;
-        var c = Col.FromDecl("", type);
-        if (c != null && (c.Type == "varchar" || c.Type == "char"))
-        {
-            string s;
-            if (v is string t && Col.DateRx.IsMatch(t))
-            {
-                var d = ToDate(t);
-                s = style switch
-                {
-                    1 => d.ToString("MM/dd/yy", Inv), 101 => d.ToString("MM/dd/yyyy", Inv), 3 => d.ToString("dd/MM/yy", Inv),
-                    103 => d.ToString("dd/MM/yyyy", Inv), 108 => d.ToString("HH:mm:ss", Inv), 110 => d.ToString("MM-dd-yyyy", Inv),
-                    112 => d.ToString("yyyyMMdd", Inv), 120 => d.ToString("yyyy-MM-dd HH:mm:ss", Inv), 121 => t,
-                    _ => d.ToString("MMM ", Inv) + d.Day.ToString().PadLeft(2) + d.ToString(" yyyy h:mmtt", Inv)
-                };
-            }
-            else s = ToText(v);
-            return c.Len > 0 && s.Length > c.Len ? s[..c.Len] : s;
-        }
-        return ToType(v, type);
-    }
-
-    static object DatePart(string part, object v)
-    {
-        var d = ToDate(v);
-        return part.ToLowerInvariant() switch
-        {
-            "yy" or "yyyy" or "year" => (long)d.Year, "mm" or "m" or "month" => (long)d.Month,
-            "dd" or "d" or "day" => (long)d.Day, "hh" or "hour" => (long)d.Hour, "mi" or "n" or "minute" => (long)d.Minute,
-            "ss" or "s" or "second" => (long)d.Second, "dw" or "weekday" => (long)d.DayOfWeek + 1,
-            "dy" or "y" or "dayofyear" => (long)d.DayOfYear, "qq" or "q" or "quarter" => (long)(d.Month + 2) / 3,
-            "wk" or "ww" or "week" => (long)ISOWeek.GetWeekOfYear(d),
-            _ => throw new SqlError(155, $"'{part}' is not a recognized datepart option.")
-        };
-    }
-    static string DateAdd(string part, long n, object v)
-    {
-        var d = ToDate(v);
-        d = part.ToLowerInvariant() switch
-        {
-            "yy" or "yyyy" or "year" => d.AddYears((int)n), "mm" or "m" or "month" => d.AddMonths((int)n),
-            "qq" or "q" or "quarter" => d.AddMonths(3 * (int)n), "wk" or "ww" or "week" => d.AddDays(7 * n),
-            "hh" or "hour" => d.AddHours(n), "mi" or "n" or "minute" => d.AddMinutes(n), "ss" or "s" or "second" => d.AddSeconds(n),
-            _ => d.AddDays(n)
-        };
-        return FormatDate(d);
-    }
-    static long DateDiff(string part, object a, object b)
-    {
-        DateTime x = ToDate(a), y = ToDate(b);
-        return part.ToLowerInvariant() switch
-        {
-            "yy" or "yyyy" or "year" => y.Year - x.Year, "mm" or "m" or "month" => (y.Year - x.Year) * 12 + y.Month - x.Month,
-            "hh" or "hour" => (long)(y.Date.AddHours(y.Hour) - x.Date.AddHours(x.Hour)).TotalHours,
-            "mi" or "n" or "minute" => (long)(new DateTime(y.Year, y.Month, y.Day, y.Hour, y.Minute, 0) - new DateTime(x.Year, x.Month, x.Day, x.Hour, x.Minute, 0)).TotalMinutes,
-            "ss" or "s" or "second" => (long)(y.AddMilliseconds(-y.Millisecond) - x.AddMilliseconds(-x.Millisecond)).TotalSeconds,
-            "wk" or "ww" or "week" => (long)((y.Date.AddDays(-(int)y.DayOfWeek)) - x.Date.AddDays(-(int)x.DayOfWeek)).TotalDays / 7,
-            _ => (long)(y.Date - x.Date).TotalDays
-        };
-    }
-
     public static void RegisterFunctions(SqliteConnection c, Session s)
     {
         c.CreateFunction("getdate", () => FormatDate(DateTime.Now), false);
         c.CreateFunction("host_name", () => s?.Host ?? "", false);
         c.CreateFunction("scope_identity", () => s?.ScopeIdentity, false);
         c.CreateFunction("last_identity", () => s?.LastIdentity, false);
-        c.CreateFunction("db_name", () => s?.DbName, false);
-        c.CreateFunction("suser_sname", () => s?.Login, false);
         c.CreateFunction("space", (long n) => new string(' ', (int)Math.Max(0, n)), true);
-        c.CreateFunction("len", (string x) => x == null ? (long?)null : x.TrimEnd(' ').Length, true);
         c.CreateFunction("tdt", (object x) => x == null ? null : FormatDate(ToDate(x)), true);
         c.CreateFunction("tnum", (object x) => x == null ? null : ToNum(x), true);
         c.CreateFunction("tcv", (object x, string decl) => ToType(x, decl), true);
-        c.CreateFunction("tconvert", (string type, object x) => ConvertTo(type, x, 0), true);
-        c.CreateFunction("tconvert", (string type, object x, long style) => ConvertTo(type, x, style), true);
-        c.CreateFunction("charindex", (string f, string x) => f == null || x == null ? (long?)null : x.IndexOf(f, StringComparison.OrdinalIgnoreCase) + 1, true);
-        c.CreateFunction("charindex", (string f, string x, long st) => f == null || x == null ? (long?)null : x.IndexOf(f, (int)Math.Clamp(st - 1, 0, x.Length), StringComparison.OrdinalIgnoreCase) + 1, true);
-        c.CreateFunction("left", (string x, long n) => x?[..(int)Math.Clamp(n, 0, x.Length)], true);
-        c.CreateFunction("right", (string x, long n) => x?[(x.Length - (int)Math.Clamp(n, 0, x.Length))..], true);
-        c.CreateFunction("str", (object x) => x == null ? null : Math.Round(ToDouble(x)).ToString(Inv).PadLeft(10), true);
-        c.CreateFunction("str", (object x, long len) => x == null ? null : Math.Round(ToDouble(x)).ToString(Inv).PadLeft((int)len), true);
-        c.CreateFunction("str", (object x, long len, long dec) => x == null ? null : ToDouble(x).ToString("F" + dec, Inv).PadLeft((int)len), true);
-        c.CreateFunction("datepart", (string p, object x) => x == null ? null : DatePart(p, x), true);
-        c.CreateFunction("dateadd", (string p, long n, object x) => x == null ? null : DateAdd(p, n, x), true);
-        c.CreateFunction("datediff", (string p, object a, object b) => a == null || b == null ? null : (object)DateDiff(p, a, b), true);
-        c.CreateFunction("year", (object x) => x == null ? null : DatePart("year", x), true);
-        c.CreateFunction("month", (object x) => x == null ? null : DatePart("month", x), true);
-        c.CreateFunction("day", (object x) => x == null ? null : DatePart("day", x), true);
     }
 
     // ---------------------------------------------------------------- direct SQLite access
@@ -374,8 +290,20 @@ static partial class Sql
                     res.Cols.Add(col ?? Col.FromValues(name, res.Rows.Select(r => r[k]), decl != null));
                 }
             }
-            else { res.Changes = raw.sqlite3_changes(db); res.Dml = raw.sqlite3_stmt_readonly(st) == 0; }
+            else { res.Changes = raw.sqlite3_changes(db); res.Dml = Regex.IsMatch(sql, @"^\s*(INSERT|UPDATE|DELETE)\b", RegexOptions.IgnoreCase); }
             return res;
+        }
+        finally { raw.sqlite3_finalize(st); }
+    }
+
+    /// <summary>Names and declared types of a query's columns.</summary>
+    public static List<(string name, string decl)> Describe(SqliteConnection c, string sql)
+    {
+        int rc = raw.sqlite3_prepare_v2(c.Handle, sql, out sqlite3_stmt st);
+        if (rc != 0) throw Fail(c, rc);
+        try
+        {
+            return Enumerable.Range(0, raw.sqlite3_column_count(st)).Select(i => (raw.sqlite3_column_name(st, i).utf8_to_string(), raw.sqlite3_column_decltype(st, i).utf8_to_string())).ToList();
         }
         finally { raw.sqlite3_finalize(st); }
     }
@@ -396,7 +324,8 @@ static partial class Sql
                 string index = s?.IndexFor(table, cols);
                 if (index != null && !index.StartsWith("K$") && !index.StartsWith("sqlite_autoindex"))
                     return new SqlError(2601, $"Cannot insert duplicate key row in object 'dbo.{table}' with unique index '{index[(index.IndexOf('$') + 1)..]}'.");
-                return new SqlError(2627, $"Violation of PRIMARY KEY constraint '{index?.Replace("K$", "") ?? "PK_" + table}'. Cannot insert duplicate key in object 'dbo.{table}'.");
+                string name = index?.Replace("K$", "") ?? "PK_" + table;
+                return new SqlError(2627, $"Violation of {(name.StartsWith("PK") ? "PRIMARY" : "UNIQUE")} KEY constraint '{name}'. Cannot insert duplicate key in object 'dbo.{table}'.");
             }
             if ((x = Regex.Match(m, @"NOT NULL constraint failed: (\w+)\.(\w+)")).Success)
                 return new SqlError(515, $"Cannot insert the value NULL into column '{x.Groups[2].Value}', table '{x.Groups[1].Value}'; column does not allow nulls. INSERT fails.");

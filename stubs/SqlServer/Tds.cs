@@ -105,72 +105,42 @@ class TdsReader
         return ms.ToArray();
     }
 
-    /// <summary>Reads TYPE_INFO and the value of one RPC parameter; returns a CLR value or null.</summary>
+    /// <summary>Reads TYPE_INFO and the value of one RPC parameter (the types SqlClient sends for the
+    /// program's Int, Bit, Decimal, DateTime, VarChar, NVarChar and Text parameters, and Real/Float).</summary>
     public object TypedValue()
     {
         byte t = U8();
         switch (t)
         {
-            case 0x1F: return null;
-            case 0x30: return (long)U8();
-            case 0x32: return U8() != 0 ? 1L : 0L;
-            case 0x34: return (long)(short)U16();
-            case 0x38: return (long)I32();
-            case 0x7F: return I64();
-            case 0x3B: { var v = BitConverter.ToSingle(D, P); P += 4; return (double)v; }
-            case 0x3E: { var v = BitConverter.ToDouble(D, P); P += 8; return v; }
-            case 0x3D: { int d = I32(); uint tk = (uint)I32(); return DateTimeOf(d, tk); }
-            case 0x3A: { int d = U16(); int m = U16(); return Base1900.AddDays(d).AddMinutes(m); }
-            case 0x3C: { long hi = I32(); long lo = (uint)I32(); return ((hi << 32) | lo) / 10000m; }
-            case 0x7A: return I32() / 10000m;
-            case 0x26: case 0x68: case 0x6D: case 0x6E: case 0x6F: case 0x24:
+            case 0x26: case 0x68: case 0x6D: case 0x6F:
                 {
                     U8(); int n = U8(); if (n == 0) return null;
-                    if (t == 0x24) return new Guid(Take(16)).ToString().ToUpperInvariant();
                     if (t == 0x68) return U8() != 0 ? 1L : 0L;
                     if (t == 0x26) return n switch { 1 => (long)U8(), 2 => (long)(short)U16(), 4 => (long)I32(), _ => I64() };
                     if (t == 0x6D) { if (n == 4) { var f = BitConverter.ToSingle(D, P); P += 4; return (double)f; } var v = BitConverter.ToDouble(D, P); P += 8; return v; }
-                    if (t == 0x6E) { if (n == 4) return I32() / 10000m; long hi = I32(); long lo = (uint)I32(); return ((hi << 32) | lo) / 10000m; }
-                    if (n == 4) { int d = U16(); int m = U16(); return Base1900.AddDays(d).AddMinutes(m); }
-                    { int d = I32(); uint tk = (uint)I32(); return DateTimeOf(d, tk); }
+                    int d = I32(); uint tk = (uint)I32(); return DateTimeOf(d, tk);
                 }
             case 0x6A: case 0x6C:
                 {
                     U8(); U8(); int scale = U8(); int n = U8(); if (n == 0) return null;
                     bool pos = U8() == 1; var mag = new byte[16]; Array.Copy(D, P, mag, 0, n - 1); P += n - 1;
-                    var bi = new System.Numerics.BigInteger(mag, isUnsigned: true);
-                    decimal v = (decimal)bi / (decimal)Math.Pow(10, scale);
+                    decimal v = (decimal)new System.Numerics.BigInteger(mag, isUnsigned: true) / (decimal)Math.Pow(10, scale);
                     return pos ? v : -v;
                 }
-            case 0x28: { int n = U8(); if (n == 0) return null; int days = D[P] | D[P + 1] << 8 | D[P + 2] << 16; P += 3; return DateTime.MinValue.AddDays(days); }
-            case 0x29: case 0x2A: case 0x2B:
+            case 0xA7: case 0xE7:
                 {
-                    int scale = U8(); int n = U8(); if (n == 0) return null;
-                    int tl = n - (t == 0x29 ? 0 : 3) - (t == 0x2B ? 2 : 0); long time = 0;
-                    for (int i = 0; i < tl; i++) time |= (long)D[P + i] << (8 * i);
-                    P += tl; var ts = TimeSpan.FromTicks(time * (long)Math.Pow(10, 7 - scale));
-                    if (t == 0x29) { return DateTime.MinValue.Add(ts); }
-                    int days = D[P] | D[P + 1] << 8 | D[P + 2] << 16; P += 3; if (t == 0x2B) P += 2;
-                    return DateTime.MinValue.AddDays(days).Add(ts);
-                }
-            case 0xA7: case 0xAF: case 0xE7: case 0xEF: case 0xA5: case 0xAD:
-                {
-                    int max = U16(); bool chr = t != 0xA5 && t != 0xAD; if (chr) P += 5;
+                    int max = U16(); P += 5;
                     byte[] b;
                     if (max == 0xFFFF) b = Plp();
                     else { int n = U16(); b = n == 0xFFFF ? null : Take(n); }
-                    if (b == null) return null;
-                    if (!chr) return b;
-                    return t >= 0xE7 ? Encoding.Unicode.GetString(b) : Encoding.Latin1.GetString(b);
+                    return b == null ? null : t == 0xE7 ? Encoding.Unicode.GetString(b) : Encoding.Latin1.GetString(b);
                 }
-            case 0x23: case 0x63: case 0x22:
+            case 0x23: case 0x63:
                 {
-                    I32(); if (t != 0x22) P += 5;
-                    int n = I32(); if (n == -1) return null; var b = Take(n);
-                    return t == 0x22 ? b : t == 0x63 ? Encoding.Unicode.GetString(b) : Encoding.Latin1.GetString(b);
+                    I32(); P += 5; int n = I32(); if (n == -1) return null;
+                    return t == 0x63 ? Encoding.Unicode.GetString(Take(n)) : Encoding.Latin1.GetString(Take(n));
                 }
-            case 0xF0: throw new NotSupportedException("user-defined types");
-            default: throw new NotSupportedException("TDS type 0x" + t.ToString("X2"));
+            default: throw new SqlError(8016, "The parameter type 0x" + t.ToString("X2") + " is not served by the stand-in.");
         }
     }
 }
@@ -179,13 +149,14 @@ class TdsReader
 class Col
 {
     public string Name; public string Type; public int Len, Prec, Scale; public bool Identity;
-    public byte Tds => Type switch { "int" => 0x26, "bigint" => 0x26, "bit" => 0x68, "decimal" => 0x6A, "money" => 0x6E, "float" => 0x6D, "datetime" => 0x6F, "binary" => 0xA5, _ => 0xE7 };
+    public byte Tds => Type switch { "int" => 0x26, "bigint" => 0x26, "bit" => 0x68, "decimal" => 0x6A, "float" => 0x6D, "datetime" => 0x6F, _ => 0xE7 };
 
     /// <summary>From a declared type such as "varchar(12)", "decimal(18,1)", "INTEGER" (identity).</summary>
     public static Col FromDecl(string name, string decl)
     {
         var c = new Col { Name = name };
         string d = decl.ToLowerInvariant(); var args = new List<int>();
+        if (d.StartsWith("real ")) d = d[5..];
         int p = d.IndexOf('(');
         if (p >= 0)
         {
@@ -199,10 +170,8 @@ class Col
             case "bigint": c.Type = "bigint"; break;
             case "bit": c.Type = "bit"; break;
             case "decimal": case "numeric": c.Type = "decimal"; c.Prec = args.Count > 0 ? args[0] : 18; c.Scale = args.Count > 1 ? args[1] : 0; break;
-            case "money": case "smallmoney": c.Type = "money"; break;
             case "float": case "real": case "double": c.Type = "float"; break;
             case "datetime": case "smalldatetime": case "date": case "datetime2": c.Type = "datetime"; break;
-            case "binary": case "varbinary": case "image": case "blob": c.Type = "binary"; c.Len = -1; break;
             case "char": case "nchar": c.Type = "char"; c.Len = args.Count > 0 ? args[0] : 1; break;
             case "varchar": case "nvarchar": c.Type = "varchar"; c.Len = args.Count > 0 ? args[0] : 1; break;
             default: return null; // text, ntext and anything else: typed from the values
@@ -221,13 +190,12 @@ class Col
         if (text || v is string) { c.Type = "varchar"; c.Len = -1; if (!text && v is string s && DateRx.IsMatch(s)) c.Type = "datetime"; }
         else if (v is long l) c.Type = values.Any(x => x is long y && (y > int.MaxValue || y < int.MinValue)) ? "bigint" : "int";
         else if (v is double) c.Type = "float";
-        else if (v is byte[]) { c.Type = "binary"; c.Len = -1; }
         return c;
     }
 
     public void WriteMeta(TokenWriter w)
     {
-        w.I32(0); w.U16(Identity ? 0x14 : 0x05);
+        w.I32(0); w.U16(0x05);
         w.B(Tds);
         switch (Type)
         {
@@ -235,21 +203,18 @@ class Col
             case "bigint": w.B(8); break;
             case "bit": w.B(1); break;
             case "decimal": w.B(17); w.B((byte)Prec); w.B((byte)Scale); break;
-            case "money": case "float": case "datetime": w.B(8); break;
-            case "binary": w.U16(0xFFFF); break;
+            case "float": case "datetime": w.B(8); break;
             default: w.U16(Len < 0 ? 0xFFFF : Len * 2); w.Bytes(TokenWriter.Collation); break;
         }
         w.BVarChar(Name);
     }
 
-    static readonly CultureInfo US = CultureInfo.GetCultureInfo("en-US");
-
     public void WriteValue(TokenWriter w, object v)
     {
-        if (Type == "binary" || Len < 0 && (Type == "varchar" || Type == "char"))
+        if (Len < 0 && (Type == "varchar" || Type == "char"))
         {
             if (v == null) { w.I64(-1); return; }
-            byte[] b = v as byte[] ?? Encoding.Unicode.GetBytes(Sql.ToText(v));
+            byte[] b = Encoding.Unicode.GetBytes(Sql.ToText(v));
             w.I64(b.Length); if (b.Length > 0) { w.I32(b.Length); w.Bytes(b); } w.I32(0); return;
         }
         if (Type == "varchar" || Type == "char")
@@ -266,7 +231,6 @@ class Col
             case "bigint": w.B(8); w.I64(Sql.ToLong(v)); break;
             case "bit": w.B(1); w.B((byte)(Sql.ToLong(v) != 0 ? 1 : 0)); break;
             case "float": w.B(8); w.Bytes(BitConverter.GetBytes(Sql.ToDouble(v))); break;
-            case "money": { w.B(8); long m = (long)Math.Round(Sql.ToDecimal(v) * 10000m); w.I32((int)(m >> 32)); w.I32((int)m); break; }
             case "datetime":
                 {
                     var d = Sql.ToDate(v); var day = d.Date;

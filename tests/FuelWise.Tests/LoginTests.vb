@@ -1,0 +1,151 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports System.Diagnostics
+
+''' <summary>
+''' Issue 10: the main program's start. Each test signs on through 011 LoginForm's own OK button, as
+''' the application framework shows it; message boxes are answered and their texts kept.
+''' </summary>
+<Collection("SqlServer")>
+Public Class LoginTests
+    Private ReadOnly db As SqlServerFixture
+    Private ReadOnly boxes As New List(Of String)
+    Private WithEvents answer As New Timer With {.Interval = 50}
+
+    Public Sub New(fixture As SqlServerFixture)
+        db = fixture
+    End Sub
+
+    Private Sub Answer_Tick() Handles answer.Tick
+        For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+            boxes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+            f.Close()
+        Next
+    End Sub
+
+    ''' <summary>Types the sign-on into a new LoginForm and presses OK; returns the main window, if any.</summary>
+    Private Function SignOn(company As String, user As String, password As String) As FuelMainForm.MainForm
+        Dim login As New FuelWiseDemo.LoginForm
+        login.Show()
+        answer.Start()
+        Application.DoEvents()
+        login.Controls("cmbServerName").Text = db.ServerName
+        login.Controls("cmbCompanyName").Text = company
+        CType(login.Controls("chkUseSQLServerSecurity"), CheckBox).Checked = True
+        login.Controls("txtUserName").Text = user
+        login.Controls("txtPassword").Text = password
+        CType(login.Controls("btnOk"), Button).PerformClick()
+        Application.DoEvents()
+        answer.Stop()
+        Assert.True(login.IsDisposed OrElse Not login.Visible, "the login stays open: " & String.Join(" | ", boxes))
+        Return Application.OpenForms.OfType(Of FuelMainForm.MainForm)().SingleOrDefault()
+    End Function
+
+    Private Shared Function Menu(main As Form, name As String) As ToolStripItem
+        Dim items As New List(Of ToolStripItem)(main.MainMenuStrip.Items.Cast(Of ToolStripItem)())
+        For i As Integer = 0 To Integer.MaxValue
+            If items(i).Name = name Then Return items(i)
+            If TypeOf items(i) Is ToolStripMenuItem Then items.AddRange(CType(items(i), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)())
+        Next
+        Return Nothing
+    End Function
+
+    Private Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Using cn = db.OpenConnection(), cmd As New SqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Sub Master(sql As String, ParamArray values() As Object)
+        Using cn As New SqlConnection(db.ConnectionString.Replace("Initial Catalog=" & db.DatabaseName, "Initial Catalog=master")),
+              cmd As New SqlCommand(sql, cn)
+            cn.Open()
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SignOnAttachesTheDatabaseAndHandsTheConnectionToTheMainWindow()
+        ' The program attaches FuelWiseVB.MDF from its own folder: put the test database there.
+        Dim exeFolder As String = Path.GetDirectoryName(GetType(FuelWiseDemo.LoginForm).Assembly.Location)
+        Dim link As String = Path.Combine(exeFolder, "FuelWiseVB.MDF")
+        Dim original As String = Path.Combine(db.DataFolder, "FuelWiseVB.MDF")
+        SqlConnection.ClearAllPools()
+        Master("EXEC sp_detach_db @p0", db.DatabaseName)
+        File.Delete(link)
+        Process.Start("ln", "-s """ & original & """ """ & link & """").WaitForExit()
+        Try
+            Dim main = SignOn("[DEFAULT]", db.UserName, db.Password)
+            Assert.NotNull(main)
+            Try
+                Assert.StartsWith("FuelWise VB - [DEFAULT]", main.Text)
+                ' [DEFAULT] asks for reminders and has no users, so everything is granted.
+                Assert.Contains(main.MdiChildren, Function(f) f.Name = "Show Reminders Window")
+                Assert.True(Menu(main, "mnuUnitMasterTable").Enabled)
+            Finally
+                main.Close()
+            End Try
+            Assert.Empty(boxes)
+        Finally
+            SqlConnection.ClearAllPools()
+            Master("EXEC sp_detach_db @p0", db.DatabaseName)
+            Master("EXEC sp_attach_db @dbname = N'FuelWiseVB', @filename1 = @p0", original)
+            File.Delete(link)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ARestrictedUserSeesOnlyTheMenusHeIsGranted()
+        Dim systemID = Scalar("INSERT INTO SystemControlTable (SystemCode, CompanyName) VALUES ('LOGINTEST', 'Login Test'); SELECT SCOPE_IDENTITY();")
+        Dim securityID = Scalar("INSERT INTO SecurityCodeTable (SystemID, UserName, Password) VALUES (@p0, 'CLERK', 'PW1'); SELECT SCOPE_IDENTITY();", CInt(systemID))
+        Scalar("INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, 'Fluid Ticket Entry Table', 1, 0)", CInt(securityID))
+        Master("EXEC sp_addlogin @p0, @p1", "CLERK", "PW1")
+
+        Dim main = SignOn("LOGINTEST", "CLERK", "PW1")
+        Try
+            Assert.NotNull(main)
+            Assert.True(Menu(main, "mnuFluidTicketEntryTable").Enabled)
+            Assert.False(Menu(main, "mnuPostedFluidTicketTable").Enabled)
+            Assert.False(Menu(main, "mnuUnitMasterTable").Enabled)
+            Assert.False(Menu(main, "mnuEmployeeMasterReports").Enabled)
+            Assert.False(Menu(main, "mnuShowReminders").Enabled)
+            Assert.False(CType(main.Controls.Find("toolMain", True).Single(), ToolStrip).Items("btnUnitMaster").Available)
+            ' The company asks for reminders, but he may not see them.
+            Assert.Empty(main.MdiChildren)
+        Finally
+            If main IsNot Nothing Then main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheDemoIsRefusedOnceItsPeriodIsOver()
+        Dim made = Scalar("SELECT MIN(DBDate) FROM SystemControlTable")
+        Scalar("UPDATE SystemControlTable SET DBDate = @p0", Now.AddDays(-FuelWiseDemo.ValidateDemoClass.DemoPeriodDays - 1))
+        Try
+            Assert.Null(SignOn("[DEFAULT]", db.UserName, db.Password))
+            Assert.Contains(boxes, Function(b) b.Contains("Demo has expired"))
+        Finally
+            Scalar("UPDATE SystemControlTable SET DBDate = @p0", made)
+        End Try
+        Using cn = db.OpenConnection()
+            Assert.True(New FuelWiseDemo.ValidateDemoClass().DemoIsValid(cn))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheMainWindowSignsTheWorkstationOut()
+        Dim main = SignOn("[DEFAULT]", db.UserName, db.Password)
+        Assert.NotNull(main)
+        Dim signedOn As String = "SELECT COUNT(*) FROM UserTable WHERE Workstation = @p0"
+        Assert.NotEqual(0, CInt(Scalar(signedOn, Environment.MachineName)))
+        main.Close()
+        Assert.Equal(0, CInt(Scalar(signedOn, Environment.MachineName)))
+    End Sub
+End Class

@@ -1,0 +1,89 @@
+Imports System.Reflection
+Imports FuelConnection
+
+''' <summary>
+''' A table screen opened the way 050 MainForm.CreateNewForm opens it: an MDI child named by its
+''' permission, given the signed-on connection and the tutorial box, then shown. Message boxes are
+''' answered with their first button (OK or Yes; or the button named by AnswerText) and their texts
+''' kept in Boxes. Find/Click/Search reach the screen's own controls by their designer names.
+''' </summary>
+Friend Class TableScreen
+    Implements IDisposable
+    Public ReadOnly Conn As New ConnectionClass
+    Public ReadOnly Main As New Form With {.IsMdiContainer = True}
+    Public ReadOnly Tutorial As New TextBox
+    Public ReadOnly Child As Form
+    Public ReadOnly Boxes As New List(Of String)
+    Public AnswerText As String = Nothing
+    ''' <summary>Called with each other modal dialog the screen opens (e.g. UpdateFuelTank).</summary>
+    Public OnDialog As Action(Of Form)
+    Private WithEvents answer As New Timer With {.Interval = 50}
+
+    Public Sub New(db As SqlServerFixture, child As Form, name As String, Optional company As String = "[DEFAULT]",
+                   Optional user As String = Nothing, Optional password As String = Nothing)
+        Conn.ServerName = db.ServerName
+        Conn.CompanyName = company
+        Conn.UserName = If(user, db.UserName)
+        Conn.Password = If(password, db.Password)
+        Conn.UseSQLServerSecurity = True
+        Assert.Equal(ConnectionErrors.NoError, Conn.OpenSQLConnection())
+        Me.Child = child
+        Main.Show()
+        answer.Start()
+        child.MdiParent = Main
+        child.Name = name
+        CallByName(child, "ConnectionClass", CallType.Set, Conn)
+        CallByName(child, "TutorialTextBox", CallType.Set, Tutorial)
+        child.Show()
+        Application.DoEvents()
+    End Sub
+
+    Private Sub Answer_Tick() Handles answer.Tick
+        For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+            Boxes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+            f.Controls.OfType(Of Button).First(Function(b) AnswerText Is Nothing OrElse b.Text = AnswerText).PerformClick()
+        Next
+        If OnDialog Is Nothing Then Return
+        For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name <> "MessageBoxForm").ToList()
+            OnDialog(f)
+        Next
+    End Sub
+
+    ''' <summary>The control of that name, the visible one first (e.g. on another tab when none is).</summary>
+    Public Function Find(Of T As Control)(name As String) As T
+        Dim found = Child.Controls.Find(name, True)
+        Return CType(If(found.FirstOrDefault(Function(c) c.Visible), found.First()), T)
+    End Function
+
+    ''' <summary>Clicks a button of the visible browse (toolBrowse) or edit (toolEdit) toolbar.</summary>
+    Public Sub Click(strip As String, button As String)
+        Find(Of ToolStrip)(strip).Items(button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Types the criteria into the browse and presses ENTER; returns the grid's rows.</summary>
+    Public Function Search(criteria As String) As DataGridViewRowCollection
+        Dim box = CType(Find(Of ToolStrip)("toolBarSearch").Items("txtCriteria"), ToolStripTextBox)
+        box.Text = criteria
+        GetType(ToolStripTextBox).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Return)})
+        Application.DoEvents()
+        Return Find(Of DataGridView)("dataView").Rows
+    End Function
+
+    ''' <summary>Runs sql on the test database with values as @p0, @p1, ...; returns the first value.</summary>
+    Public Shared Function Scalar(db As SqlServerFixture, sql As String, ParamArray values() As Object) As Object
+        Using cn = db.OpenConnection(), cmd As New SqlClient.SqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Child.Close()
+        Main.Close()
+        answer.Stop()
+        Conn.SQLConnection.Close()
+    End Sub
+End Class

@@ -1,0 +1,252 @@
+Imports FuelControls
+
+''' <summary>
+''' Issue 7: the table screens as the main window opens them (060 StandardForm with its browse and
+''' edit controls), driven through their toolbars against the SQL Server stand-in.
+''' </summary>
+<Collection("SqlServer")>
+Public Class TableScreenTests
+    Private ReadOnly db As SqlServerFixture
+
+    Public Sub New(fixture As SqlServerFixture)
+        db = fixture
+    End Sub
+
+    Private Function Count(sql As String, ParamArray values() As Object) As Integer
+        Return CInt(TableScreen.Scalar(db, sql, values))
+    End Function
+
+    ''' <summary>Department Code Table (044 BasicCodeForm): add, find, edit, delete.</summary>
+    <Fact>
+    Public Sub BasicCodeTable_AddFindEditDelete()
+        Using s As New TableScreen(db, New FuelBasicForm.BasicCodeForm, "Department Code Table")
+            AddFindEditDelete(s, Sub() s.Find(Of FuelTextBox)("txtCode").Text = "T7 DEPT", "DepartmentCodeTable", "DepartmentCode", "T7 DEPT",
+                              "txtCode", "DepartmentCode", "T7 DEPT2")
+        End Using
+    End Sub
+
+    ''' <summary>A code already in the table is refused with the unique-key message and not saved.</summary>
+    <Fact>
+    Public Sub DuplicateCode_IsRefusedWithUniqueKeyMessage()
+        TableScreen.Scalar(db, "INSERT INTO TaxCodeTable (TaxCode, Active) VALUES (@p0, 1)", "T7 DUP")
+        Using s As New TableScreen(db, New FuelBasicForm.BasicCodeForm, "Tax Code Table")
+            s.Click("toolBrowse", "btnNew")
+            s.Find(Of FuelTextBox)("txtCode").Text = "T7 DUP"
+            s.Click("toolEdit", "btnSave")
+            Assert.Contains(s.Boxes, Function(b) b.StartsWith(New FuelStrings.MessageText().DuplicateRecordError()))
+            Assert.True(s.Find(Of ToolStrip)("toolEdit").Visible)
+            s.Click("toolEdit", "btnUndo")
+        End Using
+        Assert.Equal(1, Count("SELECT COUNT(*) FROM TaxCodeTable WHERE TaxCode = @p0", "T7 DUP"))
+    End Sub
+
+    ''' <summary>A row another user changed after it was read is not overwritten.</summary>
+    <Fact>
+    Public Sub ConcurrentChange_IsDetected()
+        TableScreen.Scalar(db, "INSERT INTO ManufacturerCodeTable (ManufacturerCode, Active) VALUES (@p0, 1)", "T7 MAKE")
+        Using s As New TableScreen(db, New FuelBasicForm.BasicCodeForm, "Manufacturer Code Table")
+            Assert.Equal("T7 MAKE", s.Search("T7 MAKE")(0).Cells(0).Value)
+            s.Click("toolBrowse", "btnEdit")
+            TableScreen.Scalar(db, "UPDATE ManufacturerCodeTable SET Active = 0 WHERE ManufacturerCode = @p0", "T7 MAKE")
+            s.Find(Of FuelTextBox)("txtCode").Text = "T7 MINE"
+            s.Click("toolEdit", "btnSave")
+            Assert.NotEmpty(s.Boxes)
+        End Using
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM ManufacturerCodeTable WHERE ManufacturerCode = @p0", "T7 MINE"))
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM ManufacturerCodeTable WHERE ManufacturerCode = @p0 AND Active = 1", "T7 MAKE"))
+    End Sub
+
+    ''' <summary>
+    ''' A user whose permission for the table is read-only gets no New or Delete, and the record
+    ''' opens for viewing only.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadOnlyPermission_OffersViewOnly()
+        TableScreen.Scalar(db, "INSERT INTO SystemControlTable (SystemCode) VALUES (@p0)", "T7 RO")
+        Dim systemID = TableScreen.Scalar(db, "SELECT SystemID FROM SystemControlTable WHERE SystemCode = @p0", "T7 RO")
+        TableScreen.Scalar(db, "INSERT INTO SecurityCodeTable (SystemID, Password, UserName) VALUES (@p0, @p1, @p2)", systemID, "RO7PW", "T7READER")
+        Dim userID = TableScreen.Scalar(db, "SELECT SecurityID FROM SecurityCodeTable WHERE UserName = @p0", "T7READER")
+        TableScreen.Scalar(db, "INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, @p1, 1, 1)", userID, "Unit Status Code Table")
+        TableScreen.Scalar(db, "EXEC sp_addlogin @p0, @p1", "T7READER", "RO7PW")
+        Using s As New TableScreen(db, New FuelBasicForm.BasicCodeForm, "Unit Status Code Table", "T7 RO", "T7READER", "RO7PW")
+            Assert.True(CType(s.Child, FuelStandard.StandardForm).IsReadOnly)
+            Dim browse = s.Find(Of ToolStrip)("toolBrowse")
+            Assert.False(browse.Items("btnNew").Visible)
+            Assert.False(browse.Items("btnDelete").Visible)
+            Assert.Equal("UNKNOWN", s.Search("UNKNOWN")(0).Cells(0).Value)
+            s.Click("toolBrowse", "btnEdit")
+            Assert.False(s.Find(Of FuelTextBox)("txtCode").Enabled)
+            Assert.False(s.Find(Of ToolStrip)("toolEdit").Items("btnSave").Visible)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Adds a record through New, fill and Save; finds it through the criteria box (criteria, or
+    ''' the key itself); changes editBox to newValue through Edit and Save; deletes it through
+    ''' Delete. The table row (keyColumn = key) follows each step.
+    ''' </summary>
+    Private Sub AddFindEditDelete(s As TableScreen, fill As Action, table As String, keyColumn As String, key As String,
+                                  editBox As String, editColumn As String, newValue As String,
+                                  Optional criteria As String = Nothing, Optional afterAdd As Action = Nothing)
+        Dim rows = "SELECT COUNT(*) FROM " & table & " WHERE " & keyColumn & " = @p0"
+        s.Click("toolBrowse", "btnNew")
+        fill()
+        s.Click("toolEdit", "btnSave")
+        Assert.Equal(1, Count(rows, key))
+        If afterAdd IsNot Nothing Then afterAdd()
+
+        SelectRow(s, If(criteria, key), keyColumn, key)
+        s.Click("toolBrowse", "btnEdit")
+        s.Find(Of FuelTextBox)(editBox).Text = newValue
+        s.Click("toolEdit", "btnSave")
+        If editColumn = keyColumn Then key = newValue
+        Assert.Equal(1, Count(rows & " AND " & editColumn & " = @p1", key, newValue))
+
+        SelectRow(s, If(criteria, key), keyColumn, key)
+        s.Click("toolBrowse", "btnDelete")
+        Assert.Equal(0, Count(rows, key))
+        Assert.Equal({New FuelStrings.MessageText().Delete()}, s.Boxes)
+    End Sub
+
+    ''' <summary>Searches the browse and makes the row whose keyColumn is key the current one.</summary>
+    Private Sub SelectRow(s As TableScreen, criteria As String, keyColumn As String, key As String)
+        Dim row = s.Search(criteria).Cast(Of DataGridViewRow).First(Function(r) CStr(CType(r.DataBoundItem, DataRowView)(keyColumn)) = key)
+        row.DataGridView.CurrentCell = row.Cells(0)
+    End Sub
+
+    <Fact>
+    Public Sub VendorCodeTable_AddFindEditDelete()
+        Using s As New TableScreen(db, New FuelVendorForm.VendorCodeForm, "Vendor Code Table")
+            AddFindEditDelete(s, Sub() s.Find(Of FuelTextBox)("txtVendorCode").Text = "T7 VENDOR", "VendorCodeTable", "VendorCode", "T7 VENDOR",
+                              "txtVendorName", "VendorName", "T7 FUEL COMPANY")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LocationCodeTable_AddFindEditDelete()
+        Using s As New TableScreen(db, New FuelLocationForm.LocationCodeForm, "Location Code Table")
+            AddFindEditDelete(s, Sub() s.Find(Of FuelTextBox)("txtLocationCode").Text = "T7 YARD", "LocationCodeTable", "LocationCode", "T7 YARD",
+                              "txtCompanyName", "CompanyName", "T7 NORTH YARD")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TypeFluidCodeTable_AddFindEditDelete()
+        Using s As New TableScreen(db, New FuelTypeFluidForm.TypeFluidCodeForm, "Type Fluid Code Table")
+            AddFindEditDelete(s, Sub()
+                                     s.Find(Of FuelTextBox)("txtTypeFluidCode").Text = "T7 DIESEL"
+                                     s.Find(Of FuelComboBox)("cmbFluidCategory").ValidText = "FUEL"
+                                     s.Find(Of FuelComboBox)("cmbUnitOfMeasure").ValidText = "GALLONS"
+                                 End Sub, "TypeFluidCodeTable", "TypeFluidCode", "T7 DIESEL",
+                              "txtTypeFluidCode", "TypeFluidCode", "T7 BIODIESEL")
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Tank Code Table (027): the special button's purchases add to the quantity on hand and give
+    ''' the weighted average cost; the tank is then edited and deleted.
+    ''' </summary>
+    <Fact>
+    Public Sub TankCodeTable_PurchaseUpdatesQuantityAndAverageCost()
+        Using s As New TableScreen(db, New FuelTankForm.TankCodeForm, "Tank Code Table")
+            AddFindEditDelete(s, Sub()
+                                     s.Find(Of FuelTextBox)("txtTankCode").Text = "T7 TANK"
+                                     s.Find(Of FuelListBox.FuelListBox)("listTypeFluidCode").PrimaryKey = 1
+                                 End Sub, "TankCodeTable", "TankCode", "T7 TANK",
+                              "txtTankCode", "TankCode", "T7 TANK2", afterAdd:=Sub()
+                                  Dim quantity = 100, cost = 2.0
+                                  s.OnDialog = Sub(f)
+                                                   CType(f.Controls.Find("numNewQuantity", True)(0), FuelNumber).ValidText = quantity
+                                                   CType(f.Controls.Find("numNewCost", True)(0), FuelNumber).ValidText = cost
+                                                   CType(f.Controls.Find("btnUpdateTank", True)(0), Button).PerformClick()
+                                               End Sub
+                                  s.Search("T7 TANK")
+                                  s.Click("toolBrowse", "btnSpecial")
+                                  quantity = 50 : cost = 3.5
+                                  s.Click("toolBrowse", "btnSpecial")
+                                  s.OnDialog = Nothing
+                                  Assert.Equal(150.0, CDbl(TableScreen.Scalar(db, "SELECT QtyOnHand FROM TankCodeTable WHERE TankCode = @p0", "T7 TANK")), 2)
+                                  Assert.Equal(2.5, CDbl(TableScreen.Scalar(db, "SELECT FuelCost FROM TankCodeTable WHERE TankCode = @p0", "T7 TANK")), 3)
+                              End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeMasterTable_AddFindEditDelete()
+        Using s As New TableScreen(db, New FuelEmpMaster.EmployeeMasterForm, "Employee Master Table")
+            AddFindEditDelete(s, Sub()
+                                     s.Find(Of FuelTextBox)("txtEmployeeCode").Text = "T7 EMP"
+                                     s.Find(Of FuelListBox.FuelListBox)("listDepartment").PrimaryKey = 1
+                                     s.Find(Of FuelListBox.FuelListBox)("listLocation").PrimaryKey = 1
+                                 End Sub, "EmployeeMasterTable", "EmployeeCode", "T7 EMP",
+                              "txtLastName", "LastName", "T7 SMITH")
+        End Using
+    End Sub
+
+    ''' <summary>Unit License &amp; Permit Table (016), on the UNKNOWN unit, found by unit code.</summary>
+    <Fact>
+    Public Sub UnitLicenseTable_AddFindEditDelete()
+        Using s As New TableScreen(db, New FuelUnitLicense.UnitLicenseForm, "Unit License & Permit Table")
+            AddFindEditDelete(s, Sub()
+                                     For Each list In {"listUnitID", "listTaxCode", "listLicenseTypeCode"}
+                                         s.Find(Of FuelListBox.FuelListBox)(list).PrimaryKey = 1
+                                     Next
+                                     s.Find(Of FuelTextBox)("txtLicenseNumber").Text = "T7 PLATE"
+                                 End Sub, "UnitLicenseTable", "LicenseNumber", "T7 PLATE",
+                              "txtLicenseNumber", "LicenseNumber", "T7 PLATE2", "UNKNOWN")
+        End Using
+    End Sub
+
+    ''' <summary>Employee License &amp; Certification Table (046), on the UNKNOWN employee.</summary>
+    <Fact>
+    Public Sub EmployeeLicenseTable_AddFindEditDelete()
+        Using s As New TableScreen(db, New FuelEmpLicense.EmployeeLicenseForm, "Employee License & Certification Table")
+            AddFindEditDelete(s, Sub()
+                                     For Each list In {"listEmployee", "listTaxCode", "listLicenseType"}
+                                         s.Find(Of FuelListBox.FuelListBox)(list).PrimaryKey = 1
+                                     Next
+                                     s.Find(Of FuelTextBox)("txtLicenseNumber").Text = "T7 CDL"
+                                 End Sub, "EmployeeLicenseTable", "LicenseNumber", "T7 CDL",
+                              "txtComments", "Comments", "T7 RENEWED", "UNKNOWN")
+        End Using
+    End Sub
+
+    ''' <summary>Unit Master Table (007): add, find and edit a unit (units are deleted by a utility).</summary>
+    <Fact>
+    Public Sub UnitMasterTable_AddFindEdit()
+        Using s As New TableScreen(db, New FuelUnitMaster.UnitMasterForm, "Unit Master Table")
+            s.Click("toolBrowse", "btnNew")
+            s.Find(Of FuelTextBox)("txtUnitID").Text = "T7 TRUCK"
+            For Each list In {"listStatusCode", "listManufacturer", "listModel", "listDepartment", "listLocation", "listEmployee", "listTax", "listTypeFuel"}
+                s.Find(Of FuelListBox.FuelListBox)(list).PrimaryKey = 1
+            Next
+            s.Click("toolEdit", "btnSave")
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM UnitMasterTable WHERE UnitCode = @p0", "T7 TRUCK"))
+
+            SelectRow(s, "T7 TRUCK", "UnitCode", "T7 TRUCK")
+            s.Click("toolBrowse", "btnEdit")
+            s.Find(Of FuelTextBox)("txtVinNumber").Text = "T7VIN123"
+            s.Click("toolEdit", "btnSave")
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM UnitMasterTable WHERE UnitCode = @p0 AND VINNumber = @p1", "T7 TRUCK", "T7VIN123"))
+            Assert.Empty(s.Boxes)
+        End Using
+    End Sub
+
+    ''' <summary>Unit Meter Table (058): the meters of a unit are listed and open for viewing only.</summary>
+    <Fact>
+    Public Sub UnitMeterTable_ListsMetersReadOnly()
+        TableScreen.Scalar(db, "INSERT INTO UnitMasterTable (UnitCode) VALUES (@p0)", "T7 METERED")
+        Dim unitID = TableScreen.Scalar(db, "SELECT UnitID FROM UnitMasterTable WHERE UnitCode = @p0", "T7 METERED")
+        TableScreen.Scalar(db, "INSERT INTO UnitMeterTable (UnitID, StartDate, StopDate, Reading) VALUES (@p0, @p1, @p2, 1234.5)",
+                           unitID, New Date(2020, 1, 1), New Date(2099, 12, 31))
+        Using s As New TableScreen(db, New FuelUnitMeter.UnitMeterForm, "Unit Meter Table")
+            Assert.False(s.Find(Of ToolStrip)("toolBrowse").Items("btnNew").Visible)
+            SelectRow(s, "T7 METERED", "UnitCode", "T7 METERED")
+            s.Click("toolBrowse", "btnEdit")
+            Assert.Equal(1234.5, s.Find(Of FuelNumber)("numLastReading").Value, 1)
+            Assert.False(s.Find(Of FuelNumber)("numLastReading").Enabled)
+            Assert.False(s.Find(Of ToolStrip)("toolEdit").Items("btnSave").Visible)
+            Assert.Empty(s.Boxes)
+        End Using
+    End Sub
+End Class
