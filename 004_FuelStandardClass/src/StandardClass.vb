@@ -519,8 +519,9 @@ Public MustInherit Class StandardClass
         boolAddingRecord = True
 
         ' The new row stays pending until SaveRecord calls EndEdit, or until UndoCommand
-        ' cancels it.
-        bSource.AddNew()
+        ' cancels it. The new row becomes the current one (Mono's AddNew leaves the position where
+        ' it was, so the editor would bind, and a save overwrite, the row selected in the browse).
+        bSource.Position = bSource.IndexOf(bSource.AddNew())
     End Sub
 #Region "Prototypes for SQL Commands"
 

@@ -144,6 +144,7 @@ Public Class SecurityCodeEdit
         ' Set labels
         lblSecurityID.Text = clsFormLabels.SecurityID()
         lblUserName.Text = clsFormLabels.UserName()
+        lblPassword.Text = clsFormLabels.Password()
         lblConfirmPassword.Text = clsFormLabels.ConfirmPassword()
 
         ' Set text box properties.

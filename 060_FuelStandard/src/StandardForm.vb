@@ -174,7 +174,8 @@ Public Class StandardForm
     End Sub
 
     ''' <summary>
-    ''' Messages of the pick lists (FuelListBox's show-table numbers) go on to the main window.
+    ''' Messages sent to this form go on to the main window, as in the other child forms; among them
+    ''' the pick lists' (FuelListBox) show-table numbers.
     ''' </summary>
     Public Overrides Function PreProcessMessage(ByRef msg As System.Windows.Forms.Message) As Boolean
         If IsNothing(Me.ParentForm) Then Return MyBase.PreProcessMessage(msg)

@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Dialog that deletes a unit together with every row that refers to it (fluid tickets, posted
-''' fluid tickets, licences and meter history), in one transaction.
+''' fluid tickets, licences, meter history and its tracker row), in one transaction.
 ''' </summary>
 Public Class DeleteUnit
     Private clsConn As ConnectionClass
@@ -42,7 +42,7 @@ Public Class DeleteUnit
             cmdSQL.Parameters.Clear()
             cmdSQL.Parameters.AddWithValue("@UnitID", intUnitID)
 
-            For Each strTable As String In New String() {"FluidTicketEntryTable", "PostedFluidTicketTable", "UnitLicenseTable", "UnitMeterTable", "UnitMasterTable"}
+            For Each strTable As String In New String() {"FluidTicketEntryTable", "PostedFluidTicketTable", "UnitLicenseTable", "UnitMeterTable", "TrackerMasterTable", "UnitMasterTable"}
                 cmdSQL.CommandText = "Delete From " & strTable & " Where " & strTable & ".UnitID = @UnitID;"
                 cmdSQL.ExecuteNonQuery()
             Next

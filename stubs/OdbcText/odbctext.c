@@ -29,9 +29,10 @@ typedef struct { int magic; Diag diag; char dir[1024]; } Dbc;
 
 typedef struct {
     int magic; Diag diag; Dbc *dbc;
-    int ncols; char **names; int *sizes;
+    int ncols; char **names;
     int nrows; char ***rows;     /* rows[r][c], NULL for an empty field */
     int cur;                     /* current row, -1 before the first fetch */
+    int gd_col; size_t gd_off;   /* SQLGetData: column read last and characters already given */
 } Stmt;
 
 enum { ENV_MAGIC = 0x454e5654, DBC_MAGIC = 0x44424354, STMT_MAGIC = 0x53544d54 };
@@ -63,8 +64,8 @@ static void free_result(Stmt *s)
         free(s->rows[r]);
     }
     for (int c = 0; c < s->ncols; c++) free(s->names[c]);
-    free(s->rows); free(s->names); free(s->sizes);
-    s->rows = NULL; s->names = NULL; s->sizes = NULL;
+    free(s->rows); free(s->names);
+    s->rows = NULL; s->names = NULL;
     s->nrows = s->ncols = 0; s->cur = -1;
 }
 
@@ -92,33 +93,17 @@ EXPORT SQLRETURN SQLFreeStmt(SQLHSTMT h, SQLUSMALLINT option)
     return SQL_SUCCESS;
 }
 
-EXPORT SQLRETURN SQLCloseCursor(SQLHSTMT h) { free_result(h); return SQL_SUCCESS; }
-
 EXPORT SQLRETURN SQLSetEnvAttr(SQLHENV h, SQLINTEGER a, SQLPOINTER v, SQLINTEGER l) { return SQL_SUCCESS; }
 
 EXPORT SQLRETURN SQLSetConnectAttr(SQLHDBC h, SQLINTEGER a, SQLPOINTER v, SQLINTEGER l) { return SQL_SUCCESS; }
 
 EXPORT SQLRETURN SQLSetStmtAttr(SQLHSTMT h, SQLINTEGER a, SQLPOINTER v, SQLINTEGER l) { return SQL_SUCCESS; }
 
-EXPORT SQLRETURN SQLEndTran(SQLSMALLINT t, SQLHANDLE h, SQLSMALLINT c) { return SQL_SUCCESS; }
-
 EXPORT SQLRETURN SQLGetInfo(SQLHDBC h, SQLUSMALLINT type, SQLPOINTER value, SQLSMALLINT buflen, SQLSMALLINT *outlen)
 {
     switch (type) {
     case SQL_DRIVER_ODBC_VER: copy_out("03.00", value, buflen, outlen); return SQL_SUCCESS;
-    case SQL_DBMS_NAME: copy_out("TEXT", value, buflen, outlen); return SQL_SUCCESS;
-    case SQL_DBMS_VER: copy_out("01.00.0000", value, buflen, outlen); return SQL_SUCCESS;
     case SQL_DRIVER_NAME: copy_out("libodbctext.so", value, buflen, outlen); return SQL_SUCCESS;
-    case SQL_CURSOR_COMMIT_BEHAVIOR:
-    case SQL_CURSOR_ROLLBACK_BEHAVIOR:
-        if (value) *(SQLUSMALLINT *)value = SQL_CB_PRESERVE;
-        return SQL_SUCCESS;
-    case SQL_TXN_CAPABLE:
-        if (value) *(SQLUSMALLINT *)value = SQL_TC_NONE;
-        return SQL_SUCCESS;
-    case SQL_GETDATA_EXTENSIONS:
-        if (value) *(SQLUINTEGER *)value = SQL_GD_ANY_COLUMN | SQL_GD_ANY_ORDER;
-        return SQL_SUCCESS;
     }
     set_diag(&((Dbc *)h)->diag, "HY096", "information type not offered");
     return SQL_ERROR;
@@ -302,7 +287,6 @@ static void add_row(Stmt *s, char **vals, int nvals)
         char *v = c < nvals ? vals[c] : NULL;
         if (v && !*v) { free(v); v = NULL; }
         row[c] = v;
-        if (v && (int)strlen(v) > s->sizes[c]) s->sizes[c] = (int)strlen(v);
     }
     for (int c = s->ncols; c < nvals; c++) free(vals[c]);
     s->rows = realloc(s->rows, (size_t)(s->nrows + 1) * sizeof *s->rows);
@@ -329,13 +313,11 @@ static int load_file(Stmt *s, const char *file)
                 free(vals[c]);
             }
             s->names = calloc((size_t)s->ncols, sizeof *s->names);
-            s->sizes = calloc((size_t)s->ncols, sizeof *s->sizes);
             first = 0; free(line);
             continue;
         }
         if (first) {
             s->names = calloc((size_t)s->ncols, sizeof *s->names);
-            s->sizes = calloc((size_t)s->ncols, sizeof *s->sizes);
             first = 0;
         }
         int n = 0;
@@ -357,16 +339,11 @@ static int load_file(Stmt *s, const char *file)
         free(line);
     }
     fclose(f);
-    if (first) {
-        s->names = calloc((size_t)(s->ncols ? s->ncols : 1), sizeof *s->names);
-        s->sizes = calloc((size_t)(s->ncols ? s->ncols : 1), sizeof *s->sizes);
-    }
+    if (first) s->names = calloc((size_t)(s->ncols ? s->ncols : 1), sizeof *s->names);
     for (int c = 0; c < s->ncols; c++) {
         char def[16];
         snprintf(def, sizeof def, "F%d", c + 1);
         s->names[c] = strdup(sc.names[c] ? sc.names[c] : def);
-        if (sc.widths[c] > s->sizes[c]) s->sizes[c] = sc.widths[c];
-        if (s->sizes[c] == 0) s->sizes[c] = 255;
     }
     for (int c = 0; c < 256; c++) free(sc.names[c]);
     return 1;
@@ -440,8 +417,6 @@ syntax:
     return SQL_ERROR;
 }
 
-static char pending_sql[4096];
-
 EXPORT SQLRETURN SQLExecDirect(SQLHSTMT h, SQLCHAR *sql, SQLINTEGER len)
 {
     char buf[4096];
@@ -451,16 +426,6 @@ EXPORT SQLRETURN SQLExecDirect(SQLHSTMT h, SQLCHAR *sql, SQLINTEGER len)
     return run_query(h, buf);
 }
 
-EXPORT SQLRETURN SQLPrepare(SQLHSTMT h, SQLCHAR *sql, SQLINTEGER len)
-{
-    size_t n = len == SQL_NTS ? strlen((char *)sql) : (size_t)len;
-    if (n >= sizeof pending_sql) n = sizeof pending_sql - 1;
-    memcpy(pending_sql, sql, n); pending_sql[n] = 0;
-    return SQL_SUCCESS;
-}
-
-EXPORT SQLRETURN SQLExecute(SQLHSTMT h) { return run_query(h, pending_sql); }
-
 /* ---------- results ---------- */
 
 EXPORT SQLRETURN SQLNumResultCols(SQLHSTMT h, SQLSMALLINT *n) { *n = (SQLSMALLINT)((Stmt *)h)->ncols; return SQL_SUCCESS; }
@@ -469,44 +434,13 @@ EXPORT SQLRETURN SQLRowCount(SQLHSTMT h, SQLLEN *n) { *n = -1; return SQL_SUCCES
 
 EXPORT SQLRETURN SQLMoreResults(SQLHSTMT h) { return SQL_NO_DATA; }
 
-EXPORT SQLRETURN SQLDescribeCol(SQLHSTMT h, SQLUSMALLINT col, SQLCHAR *name, SQLSMALLINT buflen, SQLSMALLINT *namelen,
-                                SQLSMALLINT *type, SQLULEN *size, SQLSMALLINT *digits, SQLSMALLINT *nullable)
-{
-    Stmt *s = h;
-    if (col < 1 || col > s->ncols) { set_diag(&s->diag, "07009", "invalid column number"); return SQL_ERROR; }
-    copy_out(s->names[col - 1], name, buflen, namelen);
-    if (type) *type = SQL_VARCHAR;
-    if (size) *size = (SQLULEN)s->sizes[col - 1];
-    if (digits) *digits = 0;
-    if (nullable) *nullable = SQL_NULLABLE;
-    return SQL_SUCCESS;
-}
-
 EXPORT SQLRETURN SQLColAttribute(SQLHSTMT h, SQLUSMALLINT col, SQLUSMALLINT field, SQLPOINTER chr,
                                  SQLSMALLINT buflen, SQLSMALLINT *strlen_, SQLLEN *num)
 {
     Stmt *s = h;
     if (col < 1 || col > s->ncols) { set_diag(&s->diag, "07009", "invalid column number"); return SQL_ERROR; }
-    switch (field) {
-    case SQL_DESC_NAME: case SQL_DESC_LABEL: case SQL_DESC_BASE_COLUMN_NAME: case SQL_COLUMN_NAME:
-        copy_out(s->names[col - 1], chr, buflen, strlen_); break;
-    case SQL_DESC_TYPE: case SQL_DESC_CONCISE_TYPE:
-        if (num) *num = SQL_VARCHAR;
-        break;
-    case SQL_DESC_LENGTH: case SQL_DESC_OCTET_LENGTH: case SQL_DESC_DISPLAY_SIZE: case SQL_COLUMN_LENGTH:
-    case SQL_DESC_PRECISION: case SQL_COLUMN_PRECISION:
-        if (num) *num = s->sizes[col - 1];
-        break;
-    case SQL_DESC_NULLABLE:
-        if (num) *num = SQL_NULLABLE;
-        break;
-    case SQL_DESC_TYPE_NAME: copy_out("VARCHAR", chr, buflen, strlen_); break;
-    case SQL_DESC_BASE_TABLE_NAME: case SQL_DESC_TABLE_NAME: case SQL_DESC_SCHEMA_NAME: case SQL_DESC_CATALOG_NAME:
-        copy_out("", chr, buflen, strlen_); break;
-    default:
-        if (num) *num = 0;
-        break;
-    }
+    if (field == SQL_DESC_NAME) copy_out(s->names[col - 1], chr, buflen, strlen_);
+    else if (num) *num = field == SQL_DESC_CONCISE_TYPE ? SQL_VARCHAR : 0;
     return SQL_SUCCESS;
 }
 
@@ -515,6 +449,7 @@ EXPORT SQLRETURN SQLFetch(SQLHSTMT h)
     Stmt *s = h;
     if (s->cur + 1 >= s->nrows) { s->cur = s->nrows; return SQL_NO_DATA; }
     s->cur++;
+    s->gd_col = 0;
     return SQL_SUCCESS;
 }
 
@@ -525,26 +460,21 @@ EXPORT SQLRETURN SQLGetData(SQLHSTMT h, SQLUSMALLINT col, SQLSMALLINT ctype, SQL
     if (col < 1 || col > s->ncols) { set_diag(&s->diag, "07009", "invalid column number"); return SQL_ERROR; }
     const char *v = s->rows[s->cur][col - 1];
     if (!v) { if (ind) *ind = SQL_NULL_DATA; return SQL_SUCCESS; }
-    size_t n = strlen(v);
     if (ctype == SQL_C_WCHAR) {
-        /* UTF-16 code units of the (Latin-1 or ASCII) text */
+        /* UTF-16 code units of the (Latin-1 or ASCII) text; a long value comes in parts. */
+        if (s->gd_col != col) { s->gd_col = col; s->gd_off = 0; }
+        size_t n = strlen(v);
+        if (s->gd_off > 0 && s->gd_off >= n) return SQL_NO_DATA;
+        v += s->gd_off; n -= s->gd_off;
         SQLWCHAR *w = target;
         size_t room = buflen > 0 ? (size_t)buflen / sizeof(SQLWCHAR) : 0, m = 0;
         if (ind) *ind = (SQLLEN)(n * sizeof(SQLWCHAR));
         if (room) { for (; m < n && m < room - 1; m++) w[m] = (unsigned char)v[m]; w[m] = 0; }
-        if (n >= room) { set_diag(&s->diag, "01004", "string data, right truncated"); return SQL_SUCCESS_WITH_INFO; }
+        s->gd_off += m;
+        if (m < n) { set_diag(&s->diag, "01004", "string data, right truncated"); return SQL_SUCCESS_WITH_INFO; }
         return SQL_SUCCESS;
     }
-    if (ctype == SQL_C_CHAR || ctype == SQL_C_DEFAULT || ctype == SQL_C_BINARY) {
-        if (ind) *ind = (SQLLEN)n;
-        if (buflen > 0) {
-            size_t m = n < (size_t)buflen - 1 ? n : (size_t)buflen - 1;
-            memcpy(target, v, m); ((char *)target)[m] = 0;
-        }
-        if ((SQLLEN)n >= buflen) { set_diag(&s->diag, "01004", "string data, right truncated"); return SQL_SUCCESS_WITH_INFO; }
-        return SQL_SUCCESS;
-    }
-    set_diag(&s->diag, "HYC00", "columns are read as text only");
+    set_diag(&s->diag, "HYC00", "columns are read as wide text only");
     return SQL_ERROR;
 }
 

@@ -221,7 +221,7 @@ partial class Session
 
     static List<Tok> Wrap(List<Tok> v, string type)
     {
-        if (type == null || Kind(type) == null || v.Count == 1 && v[0].Is("NULL")) return v;
+        if (type == null || Kind(type) == null && !type.Contains("char") || v.Count == 1 && v[0].Is("NULL")) return v;
         return new List<Tok> { new('w', "tcv"), new('o', "(") }.Concat(v).Concat(new[] { new Tok('o', ","), new Tok('s', type), new Tok('o', ")") }).ToList();
     }
 

@@ -189,7 +189,6 @@ static partial class Sql
     /// <summary>Converts a value to a column's declared type as SQL Server stores it.</summary>
     public static object ToType(object v, string decl)
     {
-        if (v == null) return null;
         var c = Col.FromDecl("", decl);
         switch (c?.Type)
         {
@@ -199,7 +198,9 @@ static partial class Sql
             case "float": return ToDouble(ToNum(v));
             case "datetime": return FormatDate(ToDate(v));
             case "varchar": case "char":
-                return v is string ? v : ToText(v);
+                string t = ToText(v);
+                if (c.Len > 0 && t.TrimEnd(' ').Length > c.Len) throw new SqlError(8152, "String or binary data would be truncated.");
+                return v is string ? v : t;
             default: return v;
         }
     }
@@ -211,9 +212,10 @@ static partial class Sql
         c.CreateFunction("scope_identity", () => s?.ScopeIdentity, false);
         c.CreateFunction("last_identity", () => s?.LastIdentity, false);
         c.CreateFunction("space", (long n) => new string(' ', (int)Math.Max(0, n)), true);
-        c.CreateFunction("tdt", (object x) => x == null ? null : FormatDate(ToDate(x)), true);
-        c.CreateFunction("tnum", (object x) => x == null ? null : ToNum(x), true);
-        c.CreateFunction("tcv", (object x, string decl) => ToType(x, decl), true);
+        // SQL NULL stays NULL.
+        c.CreateFunction("tdt", (object x) => x is null or DBNull ? null : FormatDate(ToDate(x)), true);
+        c.CreateFunction("tnum", (object x) => x is null or DBNull ? null : ToNum(x), true);
+        c.CreateFunction("tcv", (object x, string decl) => x is null or DBNull ? null : ToType(x, decl), true);
     }
 
     // ---------------------------------------------------------------- direct SQLite access
@@ -337,6 +339,7 @@ static partial class Sql
             if ((x = Regex.Match(m, @"near ""(.*)"": syntax error")).Success) return new SqlError(102, $"Incorrect syntax near '{x.Groups[1].Value}'.", 15);
             if (m.Contains("syntax error")) return new SqlError(102, "Incorrect syntax.", 15);
             if ((x = Regex.Match(m, @"(Conversion failed.*|Error converting.*)")).Success) return new SqlError(m.Contains("date") ? 241 : 245, x.Groups[1].Value);
+            if (m.StartsWith("String or binary data")) return new SqlError(8152, m);
             if (m.Contains("database is locked")) return new SqlError(1222, "Lock request time out period exceeded.");
         }
         return new SqlError(50000, m);

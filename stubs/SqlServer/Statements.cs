@@ -1,6 +1,4 @@
 // Running a batch: each T-SQL statement is handled here (catalog, DDL) or rewritten for SQLite.
-using System.Text;
-using System.Text.RegularExpressions;
 using Microsoft.Data.Sqlite;
 
 namespace SqlServerStandIn;
@@ -16,24 +14,21 @@ partial class Session
         Log("batch: " + text);
         var p = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
         if (ps != null) foreach (var kv in ps) p[kv.Key.ToLowerInvariant()] = kv.Value;
-        bool error = false; int status = 0;
+        bool error = false;
         try
         {
             var stmts = Sql.Split(Sql.Tokenize(text));
             for (int i = 0; i < stmts.Count; i++)
             {
                 var r = Statement(stmts[i], p, w);
-                bool more = inProc || i < stmts.Count - 1;
-                int st = (more ? TokenWriter.More : 0) | (r?.Cols != null || r?.Dml == true ? TokenWriter.Count : 0);
+                int st = (inProc || i < stmts.Count - 1 ? TokenWriter.More : 0) | (r?.Cols != null || r?.Dml == true ? TokenWriter.Count : 0);
                 int cmd = r?.Cols != null ? 0xC1 : r?.Dml == true ? CurCmd(stmts[i]) : 0;
                 if (r?.Cols != null)
                 {
                     w.B(0x81); w.U16(r.Cols.Count); foreach (var c in r.Cols) c.WriteMeta(w);
                     foreach (var row in r.Rows) { w.B(0xD1); for (int k = 0; k < row.Length; k++) r.Cols[k].WriteValue(w, row[k]); }
                 }
-                if (!inProc && i == stmts.Count - 1) status = st;
-                else w.Done(inProc ? (byte)0xFF : (byte)0xFD, st, cmd, r?.Cols != null ? r.Rows.Count : r?.Changes ?? 0);
-                if (!inProc && i == stmts.Count - 1) w.Done(0xFD, st, cmd, r?.Cols != null ? r.Rows.Count : r?.Changes ?? 0);
+                w.Done(inProc ? (byte)0xFF : (byte)0xFD, st, cmd, r?.Cols != null ? r.Rows.Count : r?.Changes ?? 0);
             }
             if (stmts.Count == 0 && !inProc) w.Done(0xFD, 0, 0, 0);
         }
@@ -78,7 +73,7 @@ partial class Session
     {
         if (decl == null) return null;
         var c = Col.FromDecl("", decl);
-        return c == null ? null : c.Type == "datetime" ? "date" : c.Type == "varchar" || c.Type == "char" || c.Type == "binary" ? null : "num";
+        return c == null ? null : c.Type == "datetime" ? "date" : c.Type == "varchar" || c.Type == "char" ? null : "num";
     }
 
     Sql.Result Statement(List<Tok> t, Dictionary<string, object> p, TokenWriter w)

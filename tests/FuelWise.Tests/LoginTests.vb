@@ -44,20 +44,17 @@ Public Class LoginTests
 
     Private Shared Function Menu(main As Form, name As String) As ToolStripItem
         Dim items As New List(Of ToolStripItem)(main.MainMenuStrip.Items.Cast(Of ToolStripItem)())
-        For i As Integer = 0 To Integer.MaxValue
+        Dim i As Integer = 0
+        While i < items.Count
             If items(i).Name = name Then Return items(i)
             If TypeOf items(i) Is ToolStripMenuItem Then items.AddRange(CType(items(i), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)())
-        Next
+            i += 1
+        End While
         Return Nothing
     End Function
 
     Private Function Scalar(sql As String, ParamArray values() As Object) As Object
-        Using cn = db.OpenConnection(), cmd As New SqlCommand(sql, cn)
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
+        Return TableScreen.Scalar(db, sql, values)
     End Function
 
     Private Sub Master(sql As String, ParamArray values() As Object)

@@ -65,10 +65,11 @@ Public Class ReportTests
     <Fact>
     Public Sub TankUseListShowsTicketsOfTheTanksAndDatesWithoutTicketLinesInSummary()
         Dim tanks = {"TU-A", "TU-B", "TU-C"}.Select(Function(t) Add("INSERT INTO TankCodeTable (SystemID, TankCode) VALUES (@p0, @p1)", conn.SystemID, t)).ToArray()
-        Ticket(1, tanks(0), 1, New Date(2025, 3, 10), 10)
-        Ticket(1, tanks(1), 1, New Date(2025, 3, 20), 20)
-        Ticket(1, tanks(1), 1, New Date(2025, 4, 15), 30)
-        Ticket(1, tanks(2), 1, New Date(2025, 3, 12), 40)
+        Dim unit = Add("INSERT INTO UnitMasterTable (SystemID, UnitCode) VALUES (@p0, @p1)", conn.SystemID, "TU-U")
+        Ticket(unit, tanks(0), 1, New Date(2025, 3, 10), 10)
+        Ticket(unit, tanks(1), 1, New Date(2025, 3, 20), 20)
+        Ticket(unit, tanks(1), 1, New Date(2025, 4, 15), 30)
+        Ticket(unit, tanks(2), 1, New Date(2025, 3, 12), 40)
         Dim rows As DataTable = Nothing
 
         Dim report = Preview(New FuelTankRpts.FuelTankReports, "Tank Code List",
@@ -137,10 +138,11 @@ Public Class ReportTests
     <Fact>
     Public Sub FuelVendorReportShowsTicketsOfTheVendorsAndDates()
         Dim vendors = {"FV-A", "FV-B", "FV-C"}.Select(Function(v) Add("INSERT INTO VendorCodeTable (VendorCode) VALUES (@p0)", v)).ToArray()
-        Ticket(1, 1, vendors(1), New Date(2025, 3, 25), 6)
-        Ticket(1, 1, vendors(0), New Date(2025, 3, 5), 5)
-        Ticket(1, 1, vendors(1), New Date(2025, 2, 20), 7)
-        Ticket(1, 1, vendors(2), New Date(2025, 3, 10), 8)
+        Dim unit = Add("INSERT INTO UnitMasterTable (SystemID, UnitCode) VALUES (@p0, @p1)", conn.SystemID, "FV-U")
+        Ticket(unit, 1, vendors(1), New Date(2025, 3, 25), 6)
+        Ticket(unit, 1, vendors(0), New Date(2025, 3, 5), 5)
+        Ticket(unit, 1, vendors(1), New Date(2025, 2, 20), 7)
+        Ticket(unit, 1, vendors(2), New Date(2025, 3, 10), 8)
         Dim rows As DataTable = Nothing
 
         Dim report = Preview(New FuelVendorRpt.VendorReport, "Fuel Vendor Reports",

@@ -10,7 +10,7 @@ Imports FuelConnection
 Friend Class TableScreen
     Implements IDisposable
     Public ReadOnly Conn As New ConnectionClass
-    Public ReadOnly Main As New Form With {.IsMdiContainer = True}
+    Public ReadOnly Main As New MainWindow With {.IsMdiContainer = True}
     Public ReadOnly Tutorial As New TextBox
     Public ReadOnly Child As Form
     Public ReadOnly Boxes As New List(Of String)
@@ -18,6 +18,7 @@ Friend Class TableScreen
     ''' <summary>Called with each other modal dialog the screen opens (e.g. UpdateFuelTank).</summary>
     Public OnDialog As Action(Of Form)
     Private WithEvents answer As New Timer With {.Interval = 50}
+    Private ReadOnly dialogs As New HashSet(Of Form)
 
     Public Sub New(db As SqlServerFixture, child As Form, name As String, Optional company As String = "[DEFAULT]",
                    Optional user As String = Nothing, Optional password As String = Nothing)
@@ -44,8 +45,9 @@ Friend Class TableScreen
             f.Controls.OfType(Of Button).First(Function(b) AnswerText Is Nothing OrElse b.Text = AnswerText).PerformClick()
         Next
         If OnDialog Is Nothing Then Return
+        ' Run after this tick, so that message boxes the dialog shows are answered by later ticks.
         For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name <> "MessageBoxForm").ToList()
-            OnDialog(f)
+            If dialogs.Add(f) Then f.BeginInvoke(OnDialog, f)
         Next
     End Sub
 
@@ -79,6 +81,16 @@ Friend Class TableScreen
             Return cmd.ExecuteScalar()
         End Using
     End Function
+
+    ''' <summary>The MDI parent; keeps the numbers of the messages its children pass on to it.</summary>
+    Friend Class MainWindow
+        Inherits Form
+        Public ReadOnly Messages As New List(Of Integer)
+        Public Overrides Function PreProcessMessage(ByRef msg As Message) As Boolean
+            Messages.Add(msg.Msg)
+            Return False
+        End Function
+    End Class
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Child.Close()

@@ -12,6 +12,12 @@ Public Class TableScreenTests
         db = fixture
     End Sub
 
+    ''' <summary>A unit made directly in the table (every other column at its default); returns its UnitID.</summary>
+    Private Function NewUnit(code As String) As Object
+        TableScreen.Scalar(db, "INSERT INTO UnitMasterTable (UnitCode) VALUES (@p0)", code)
+        Return TableScreen.Scalar(db, "SELECT UnitID FROM UnitMasterTable WHERE UnitCode = @p0", code)
+    End Function
+
     Private Function Count(sql As String, ParamArray values() As Object) As Integer
         Return CInt(TableScreen.Scalar(db, sql, values))
     End Function
@@ -235,8 +241,7 @@ Public Class TableScreenTests
     ''' <summary>Unit Meter Table (058): the meters of a unit are listed and open for viewing only.</summary>
     <Fact>
     Public Sub UnitMeterTable_ListsMetersReadOnly()
-        TableScreen.Scalar(db, "INSERT INTO UnitMasterTable (UnitCode) VALUES (@p0)", "T7 METERED")
-        Dim unitID = TableScreen.Scalar(db, "SELECT UnitID FROM UnitMasterTable WHERE UnitCode = @p0", "T7 METERED")
+        Dim unitID = NewUnit("T7 METERED")
         TableScreen.Scalar(db, "INSERT INTO UnitMeterTable (UnitID, StartDate, StopDate, Reading) VALUES (@p0, @p1, @p2, 1234.5)",
                            unitID, New Date(2020, 1, 1), New Date(2099, 12, 31))
         Using s As New TableScreen(db, New FuelUnitMeter.UnitMeterForm, "Unit Meter Table")
@@ -247,6 +252,90 @@ Public Class TableScreenTests
             Assert.False(s.Find(Of FuelNumber)("numLastReading").Enabled)
             Assert.False(s.Find(Of ToolStrip)("toolEdit").Items("btnSave").Visible)
             Assert.Empty(s.Boxes)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Fluid Ticket Entry Table (030): a ticket entered on a unit from a tank and tagged is posted by
+    ''' the special button (053 PostFluidTickets): it moves to the posted tickets, the tank gives the
+    ''' quantity and the unit takes the new odometer reading.
+    ''' </summary>
+    <Fact>
+    Public Sub FluidTicketEntry_EnterAndPost()
+        Dim unitID = NewUnit("T7 FUELED")
+        TableScreen.Scalar(db, "INSERT INTO TankCodeTable (TankCode, QtyOnHand, FuelCost) VALUES (@p0, 1000, 2)", "T7 DEPOT")
+        Dim tankID = TableScreen.Scalar(db, "SELECT TankID FROM TankCodeTable WHERE TankCode = @p0", "T7 DEPOT")
+        Using s As New TableScreen(db, New FuelFluidTicket.FluidTicketEntryForm, "Fluid Ticket Entry Table")
+            s.Click("toolBrowse", "btnNew")
+            For Each list In {"listTypeFluid", "listTaxCode", "listDepartmentCode", "listEmployeeCode", "listLocationCode"}
+                s.Find(Of FuelListBox.FuelListBox)(list).PrimaryKey = 1
+            Next
+            s.Find(Of FuelListBox.FuelListBox)("listUnitID").Text = "T7 FUELED"
+            s.Find(Of FuelCheckBox)("chkOutsidePurchase").Checked = False
+            s.Find(Of FuelListBox.FuelListBox)("listTankVendor").Text = "T7 DEPOT"
+            s.Find(Of FuelComboBox)("cmbMeterType").ValidText = "ODOMETER"
+            s.Find(Of FuelComboBox)("cmbTypeUse").ValidText = "ROAD"
+            s.Find(Of FuelNumber)("numQuantity").ValidText = 20
+            s.Find(Of FuelNumber)("numNewReading").ValidText = 1500
+            s.Find(Of FuelCheckBox)("chkTagged").Checked = True
+            s.Click("toolEdit", "btnSave")
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID))
+
+            SelectRow(s, "", "UnitCode", "T7 FUELED")
+            s.OnDialog = Sub(f) CType(f.Controls.Find("btnPostTickets", True)(0), Button).PerformClick()
+            s.Click("toolBrowse", "btnSpecial")
+            Assert.Equal(0, Count("SELECT COUNT(*) FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID))
+            Assert.Equal(1, Count("SELECT COUNT(*) FROM PostedFluidTicketTable WHERE UnitID = @p0 AND Quantity = 20", unitID))
+            Assert.Equal(980.0, CDbl(TableScreen.Scalar(db, "SELECT QtyOnHand FROM TankCodeTable WHERE TankID = @p0", tankID)), 2)
+            Assert.Equal(1500.0, CDbl(TableScreen.Scalar(db, "SELECT LastOdometer FROM UnitMasterTable WHERE UnitID = @p0", unitID)), 1)
+        End Using
+    End Sub
+
+    ''' <summary>Posted Fluid Ticket Table (019): a posted ticket is found, corrected and deleted.</summary>
+    <Fact>
+    Public Sub PostedTicketTable_FindEditDelete()
+        Dim unitID = NewUnit("T7 POSTED")
+        TableScreen.Scalar(db, "INSERT INTO PostedFluidTicketTable (UnitID, ReadingDate, TicketDate, Quantity) VALUES (@p0, @p1, @p1, 12)", unitID, Date.Today)
+        Dim rows = "SELECT COUNT(*) FROM PostedFluidTicketTable WHERE UnitID = @p0"
+        Using s As New TableScreen(db, New FuelPostedTicket.PostedTicketForm, "Posted Fluid Ticket Table")
+            Assert.False(s.Find(Of ToolStrip)("toolBrowse").Items("btnNew").Visible)
+            SelectRow(s, "", "UnitCode", "T7 POSTED")
+            s.Click("toolBrowse", "btnEdit")
+            s.Find(Of FuelTextBox)("txtTransactionNO").Text = "T7 PUMP9"
+            s.Click("toolEdit", "btnSave")
+            Assert.Equal(1, Count(rows & " AND PumpTransactionNo = @p1", unitID, "T7 PUMP9"))
+
+            SelectRow(s, "", "UnitCode", "T7 POSTED")
+            s.Click("toolBrowse", "btnDelete")
+            Assert.Equal(0, Count(rows, unitID))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A pick list of an edit panel: its browse window (013 BrowseForm) returns the chosen code, and
+    ''' its show-table button reaches the main window through the table screen.
+    ''' </summary>
+    <Fact>
+    Public Sub PickList_BrowsesAndShowsTable()
+        TableScreen.Scalar(db, "INSERT INTO DepartmentCodeTable (DepartmentCode, Active) VALUES (@p0, 1)", "T7 PICK")
+        Using s As New TableScreen(db, New FuelEmpMaster.EmployeeMasterForm, "Employee Master Table")
+            s.Click("toolBrowse", "btnNew")
+            Dim list = s.Find(Of FuelListBox.FuelListBox)("listDepartment")
+            Dim tools = CType(list.Controls.Find("ToolStrip1", False)(0), ToolStrip)
+            Dim opened As String = Nothing
+            s.OnDialog = Sub(f)
+                             opened = f.GetType().Name
+                             f.Close()
+                         End Sub
+            list.Text = "T7 PICK"
+            tools.Items("btnShowBrowse").PerformClick()
+            Assert.Equal("BrowseForm", opened)
+            Assert.Equal("T7 PICK", list.Text)
+            Assert.Equal(TableScreen.Scalar(db, "SELECT DepartmentID FROM DepartmentCodeTable WHERE DepartmentCode = @p0", "T7 PICK"), list.Value)
+
+            tools.Items("btnDisplayTable").PerformClick()
+            Assert.Contains(999124571, s.Main.Messages)
+            s.Click("toolEdit", "btnUndo")
         End Using
     End Sub
 End Class

@@ -1,12 +1,11 @@
 Imports System.Data.SqlClient
-Imports System.Reflection
+Imports CrystalDecisions.Windows.Forms
 Imports FuelConnection
 Imports FuelControls
 
 ''' <summary>
-''' Issue 7 (table screens B): the model, hose, security and system control screens as the main
-''' window opens them (an MDI child named by its permission, with the signed-on connection),
-''' driven through their toolbars against the SQL Server stand-in.
+''' Issue 7 (table screens B): the model, hose, security and system control screens opened as the
+''' main window opens them (TableScreen) and driven through their toolbars against the stand-in.
 ''' </summary>
 <Collection("SqlServer")>
 Public Class TableScreensBTests
@@ -16,87 +15,31 @@ Public Class TableScreensBTests
         db = fixture
     End Sub
 
-    ''' <summary>Opens a screen the way 050 MainForm.CreateNewForm does; answers message boxes with OK.</summary>
-    Private Class Screen
-        Implements IDisposable
-        Public ReadOnly Conn As ConnectionClass
-        Public ReadOnly Main As New Form With {.IsMdiContainer = True}
-        Public ReadOnly Child As Form
-        Public ReadOnly Boxes As New List(Of String)
-        Private WithEvents answer As New Timer With {.Interval = 50}
-
-        Public Sub New(db As SqlServerFixture, child As Form, name As String)
-            Conn = SignOn(db, db.UserName, db.Password)
-            Me.Child = child
-            Main.Show()
-            answer.Start()
-            child.MdiParent = Main
-            child.Name = name
-            CallByName(child, "ConnectionClass", CallType.Set, Conn)
-            CallByName(child, "TutorialTextBox", CallType.Set, New TextBox)
-            child.Show()
-            Application.DoEvents()
-        End Sub
-
-        Private Sub Answer_Tick() Handles answer.Tick
-            For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                Boxes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.DialogResult = DialogResult.OK
-            Next
-        End Sub
-
-        Public Function Find(Of T As Control)(name As String) As T
-            Return CType(Child.Controls.Find(name, True).First(Function(c) c.Visible OrElse TypeOf c Is DataGridView), T)
-        End Function
-
-        ''' <summary>Clicks a button of the visible browse (toolBrowse) or edit (toolEdit) toolbar.</summary>
-        Public Sub Click(strip As String, button As String)
-            Find(Of ToolStrip)(strip).Items(button).PerformClick()
-            Application.DoEvents()
-        End Sub
-
-        ''' <summary>Types the criteria into the browse and presses ENTER; returns the grid's rows.</summary>
-        Public Function Search(criteria As String) As DataGridViewRowCollection
-            Dim box = CType(Find(Of ToolStrip)("toolBarSearch").Items("txtCriteria"), ToolStripTextBox)
-            box.Text = criteria
-            GetType(ToolStripTextBox).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Return)})
-            Application.DoEvents()
-            Return Find(Of DataGridView)("dataView").Rows
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Child.Close()
-            Main.Close()
-            answer.Stop()
-            Conn.SQLConnection.Close()
-        End Sub
-    End Class
-
-    ''' <summary>Signs on to the [DEFAULT] company with SQL Server security, as the login window does.</summary>
-    Private Shared Function SignOn(db As SqlServerFixture, user As String, password As String) As ConnectionClass
-        Dim conn As New ConnectionClass With {.ServerName = db.ServerName, .CompanyName = "[DEFAULT]",
-            .UserName = user, .Password = password, .UseSQLServerSecurity = True}
-        Assert.Equal(ConnectionErrors.NoError, conn.OpenSQLConnection())
-        Return conn
+    Private Function Scalar(sql As String) As Object
+        Return TableScreen.Scalar(db, sql)
     End Function
 
-    Private Function Scalar(sql As String) As Object
-        Using cn = db.OpenConnection()
-            Return New SqlCommand(sql, cn).ExecuteScalar()
-        End Using
+    ''' <summary>The rows of the report viewer the screen's Preview opened; closes the viewer.</summary>
+    Private Shared Function PreviewRows() As DataTable
+        Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Single()
+        Dim grid = viewer.Controls.OfType(Of CrystalReportViewer).Single().Controls.OfType(Of DataGridView).Single()
+        viewer.Close()
+        Return CType(grid.DataSource, DataTable)
     End Function
 
     <Fact>
     Public Sub ModelCodeScreenAddsFindsEditsAndDeletesAModel()
-        Using s As New Screen(db, New FuelModelForm.ModelCodeForm, "Model Code Table")
+        Using s As New TableScreen(db, New FuelModelForm.ModelCodeForm, "Model Code Table")
+            ' New with a row selected in the browse adds a row; the selected one stays as it was.
+            s.Search("UNKNOWN")
             s.Click("toolBrowse", "btnNew")
             s.Find(Of FuelTextBox)("txtModelCode").ValidText = "TSB MODEL"
             s.Find(Of FuelNumber)("numMaxMPG").Text = "30"
             s.Click("toolEdit", "btnSave")
             Assert.Equal(30, Scalar("Select MaxMPG From ModelCodeTable Where ModelCode = 'TSB MODEL'"))
+            Assert.Equal("UNKNOWN", Scalar("Select ModelCode From ModelCodeTable Where ModelID = 1"))
 
-            Dim rows = s.Search("TSB MODEL")
-            Assert.Equal("TSB MODEL", rows(0).Cells(0).Value)
+            Assert.Equal("TSB MODEL", s.Search("TSB MODEL")(0).Cells(0).Value)
             s.Click("toolBrowse", "btnEdit")
             s.Find(Of FuelNumber)("numMinMPG").Text = "12"
             s.Click("toolEdit", "btnSave")
@@ -111,7 +54,7 @@ Public Class TableScreensBTests
 
     <Fact>
     Public Sub HoseCodeScreenAddsFindsEditsAndDeletesAHose()
-        Using s As New Screen(db, New FuelPumpForm.PumpCodeForm, "Hose Code Table")
+        Using s As New TableScreen(db, New FuelPumpForm.PumpCodeForm, "Hose Code Table")
             s.Click("toolBrowse", "btnNew")
             s.Find(Of FuelNumber)("numPumpNumber").Text = "77"
             s.Find(Of FuelListBox.FuelListBox)("listTankCode").ValidText = "UNKNOWN"
@@ -132,7 +75,7 @@ Public Class TableScreensBTests
     End Sub
 
     ''' <summary>Sets a permission row of a grid of the security edit screen, as ticking its box does.</summary>
-    Private Shared Sub SetPermission(s As Screen, grid As String, item As String, column As String, value As Boolean)
+    Private Shared Sub SetPermission(s As TableScreen, grid As String, item As String, column As String, value As Boolean)
         Dim rows = CType(s.Find(Of DataGridView)(grid).DataSource, BindingSource).List.OfType(Of DataRowView)()
         rows.Single(Function(r) CStr(r("SecurityItem")) = item).Row(column) = value
     End Sub
@@ -140,7 +83,7 @@ Public Class TableScreensBTests
     <Fact>
     Public Sub SecurityScreenSavesAUserWhosePermissionsTheSignOnReads()
         Try
-            Using s As New Screen(db, New FuelSecurity.SecurityCodeForm, "Security Master Table")
+            Using s As New TableScreen(db, New FuelSecurity.SecurityCodeForm, "Security Master Table")
                 s.Click("toolBrowse", "btnNew")
                 s.Find(Of FuelTextBox)("txtUserName").ValidText = "TSBUSER"
                 s.Find(Of FuelTextBox)("txtPassword").ValidText = "TSBPASS1"
@@ -155,17 +98,16 @@ Public Class TableScreensBTests
                 SetPermission(s, "dgvReports", "Tank Code List", "Granted", False)
                 s.Click("toolEdit", "btnSave")
 
-                ' Preview lists the permissions of the selected user: 21 tables, 20 reports, 10 utilities.
+                ' Preview lists the selected user's permissions: 21 tables, 20 reports, 10 utilities.
                 s.Search("TSBUSER")
                 s.Click("toolBrowse", "btnPreview")
-                Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Single()
-                Dim rows = CType(Descendants(viewer).OfType(Of DataGridView).Single().DataSource, DataTable).Rows.Cast(Of DataRow)
-                Assert.Equal("", String.Join(";", s.Boxes) & rows.Count & "/" & String.Join(",", rows.Take(3).Select(Function(r) String.Join("|", r.ItemArray))))
-                viewer.Close()
+                Assert.Equal(51, PreviewRows().Rows.Cast(Of DataRow).Count(Function(r) CInt(r("SecurityID")) = id))
 
                 ' A user signs on with the SQL Server login of the same name and password.
                 Scalar("EXEC sp_addlogin 'TSBUSER', 'TSBPASS1', 'FuelWiseVB'")
-                Dim user = SignOn(db, "TSBUSER", "TSBPASS1")
+                Dim user As New ConnectionClass With {.ServerName = db.ServerName, .CompanyName = "[DEFAULT]",
+                    .UserName = "tsbuser", .Password = "TSBPASS1", .UseSQLServerSecurity = True}
+                Assert.Equal(ConnectionErrors.NoError, user.OpenSQLConnection())
                 Assert.Equal(id, user.UserID)
                 user.CheckPermisionSecurity("Tank Code Table")
                 Assert.True(user.Granted And user.IsReadOnly)
@@ -182,6 +124,7 @@ Public Class TableScreensBTests
                 Assert.Equal(1, s.Boxes.Count)
             End Using
         Finally
+            ' A company with a user signs nobody else on: leave none behind for the other tests.
             For Each table In {"SecurityPermissionTable", "SecurityReportsTable", "SecurityUtilitiesTable", "SecurityOtherTable", "SecurityCodeTable"}
                 Scalar("Delete From " & table)
             Next
@@ -190,7 +133,7 @@ Public Class TableScreensBTests
 
     <Fact>
     Public Sub SecurityScreenRefusesAPasswordItsConfirmationDoesNotMatch()
-        Using s As New Screen(db, New FuelSecurity.SecurityCodeForm, "Security Master Table")
+        Using s As New TableScreen(db, New FuelSecurity.SecurityCodeForm, "Security Master Table")
             s.Click("toolBrowse", "btnNew")
             s.Find(Of FuelTextBox)("txtUserName").ValidText = "TSB USER"
             s.Find(Of FuelTextBox)("txtPassword").ValidText = "ONE"
@@ -201,10 +144,6 @@ Public Class TableScreensBTests
         End Using
     End Sub
 
-    Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Descendants(x)))
-    End Function
-
     <Fact>
     Public Sub SystemControlScreenSavesTheCompanyRowAndPreviewsIt()
         Dim saved As New DataTable
@@ -212,31 +151,23 @@ Public Class TableScreensBTests
             Call New SqlDataAdapter("Select Address3, CountryCode, LastBackupDate, LastCompactDate From SystemControlTable Where SystemID = 1", cn).Fill(saved)
         End Using
         Try
-            Using s As New Screen(db, New FuelSysCtrl.SystemControlForm, "System Control Table")
+            Using s As New TableScreen(db, New FuelSysCtrl.SystemControlForm, "System Control Table")
                 s.Click("toolBar", "btnEdit")
                 s.Find(Of FuelTextBox)("txtAddress3").ValidText = "TSB ADDRESS"
                 s.Click("toolBar", "btnSave")
                 Assert.Equal("TSB ADDRESS", Scalar("Select Address3 From SystemControlTable Where SystemID = 1"))
 
                 s.Click("toolBar", "btnPreview")
-                Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Single()
-                Assert.Equal(New FuelStrings.ReportNames().SystemControlList.ToUpper,
-                             viewer.CrystalReport.ReportDefinition.Sections(1).ReportObjects("ReportName").Text)
-                Dim rows = CType(Descendants(viewer).OfType(Of DataGridView).Single().DataSource, DataTable)
-                Assert.Equal("TSB ADDRESS", rows.Rows.Cast(Of DataRow).Single()("Address3"))
-                viewer.Close()
+                Dim report = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Single().CrystalReport
+                Assert.Equal(New FuelStrings.ReportNames().SystemControlList.ToUpper, ReportScreen.Header(report, "ReportName"))
+                Assert.Equal("TSB ADDRESS", PreviewRows().Rows(0)("Address3"))
                 Assert.Empty(s.Boxes)
             End Using
         Finally
-            Using cn = db.OpenConnection()
-                Dim cmd As New SqlCommand("Update SystemControlTable Set Address3 = @a, CountryCode = @c, LastBackupDate = @b, LastCompactDate = @d Where SystemID = 1", cn)
-                Dim row = saved.Rows(0)
-                cmd.Parameters.AddWithValue("@a", row("Address3"))
-                cmd.Parameters.AddWithValue("@c", row("CountryCode"))
-                cmd.Parameters.AddWithValue("@b", row("LastBackupDate"))
-                cmd.Parameters.AddWithValue("@d", row("LastCompactDate"))
-                cmd.ExecuteNonQuery()
-            End Using
+            ' Saving stamps empty last backup/shrink dates with the time and clears CountryCode.
+            Dim row = saved.Rows(0)
+            TableScreen.Scalar(db, "Update SystemControlTable Set Address3 = @p0, CountryCode = @p1, LastBackupDate = @p2, LastCompactDate = @p3 Where SystemID = 1",
+                               row("Address3"), row("CountryCode"), row("LastBackupDate"), row("LastCompactDate"))
         End Try
     End Sub
 End Class

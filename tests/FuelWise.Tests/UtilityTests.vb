@@ -34,6 +34,8 @@ Public Class UtilityTests
         Dim intUnitID As Integer = AddUnit(conn, "UTDELETE", 0)
         Scalar("Insert Into UnitLicenseTable (SystemID, UnitID, ExpirationDate) Values (@p0, @p1, @p2)", conn.SystemID, intUnitID, Today)
         Scalar("Insert Into UnitMeterTable (SystemID, UnitID, StartDate, StopDate) Values (@p0, @p1, @p2, @p2)", conn.SystemID, intUnitID, Today)
+        Scalar("Insert Into TrackerMasterTable (SystemID, UnitID) Values (@p0, @p1)", conn.SystemID, intUnitID)
+        Scalar("Insert Into FluidTicketEntryTable (SystemID, UnitID, ReadingDate) Values (@p0, @p1, @p2)", conn.SystemID, intUnitID, Today)
         AddPostedTicket(conn, intUnitID, Today, 10)
 
         Dim frm As New FuelDeleteUnit.DeleteUnit With {.ConnectionClass = conn}
@@ -44,7 +46,7 @@ Public Class UtilityTests
             frm.Close()
             Assert.Single(answers.Seen)
         End Using
-        For Each strTable As String In {"UnitMasterTable", "UnitLicenseTable", "UnitMeterTable", "PostedFluidTicketTable"}
+        For Each strTable As String In {"UnitMasterTable", "UnitLicenseTable", "UnitMeterTable", "TrackerMasterTable", "FluidTicketEntryTable", "PostedFluidTicketTable"}
             Assert.Equal(0, CInt(Scalar("Select Count(*) From " & strTable & " Where UnitID = @p0", intUnitID)))
         Next
     End Sub
@@ -222,8 +224,13 @@ Friend Class ModalAnswerer
         tmrPoll.Start()
     End Sub
 
+    ''' <summary>
+    ''' Mono raises errors for window messages that reach forms already closed (an earlier test's
+    ''' or one that closed itself); they would end the open message box, so they are skipped.
+    ''' </summary>
     Private Sub Failed(sender As Object, e As Threading.ThreadExceptionEventArgs)
-        Seen.Add("EXC " & e.Exception.ToString())
+        If TypeOf e.Exception Is ObjectDisposedException OrElse e.Exception.StackTrace.Contains("XplatUIX11") Then Return
+        Seen.Add(e.Exception.ToString())
     End Sub
 
     Private Sub tmrPoll_Tick(sender As Object, e As EventArgs) Handles tmrPoll.Tick
