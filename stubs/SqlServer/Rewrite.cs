@@ -1,5 +1,4 @@
 // DDL and expression rewriting from T-SQL to SQLite.
-using System.Text;
 using Microsoft.Data.Sqlite;
 
 namespace SqlServerStandIn;

@@ -77,7 +77,6 @@ partial class Session
 
     bool Login7(byte[] m, TokenWriter w)
     {
-        var r = new TdsReader(m);
         int packet = BitConverter.ToInt32(m, 8);
         string Field(int at)
         {

@@ -342,6 +342,8 @@ static partial class Sql
             if (m.StartsWith("String or binary data")) return new SqlError(8152, m);
             if (m.Contains("database is locked")) return new SqlError(1222, "Lock request time out period exceeded.");
         }
+        // A statement the rewriter could not take apart is malformed T-SQL.
+        if (e is ArgumentException or IndexOutOfRangeException or InvalidOperationException) return new SqlError(102, "Incorrect syntax.", 15);
         return new SqlError(50000, m);
     }
 }

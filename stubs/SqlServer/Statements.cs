@@ -35,7 +35,7 @@ partial class Session
         catch (Exception e)
         {
             var se = Sql.Translate(e, this); error = true;
-            if (se.Number == 50000) Console.Error.WriteLine("stand-in: " + e + "\n  in: " + text);
+            if (e is not (SqlError or SqliteException)) Console.Error.WriteLine("stand-in: " + e + "\n  in: " + text);
             w.Message(true, se.Number, se.Class, se.Message); Log("error " + se.Number + ": " + se.Message);
             if (!inProc) w.Done(0xFD, TokenWriter.Error, 0, 0);
         }
@@ -97,6 +97,7 @@ partial class Session
         }
         var sql = Rewrite(t, p);
         var r = Run(sql, p);
+        if (k0 == "SELECT" && r.Cols != null) DecimalExpressions(t, r.Cols);
         if (k0 == "INSERT" && r.Changes > 0)
         {
             string table = Name(t, t[1].Is("INTO") ? 2 : 1);
@@ -104,6 +105,23 @@ partial class Session
                 ScopeIdentity = LastIdentity = raw_last(Db);
         }
         return r;
+    }
+
+    /// <summary>An expression over decimal columns (MIN, MAX, SUM, differences) is decimal on SQL Server,
+    /// not float: its result column takes the scale of the decimal column it uses.</summary>
+    void DecimalExpressions(List<Tok> t, List<Col> cols)
+    {
+        int from = 1, end = t.Count, d = 0;
+        while (from < t.Count && (t[from].Is("DISTINCT") || t[from].Is("TOP"))) from += t[from].Is("TOP") ? 2 : 1;
+        for (int i = from; i < t.Count; i++) { if (t[i].S == "(") d++; else if (t[i].S == ")") d--; else if (d == 0 && (t[i].Is("FROM") || t[i].Is("INTO"))) { end = i; break; } }
+        var items = Sql.Parts(t, from, end);
+        if (items.Count != cols.Count || items.Any(x => x.Count > 0 && x[^1].S == "*")) return;
+        for (int i = 0; i < cols.Count; i++)
+        {
+            if (cols[i].Type != "float") continue;
+            var dec = items[i].Where(x => x.Name).Select(x => TypeOf(x.S)).Select(x => x == null ? null : Col.FromDecl("", x)).FirstOrDefault(c => c?.Type == "decimal");
+            if (dec != null) cols[i] = new Col { Name = cols[i].Name, Type = "decimal", Prec = 38, Scale = dec.Scale };
+        }
     }
 
     static long raw_last(SqliteConnection c) => SQLitePCL.raw.sqlite3_last_insert_rowid(c.Handle);

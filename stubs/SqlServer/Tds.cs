@@ -1,5 +1,4 @@
 // TDS packets and tokens (MS-TDS 7.4) as far as the stand-in needs them.
-using System.Globalization;
 using System.Net.Sockets;
 using System.Text;
 

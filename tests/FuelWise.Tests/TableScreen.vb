@@ -37,6 +37,7 @@ Friend Class TableScreen
         CallByName(child, "TutorialTextBox", CallType.Set, Tutorial)
         child.Show()
         Application.DoEvents()
+        Assert.Equal("", String.Join("|", Boxes))
     End Sub
 
     Private Sub Answer_Tick() Handles answer.Tick
@@ -54,6 +55,7 @@ Friend Class TableScreen
     ''' <summary>The control of that name, the visible one first (e.g. on another tab when none is).</summary>
     Public Function Find(Of T As Control)(name As String) As T
         Dim found = Child.Controls.Find(name, True)
+        If found.Length = 0 Then Throw New InvalidOperationException(name & " is not on the screen (closed: " & Child.IsDisposed & "); messages: " & String.Join(" | ", Boxes))
         Return CType(If(found.FirstOrDefault(Function(c) c.Visible), found.First()), T)
     End Function
 

@@ -123,6 +123,7 @@ Public Class TableScreenTests
     <Fact>
     Public Sub VendorCodeTable_AddFindEditDelete()
         Using s As New TableScreen(db, New FuelVendorForm.VendorCodeForm, "Vendor Code Table")
+            Assert.StartsWith("Vendor Code Table:", s.Tutorial.Text)
             AddFindEditDelete(s, Sub() s.Find(Of FuelTextBox)("txtVendorCode").Text = "T7 VENDOR", "VendorCodeTable", "VendorCode", "T7 VENDOR",
                               "txtVendorName", "VendorName", "T7 FUEL COMPANY")
         End Using

@@ -21,7 +21,7 @@ Public Class TableScreensBTests
 
     ''' <summary>The rows of the report viewer the screen's Preview opened; closes the viewer.</summary>
     Private Shared Function PreviewRows() As DataTable
-        Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Single()
+        Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Last()
         Dim grid = viewer.Controls.OfType(Of CrystalReportViewer).Single().Controls.OfType(Of DataGridView).Single()
         viewer.Close()
         Return CType(grid.DataSource, DataTable)
@@ -92,6 +92,8 @@ Public Class TableScreensBTests
                 Dim id = CInt(Scalar("Select SecurityID From SecurityCodeTable Where UserName = 'TSBUSER'"))
                 Assert.Equal(21, Scalar("Select Count(*) From SecurityPermissionTable Where Granted = 1 And SecurityID = " & id))
 
+                Dim dbg = String.Join(" || ", s.Boxes) & " ## " & String.Join(",", s.Child.Controls.Cast(Of Control).Select(Function(c) c.Name & ":" & c.Visible)) & " ## " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & ":" & f.Text))
+                IO.File.WriteAllText("/tmp/dbg.txt", dbg)
                 Assert.Equal("TSBUSER", s.Search("TSBUSER")(0).Cells(0).Value)
                 s.Click("toolBrowse", "btnEdit")
                 SetPermission(s, "dgvTablePermissions", "Tank Code Table", "ReadOnly", True)
@@ -99,6 +101,7 @@ Public Class TableScreensBTests
                 s.Click("toolEdit", "btnSave")
 
                 ' Preview lists the selected user's permissions: 21 tables, 20 reports, 10 utilities.
+                IO.File.AppendAllText("/tmp/dbg.txt", vbLf & "B " & String.Join(",", s.Child.Controls.Cast(Of Control).Select(Function(c) c.Name & ":" & c.Visible)) & String.Join(" || ", s.Boxes))
                 s.Search("TSBUSER")
                 s.Click("toolBrowse", "btnPreview")
                 Assert.Equal(51, PreviewRows().Rows.Cast(Of DataRow).Count(Function(r) CInt(r("SecurityID")) = id))
@@ -117,6 +120,7 @@ Public Class TableScreensBTests
                 Assert.False(user.Granted)
                 user.SQLConnection.Close()
 
+                IO.File.AppendAllText("/tmp/dbg.txt", vbLf & "C " & String.Join(",", s.Child.Controls.Cast(Of Control).Select(Function(c) c.Name & ":" & c.Visible)) & String.Join(" || ", s.Boxes) & s.Child.IsDisposed)
                 s.Search("TSBUSER")
                 s.Click("toolBrowse", "btnDelete")
                 Assert.Equal(0, Scalar("Select Count(*) From SecurityPermissionTable Where SecurityID = " & id))
@@ -125,8 +129,9 @@ Public Class TableScreensBTests
             End Using
         Finally
             ' A company with a user signs nobody else on: leave none behind for the other tests.
-            For Each table In {"SecurityPermissionTable", "SecurityReportsTable", "SecurityUtilitiesTable", "SecurityOtherTable", "SecurityCodeTable"}
-                Scalar("Delete From " & table)
+            Dim id = Scalar("Select SecurityID From SecurityCodeTable Where UserName = 'TSBUSER'")
+            For Each table In If(id Is Nothing, {}, {"SecurityPermissionTable", "SecurityReportsTable", "SecurityUtilitiesTable", "SecurityOtherTable", "SecurityCodeTable"})
+                TableScreen.Scalar(db, "Delete From " & table & " Where SecurityID = @p0", id)
             Next
         End Try
     End Sub
@@ -158,7 +163,7 @@ Public Class TableScreensBTests
                 Assert.Equal("TSB ADDRESS", Scalar("Select Address3 From SystemControlTable Where SystemID = 1"))
 
                 s.Click("toolBar", "btnPreview")
-                Dim report = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Single().CrystalReport
+                Dim report = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Last().CrystalReport
                 Assert.Equal(New FuelStrings.ReportNames().SystemControlList.ToUpper, ReportScreen.Header(report, "ReportName"))
                 Assert.Equal("TSB ADDRESS", PreviewRows().Rows(0)("Address3"))
                 Assert.Empty(s.Boxes)

@@ -52,18 +52,20 @@ Public Class UtilityTests
     End Sub
 
     <Fact>
-    Public Sub ChangeUnitIDReturnsTheNewCodeAfterOK()
-        Dim frm As New FuelChangeUnitID.ChangeUnitIDForm With {.UnitID = 7, .OldUnitCode = "UTOLD"}
-        Dim result As DialogResult
-        Using answers As New ModalAnswerer
-            answers.OnForm = Sub(f)
-                                 f.Controls.Find("txtNewUnitID", True)(0).Text = "utnew"
-                                 CType(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
-                             End Sub
-            result = frm.ShowDialog()
+    Public Sub ChangeUnitIDChangesTheCodeOfTheUnit()
+        Dim intUnitID As Integer
+        Using s As New TableScreen(db, New FuelUnitMaster.UnitMasterForm, "Unit Master Table")
+            intUnitID = AddUnit(s.Conn, "UTOLD", 0)
+            s.OnDialog = Sub(f)
+                             f.Controls.Find("txtNewUnitID", True)(0).Text = "utnew"
+                             CType(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                         End Sub
+            Dim row = s.Search("UTOLD").Cast(Of DataGridViewRow).First(Function(r) CStr(CType(r.DataBoundItem, DataRowView)("UnitCode")) = "UTOLD")
+            row.DataGridView.CurrentCell = row.Cells(0)
+            s.Click("toolBrowse", "btnSpecial")
+            Assert.Empty(s.Boxes)
         End Using
-        Assert.Equal(DialogResult.OK, result)
-        Assert.Equal("UTNEW", frm.NewUnitCode)
+        Assert.Equal("UTNEW", CStr(Scalar("Select UnitCode From UnitMasterTable Where UnitID = @p0", intUnitID)))
     End Sub
 
     <Fact>
