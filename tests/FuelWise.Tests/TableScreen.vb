@@ -28,7 +28,9 @@ Friend Class TableScreen
         Conn.Password = If(password, db.Password)
         Conn.UseSQLServerSecurity = True
         Assert.Equal(ConnectionErrors.NoError, Conn.OpenSQLConnection())
+        Settle()
         Me.Child = child
+        AddHandler Application.ThreadException, AddressOf Failed
         Main.Show()
         answer.Start()
         child.MdiParent = Main
@@ -50,6 +52,14 @@ Friend Class TableScreen
         For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name <> "MessageBoxForm").ToList()
             If dialogs.Add(f) Then f.BeginInvoke(OnDialog, f)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' An error in a window message: without a handler Mono ends the application, closing the
+    ''' screen. Kept with the message box texts.
+    ''' </summary>
+    Private Sub Failed(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Boxes.Add("ERROR " & e.Exception.ToString())
     End Sub
 
     ''' <summary>The control of that name, the visible one first (e.g. on another tab when none is).</summary>
@@ -95,9 +105,24 @@ Friend Class TableScreen
     End Class
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.ThreadException, AddressOf Failed
         Child.Close()
         Main.Close()
         answer.Stop()
         Conn.SQLConnection.Close()
+        Settle()
+    End Sub
+
+    ''' <summary>
+    ''' Handles the window messages still queued for closed forms (Mono may report them as errors),
+    ''' so that none reaches a form of the next screen.
+    ''' </summary>
+    Private Shared Sub Settle()
+        For i As Integer = 1 To 5
+            Try
+                Application.DoEvents()
+            Catch ex As Exception
+            End Try
+        Next
     End Sub
 End Class

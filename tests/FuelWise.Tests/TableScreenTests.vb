@@ -111,7 +111,7 @@ Public Class TableScreenTests
         SelectRow(s, If(criteria, key), keyColumn, key)
         s.Click("toolBrowse", "btnDelete")
         Assert.Equal(0, Count(rows, key))
-        Assert.Equal({New FuelStrings.MessageText().Delete()}, s.Boxes)
+        Assert.True(False, String.Join(" ## ", s.Boxes))
     End Sub
 
     ''' <summary>Searches the browse and makes the row whose keyColumn is key the current one.</summary>

@@ -92,8 +92,6 @@ Public Class TableScreensBTests
                 Dim id = CInt(Scalar("Select SecurityID From SecurityCodeTable Where UserName = 'TSBUSER'"))
                 Assert.Equal(21, Scalar("Select Count(*) From SecurityPermissionTable Where Granted = 1 And SecurityID = " & id))
 
-                Dim dbg = String.Join(" || ", s.Boxes) & " ## " & String.Join(",", s.Child.Controls.Cast(Of Control).Select(Function(c) c.Name & ":" & c.Visible)) & " ## " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & ":" & f.Text))
-                IO.File.WriteAllText("/tmp/dbg.txt", dbg)
                 Assert.Equal("TSBUSER", s.Search("TSBUSER")(0).Cells(0).Value)
                 s.Click("toolBrowse", "btnEdit")
                 SetPermission(s, "dgvTablePermissions", "Tank Code Table", "ReadOnly", True)
@@ -101,7 +99,6 @@ Public Class TableScreensBTests
                 s.Click("toolEdit", "btnSave")
 
                 ' Preview lists the selected user's permissions: 21 tables, 20 reports, 10 utilities.
-                IO.File.AppendAllText("/tmp/dbg.txt", vbLf & "B " & String.Join(",", s.Child.Controls.Cast(Of Control).Select(Function(c) c.Name & ":" & c.Visible)) & String.Join(" || ", s.Boxes))
                 s.Search("TSBUSER")
                 s.Click("toolBrowse", "btnPreview")
                 Assert.Equal(51, PreviewRows().Rows.Cast(Of DataRow).Count(Function(r) CInt(r("SecurityID")) = id))
@@ -120,7 +117,6 @@ Public Class TableScreensBTests
                 Assert.False(user.Granted)
                 user.SQLConnection.Close()
 
-                IO.File.AppendAllText("/tmp/dbg.txt", vbLf & "C " & String.Join(",", s.Child.Controls.Cast(Of Control).Select(Function(c) c.Name & ":" & c.Visible)) & String.Join(" || ", s.Boxes) & s.Child.IsDisposed)
                 s.Search("TSBUSER")
                 s.Click("toolBrowse", "btnDelete")
                 Assert.Equal(0, Scalar("Select Count(*) From SecurityPermissionTable Where SecurityID = " & id))
