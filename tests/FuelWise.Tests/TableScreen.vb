@@ -39,6 +39,8 @@ Friend Class TableScreen
         CallByName(child, "TutorialTextBox", CallType.Set, Tutorial)
         child.Show()
         Application.DoEvents()
+        If Boxes.Count = 0 Then Return
+        Dispose()
         Assert.Equal("", String.Join("|", Boxes))
     End Sub
 
@@ -56,9 +58,11 @@ Friend Class TableScreen
 
     ''' <summary>
     ''' An error in a window message: without a handler Mono ends the application, closing the
-    ''' screen. Kept with the message box texts.
+    ''' screen. Kept with the message box texts, except Mono's own errors for the mouse and cursor
+    ''' messages that still reach forms an earlier test closed.
     ''' </summary>
     Private Sub Failed(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        If TypeOf e.Exception Is ObjectDisposedException OrElse e.Exception.StackTrace.Contains("XplatUIX11") Then Return
         Boxes.Add("ERROR " & e.Exception.ToString())
     End Sub
 
@@ -105,12 +109,12 @@ Friend Class TableScreen
     End Class
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler Application.ThreadException, AddressOf Failed
         Child.Close()
         Main.Close()
         answer.Stop()
         Conn.SQLConnection.Close()
         Settle()
+        RemoveHandler Application.ThreadException, AddressOf Failed
     End Sub
 
     ''' <summary>

@@ -111,7 +111,7 @@ Public Class TableScreenTests
         SelectRow(s, If(criteria, key), keyColumn, key)
         s.Click("toolBrowse", "btnDelete")
         Assert.Equal(0, Count(rows, key))
-        Assert.True(False, String.Join(" ## ", s.Boxes))
+        Assert.Equal({New FuelStrings.MessageText().Delete()}, s.Boxes)
     End Sub
 
     ''' <summary>Searches the browse and makes the row whose keyColumn is key the current one.</summary>
@@ -282,7 +282,7 @@ Public Class TableScreenTests
             s.Click("toolEdit", "btnSave")
             Assert.Equal(1, Count("SELECT COUNT(*) FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID))
 
-            SelectRow(s, "", "UnitCode", "T7 FUELED")
+            SelectRow(s, CStr(TableScreen.Scalar(db, "SELECT TicketID FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID)), "UnitCode", "T7 FUELED")
             s.OnDialog = Sub(f) CType(f.Controls.Find("btnPostTickets", True)(0), Button).PerformClick()
             s.Click("toolBrowse", "btnSpecial")
             Assert.Equal(0, Count("SELECT COUNT(*) FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID))
@@ -298,15 +298,16 @@ Public Class TableScreenTests
         Dim unitID = NewUnit("T7 POSTED")
         TableScreen.Scalar(db, "INSERT INTO PostedFluidTicketTable (UnitID, ReadingDate, TicketDate, Quantity) VALUES (@p0, @p1, @p1, 12)", unitID, Date.Today)
         Dim rows = "SELECT COUNT(*) FROM PostedFluidTicketTable WHERE UnitID = @p0"
+        Dim ticket = CStr(TableScreen.Scalar(db, "SELECT TicketID FROM PostedFluidTicketTable WHERE UnitID = @p0", unitID))
         Using s As New TableScreen(db, New FuelPostedTicket.PostedTicketForm, "Posted Fluid Ticket Table")
             Assert.False(s.Find(Of ToolStrip)("toolBrowse").Items("btnNew").Visible)
-            SelectRow(s, "", "UnitCode", "T7 POSTED")
+            SelectRow(s, ticket, "UnitCode", "T7 POSTED")
             s.Click("toolBrowse", "btnEdit")
             s.Find(Of FuelTextBox)("txtTransactionNO").Text = "T7 PUMP9"
             s.Click("toolEdit", "btnSave")
             Assert.Equal(1, Count(rows & " AND PumpTransactionNo = @p1", unitID, "T7 PUMP9"))
 
-            SelectRow(s, "", "UnitCode", "T7 POSTED")
+            SelectRow(s, ticket, "UnitCode", "T7 POSTED")
             s.Click("toolBrowse", "btnDelete")
             Assert.Equal(0, Count(rows, unitID))
         End Using
@@ -338,5 +339,23 @@ Public Class TableScreenTests
             Assert.Contains(999124571, s.Main.Messages)
             s.Click("toolEdit", "btnUndo")
         End Using
+    End Sub
+
+    ''' <summary>The browses written for this issue preview their reports from the toolbar.</summary>
+    <Fact>
+    Public Sub NewBrowses_PreviewTheirReports()
+        For Each screen In New Dictionary(Of String, Form) From {
+                {"Location Code Table", New FuelLocationForm.LocationCodeForm},
+                {"Type Fluid Code Table", New FuelTypeFluidForm.TypeFluidCodeForm},
+                {"Posted Fluid Ticket Table", New FuelPostedTicket.PostedTicketForm},
+                {"Employee License & Certification Table", New FuelEmpLicense.EmployeeLicenseForm}}
+            Dim open = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer)().ToList()
+            Using s As New TableScreen(db, screen.Value, screen.Key)
+                s.Click("toolBrowse", "btnPreview")
+                Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer)().Except(open).Single()
+                viewer.Close()
+                Assert.Empty(s.Boxes)
+            End Using
+        Next
     End Sub
 End Class

@@ -231,6 +231,7 @@ Friend Class ModalAnswerer
     ''' or one that closed itself); they would end the open message box, so they are skipped.
     ''' </summary>
     Private Sub Failed(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        System.IO.File.AppendAllText("/tmp/diag.txt", "HANDLER " & e.Exception.ToString() & vbLf)
         If TypeOf e.Exception Is ObjectDisposedException OrElse e.Exception.StackTrace.Contains("XplatUIX11") Then Return
         Seen.Add(e.Exception.ToString())
     End Sub
@@ -261,12 +262,14 @@ Friend Class ModalAnswerer
     Public Sub Dispose() Implements IDisposable.Dispose
         tmrPoll.Stop()
         tmrPoll.Dispose()
-        RemoveHandler Application.ThreadException, AddressOf Failed
+        'XX RemoveHandler Application.ThreadException, AddressOf Failed
         For i As Integer = 1 To 5
             Try
                 Application.DoEvents()
             Catch ex As Exception
+                System.IO.File.AppendAllText("/tmp/diag.txt", "SETTLE " & ex.ToString() & vbLf)
             End Try
         Next
+        System.IO.File.AppendAllText("/tmp/diag.txt", "DISPOSED" & vbLf)
     End Sub
 End Class
