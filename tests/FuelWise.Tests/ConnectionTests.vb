@@ -21,24 +21,15 @@ Public Class ConnectionTests
 
     Private Sub MakeCompany()
         Using cn = db.OpenConnection()
-            intSystemID = CInt(Exec(cn, "INSERT INTO SystemControlTable (SystemCode, CompanyName, ShowReminders) VALUES ('CONNTEST', 'CONNTEST', 0); SELECT SCOPE_IDENTITY();"))
-            intClerkID = CInt(Exec(cn, "INSERT INTO SecurityCodeTable (SystemID, UserName, Password) VALUES (@p0, 'CONNCLERK', 'SECRET'); SELECT SCOPE_IDENTITY();", intSystemID))
-            Exec(cn, "INSERT INTO SecurityCodeTable (SystemID, UserName, Password) VALUES (@p0, 'CONNOTHER', 'APPWORD');", intSystemID)
-            Exec(cn, "INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, 'Unit Master Table', 1, 1);", intClerkID)
-            Exec(cn, "INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, 'Vendor Code Table', 0, 0);", intClerkID)
-            Exec(cn, "EXEC sp_addlogin 'CONNCLERK', 'SECRET', 'FuelWiseVB'")
-            Exec(cn, "EXEC sp_addlogin 'CONNOTHER', 'SQLWORD', 'FuelWiseVB'")
+            intSystemID = CInt(cn.Scalar("INSERT INTO SystemControlTable (SystemCode, CompanyName, ShowReminders) VALUES ('CONNTEST', 'CONNTEST', 0); SELECT SCOPE_IDENTITY();"))
+            intClerkID = CInt(cn.Scalar("INSERT INTO SecurityCodeTable (SystemID, UserName, Password) VALUES (@p0, 'CONNCLERK', 'SECRET'); SELECT SCOPE_IDENTITY();", intSystemID))
+            cn.Scalar("INSERT INTO SecurityCodeTable (SystemID, UserName, Password) VALUES (@p0, 'CONNOTHER', 'APPWORD');", intSystemID)
+            cn.Scalar("INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, 'Unit Master Table', 1, 1);", intClerkID)
+            cn.Scalar("INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, 'Vendor Code Table', 0, 0);", intClerkID)
+            cn.Scalar("EXEC sp_addlogin 'CONNCLERK', 'SECRET', 'FuelWiseVB'")
+            cn.Scalar("EXEC sp_addlogin 'CONNOTHER', 'SQLWORD', 'FuelWiseVB'")
         End Using
     End Sub
-
-    Private Shared Function Exec(cn As SqlConnection, sql As String, ParamArray values() As Object) As Object
-        Using cmd As New SqlCommand(sql, cn)
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
 
     Private Function SignOn(company As String, user As String, password As String, ByRef code As ConnectionErrors) As ConnectionClass
         Dim conn As New ConnectionClass
@@ -61,7 +52,7 @@ Public Class ConnectionTests
         Assert.False(conn.ShowReminders)
         Assert.Equal("FuelWiseVB", conn.InitialCatalog)
         Assert.Equal(ConnectionState.Open, conn.SQLConnection.State)
-        Assert.True(CInt(Exec(conn.SQLConnection, "SELECT COUNT(*) FROM UserTable WHERE Workstation = @p0", conn.SQLConnection.WorkstationId)) > 0)
+        Assert.True(CInt(conn.SQLConnection.Scalar("SELECT COUNT(*) FROM UserTable WHERE Workstation = @p0", conn.SQLConnection.WorkstationId)) > 0)
         conn.SQLConnection.Close()
     End Sub
 
@@ -121,7 +112,7 @@ Public Class ConnectionTests
         End Using
         conn.RollBackTransaction()
         Assert.Null(conn.SQLTransaction)
-        Assert.Equal(0, CInt(Exec(conn.SQLConnection, "SELECT COUNT(*) FROM UserTable WHERE Workstation = 'ROLLED BACK'")))
+        Assert.Equal(0, CInt(conn.SQLConnection.Scalar("SELECT COUNT(*) FROM UserTable WHERE Workstation = 'ROLLED BACK'")))
         conn.SQLConnection.Close()
     End Sub
 End Class

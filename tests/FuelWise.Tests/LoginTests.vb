@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports System.IO
-Imports System.Reflection
 Imports System.Diagnostics
 
 ''' <summary>
@@ -9,26 +8,32 @@ Imports System.Diagnostics
 ''' </summary>
 <Collection("SqlServer")>
 Public Class LoginTests
+    Implements IDisposable
     Private ReadOnly db As SqlServerFixture
-    Private ReadOnly boxes As New List(Of String)
-    Private WithEvents answer As New Timer With {.Interval = 50}
+    Private ReadOnly answers As New ModalAnswerer
+    ' A sign-on saves the server (a new port each run) and company lists in the user's settings
+    ' file, outside the temp folders: each test puts them back as they were.
+    Private ReadOnly settings As Configuration.ApplicationSettingsBase =
+        GetType(FuelWiseDemo.LoginForm).Assembly.GetType("FuelWiseDemo.My.MySettings").GetProperty("Default").GetValue(Nothing)
+    Private ReadOnly saved As Dictionary(Of String, Object) =
+        {"ServerNames", "LastServer", "CompanyNames", "LastCompany", "UseSQLServerSecurity"}.ToDictionary(Function(n) n, Function(n) settings(n))
 
     Public Sub New(fixture As SqlServerFixture)
         db = fixture
     End Sub
 
-    Private Sub Answer_Tick() Handles answer.Tick
-        For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-            boxes.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-            f.Close()
+    Public Sub Dispose() Implements IDisposable.Dispose
+        answers.Dispose()
+        For Each setting In saved
+            settings(setting.Key) = setting.Value
         Next
+        settings.Save()
     End Sub
 
     ''' <summary>Types the sign-on into a new LoginForm and presses OK; returns the main window, if any.</summary>
     Private Function SignOn(company As String, user As String, password As String) As FuelMainForm.MainForm
         Dim login As New FuelWiseDemo.LoginForm
         login.Show()
-        answer.Start()
         Application.DoEvents()
         login.Controls("cmbServerName").Text = db.ServerName
         login.Controls("cmbCompanyName").Text = company
@@ -37,8 +42,7 @@ Public Class LoginTests
         login.Controls("txtPassword").Text = password
         CType(login.Controls("btnOk"), Button).PerformClick()
         Application.DoEvents()
-        answer.Stop()
-        Assert.True(login.IsDisposed OrElse Not login.Visible, "the login stays open: " & String.Join(" | ", boxes))
+        Assert.True(login.IsDisposed OrElse Not login.Visible, "the login stays open: " & String.Join(" | ", answers.Seen))
         Return Application.OpenForms.OfType(Of FuelMainForm.MainForm)().SingleOrDefault()
     End Function
 
@@ -53,18 +57,10 @@ Public Class LoginTests
         Return Nothing
     End Function
 
-    Private Function Scalar(sql As String, ParamArray values() As Object) As Object
-        Return TableScreen.Scalar(db, sql, values)
-    End Function
-
     Private Sub Master(sql As String, ParamArray values() As Object)
-        Using cn As New SqlConnection(db.ConnectionString.Replace("Initial Catalog=" & db.DatabaseName, "Initial Catalog=master")),
-              cmd As New SqlCommand(sql, cn)
+        Using cn As New SqlConnection(db.ConnectionString.Replace("Initial Catalog=" & db.DatabaseName, "Initial Catalog=master"))
             cn.Open()
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            cmd.ExecuteNonQuery()
+            cn.Scalar(sql, values)
         End Using
     End Sub
 
@@ -89,7 +85,7 @@ Public Class LoginTests
             Finally
                 main.Close()
             End Try
-            Assert.Empty(boxes)
+            Assert.Empty(answers.Seen)
         Finally
             SqlConnection.ClearAllPools()
             Master("EXEC sp_detach_db @p0", db.DatabaseName)
@@ -100,9 +96,9 @@ Public Class LoginTests
 
     <Fact>
     Public Sub ARestrictedUserSeesOnlyTheMenusHeIsGranted()
-        Dim systemID = Scalar("INSERT INTO SystemControlTable (SystemCode, CompanyName) VALUES ('LOGINTEST', 'Login Test'); SELECT SCOPE_IDENTITY();")
-        Dim securityID = Scalar("INSERT INTO SecurityCodeTable (SystemID, UserName, Password) VALUES (@p0, 'CLERK', 'PW1'); SELECT SCOPE_IDENTITY();", CInt(systemID))
-        Scalar("INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, 'Fluid Ticket Entry Table', 1, 0)", CInt(securityID))
+        Dim systemID = db.Scalar("INSERT INTO SystemControlTable (SystemCode, CompanyName) VALUES ('LOGINTEST', 'Login Test'); SELECT SCOPE_IDENTITY();")
+        Dim securityID = db.Scalar("INSERT INTO SecurityCodeTable (SystemID, UserName, Password) VALUES (@p0, 'CLERK', 'PW1'); SELECT SCOPE_IDENTITY();", CInt(systemID))
+        db.Scalar("INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, 'Fluid Ticket Entry Table', 1, 0)", CInt(securityID))
         Master("EXEC sp_addlogin @p0, @p1", "CLERK", "PW1")
 
         Dim main = SignOn("LOGINTEST", "CLERK", "PW1")
@@ -123,13 +119,13 @@ Public Class LoginTests
 
     <Fact>
     Public Sub TheDemoIsRefusedOnceItsPeriodIsOver()
-        Dim made = Scalar("SELECT MIN(DBDate) FROM SystemControlTable")
-        Scalar("UPDATE SystemControlTable SET DBDate = @p0", Now.AddDays(-FuelWiseDemo.ValidateDemoClass.DemoPeriodDays - 1))
+        Dim made = db.Scalar("SELECT MIN(DBDate) FROM SystemControlTable")
+        db.Scalar("UPDATE SystemControlTable SET DBDate = @p0", Now.AddDays(-FuelWiseDemo.ValidateDemoClass.DemoPeriodDays - 1))
         Try
             Assert.Null(SignOn("[DEFAULT]", db.UserName, db.Password))
-            Assert.Contains(boxes, Function(b) b.Contains("Demo has expired"))
+            Assert.Contains(answers.Seen, Function(b) b.Contains("Demo has expired"))
         Finally
-            Scalar("UPDATE SystemControlTable SET DBDate = @p0", made)
+            db.Scalar("UPDATE SystemControlTable SET DBDate = @p0", made)
         End Try
         Using cn = db.OpenConnection()
             Assert.True(New FuelWiseDemo.ValidateDemoClass().DemoIsValid(cn))
@@ -141,8 +137,8 @@ Public Class LoginTests
         Dim main = SignOn("[DEFAULT]", db.UserName, db.Password)
         Assert.NotNull(main)
         Dim signedOn As String = "SELECT COUNT(*) FROM UserTable WHERE Workstation = @p0"
-        Assert.NotEqual(0, CInt(Scalar(signedOn, Environment.MachineName)))
+        Assert.NotEqual(0, CInt(db.Scalar(signedOn, Environment.MachineName)))
         main.Close()
-        Assert.Equal(0, CInt(Scalar(signedOn, Environment.MachineName)))
+        Assert.Equal(0, CInt(db.Scalar(signedOn, Environment.MachineName)))
     End Sub
 End Class

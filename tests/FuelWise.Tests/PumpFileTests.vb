@@ -10,52 +10,38 @@ Imports FuelConnection
 <Collection("SqlServer")>
 Public Class PumpFileTests
     Private ReadOnly db As SqlServerFixture
-    Private pumpFile As String
-    Private WithEvents answer As New Timer With {.Interval = 100}
 
     Public Sub New(fixture As SqlServerFixture)
         db = fixture
     End Sub
 
-    ''' <summary>Picks pumpFile in the open-file dialog: types its path and presses Open.</summary>
-    Private Sub Answer_Tick() Handles answer.Tick
-        For Each dialog In Application.OpenForms.OfType(Of Form).Where(Function(f) f.GetType().Name = "DialogForm").ToList()
-            Dim all = dialog.Controls.Cast(Of Control)()
-            all.OfType(Of ComboBox).Last(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pumpFile
-            all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-        Next
-    End Sub
-
     ''' <summary>Imports the lines with the reader in a folder of its own; returns TankID by ticket number.</summary>
     Private Function Import(reader As FuelInterface.StandardInterface, lines() As String, ticketLike As String) As List(Of Integer)
-        If TableScreen.Scalar(db, "SELECT COUNT(*) FROM TankCodeTable WHERE TankCode = 'PUMPFILE'") = 0 Then
-            TableScreen.Scalar(db, "INSERT INTO TankCodeTable (TankCode) VALUES ('PUMPFILE'); " &
+        If db.Scalar("SELECT COUNT(*) FROM TankCodeTable WHERE TankCode = 'PUMPFILE'") = 0 Then
+            db.Scalar("INSERT INTO TankCodeTable (TankCode) VALUES ('PUMPFILE'); " &
                                    "INSERT INTO HoseCodeTable (HoseNo, TankID) SELECT 71, TankID FROM TankCodeTable WHERE TankCode = 'PUMPFILE';")
         End If
         Dim folder As String = Path.Combine(Path.GetTempPath(), "fuelwise-pump-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        pumpFile = Path.Combine(folder, "export.txt")
+        Dim pumpFile As String = Path.Combine(folder, "export.txt")
         File.WriteAllLines(pumpFile, lines)
-        Dim conn As New ConnectionClass With {.ServerName = db.ServerName, .CompanyName = "[DEFAULT]",
-            .UserName = db.UserName, .Password = db.Password, .UseSQLServerSecurity = True}
-        Assert.Equal(ConnectionErrors.NoError, conn.OpenSQLConnection())
+        Dim conn = db.SignOn()
         Dim before As String = Environment.CurrentDirectory
         ' Paths here use "/", so the reader copies the file and writes schema.ini in the current folder.
         Environment.CurrentDirectory = folder
+        ' The file is picked in the open-file dialog: its path typed, Open pressed.
         Try
             reader.ConnectionClass = conn
-            answer.Start()
-            Assert.True(reader.ImportFuelFile())
+            Using New ModalAnswerer With {.FileName = pumpFile}
+                Assert.True(reader.ImportFuelFile())
+            End Using
         Finally
-            answer.Stop()
             Environment.CurrentDirectory = before
             conn.SQLConnection.Close()
             Directory.Delete(folder, True)
         End Try
         Dim tanks As New List(Of Integer)
-        Using cn = db.OpenConnection(), cmd As New SqlClient.SqlCommand(
-                "SELECT TankID FROM FluidTicketEntryTable WHERE PumpTransactionNo LIKE @p0 ORDER BY PumpTransactionNo", cn)
-            cmd.Parameters.AddWithValue("@p0", ticketLike)
+        Using cn = db.OpenConnection(), cmd = cn.Command("SELECT TankID FROM FluidTicketEntryTable WHERE PumpTransactionNo LIKE @p0 ORDER BY PumpTransactionNo", ticketLike)
             Using rdr = cmd.ExecuteReader()
                 While rdr.Read()
                     tanks.Add(rdr.GetInt32(0))
@@ -66,7 +52,7 @@ Public Class PumpFileTests
     End Function
 
     Private Function PumpFileTank() As Integer
-        Return CInt(TableScreen.Scalar(db, "SELECT TankID FROM TankCodeTable WHERE TankCode = 'PUMPFILE'"))
+        Return CInt(db.Scalar("SELECT TankID FROM TankCodeTable WHERE TankCode = 'PUMPFILE'"))
     End Function
 
     <Fact>

@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 Imports FuelConnection
 
@@ -9,21 +8,9 @@ Imports FuelConnection
 ''' </summary>
 Friend Module ReportScreen
 
-    Function SignOn(db As SqlServerFixture) As ConnectionClass
-        Dim conn As New ConnectionClass With {.ServerName = db.ServerName, .CompanyName = "[DEFAULT]",
-            .UserName = db.UserName, .Password = db.Password, .UseSQLServerSecurity = True}
-        Assert.Equal(ConnectionErrors.NoError, conn.OpenSQLConnection())
-        Return conn
-    End Function
-
     ''' <summary>Runs an INSERT taking @p0, @p1, ... and returns the new row's identity.</summary>
     Function Insert(conn As ConnectionClass, sql As String, ParamArray values() As Object) As Integer
-        Using cmd As New SqlCommand(sql & "; SELECT SCOPE_IDENTITY();", conn.SQLConnection)
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            Return CInt(cmd.ExecuteScalar())
-        End Using
+        Return CInt(conn.SQLConnection.Scalar(sql & "; SELECT SCOPE_IDENTITY();", values))
     End Function
 
     ''' <summary>Returns the report the viewer opened by Preview shows, and its rows.</summary>

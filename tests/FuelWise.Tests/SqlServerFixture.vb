@@ -32,6 +32,7 @@ Public Class SqlServerFixture
     Public ReadOnly DataFolder As String = Path.Combine(Path.GetTempPath(), "fuelwise-sql-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly ServerLog As New StringBuilder
     Private ReadOnly server As Process
+    Private ReadOnly serversBefore As Integer = Servers()
 
     Public Sub New()
         Directory.CreateDirectory(DataFolder)
@@ -129,7 +130,23 @@ Public Class SqlServerFixture
             Directory.Delete(DataFolder, True)
         Catch ex As IOException
         End Try
+        ' CreateDataBase registered this run's server (a new port each run) in the user's VB program
+        ' settings: take it out again, so that runs do not pile up servers there.
+        Using key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(SettingsKey, True)
+            If key Is Nothing Then Return
+            For Each name In key.GetSubKeyNames().Where(Function(n) n.ToUpper.StartsWith("SERVERSETTINGS") AndAlso Val(n.Substring(14)) > serversBefore)
+                key.DeleteSubKeyTree(name)
+            Next
+        End Using
+        SaveSetting("FuelWiseVB", "ServerCount", "ServerCount", CStr(serversBefore))
     End Sub
+
+    Private Const SettingsKey As String = "Software\VB and VBA Program Settings\FuelWiseVB"
+
+    ''' <summary>The number of servers 031 clsDatabase has registered (ServerSettings1..n).</summary>
+    Private Shared Function Servers() As Integer
+        Return CInt(Val(GetSetting("FuelWiseVB", "ServerCount", "ServerCount", "0")))
+    End Function
 End Class
 
 <CollectionDefinition("SqlServer")>

@@ -14,12 +14,12 @@ Public Class TableScreenTests
 
     ''' <summary>A unit made directly in the table (every other column at its default); returns its UnitID.</summary>
     Private Function NewUnit(code As String) As Object
-        TableScreen.Scalar(db, "INSERT INTO UnitMasterTable (UnitCode) VALUES (@p0)", code)
-        Return TableScreen.Scalar(db, "SELECT UnitID FROM UnitMasterTable WHERE UnitCode = @p0", code)
+        db.Scalar("INSERT INTO UnitMasterTable (UnitCode) VALUES (@p0)", code)
+        Return db.Scalar("SELECT UnitID FROM UnitMasterTable WHERE UnitCode = @p0", code)
     End Function
 
     Private Function Count(sql As String, ParamArray values() As Object) As Integer
-        Return CInt(TableScreen.Scalar(db, sql, values))
+        Return CInt(db.Scalar(sql, values))
     End Function
 
     ''' <summary>Department Code Table (044 BasicCodeForm): add, find, edit, delete.</summary>
@@ -34,7 +34,7 @@ Public Class TableScreenTests
     ''' <summary>A code already in the table is refused with the unique-key message and not saved.</summary>
     <Fact>
     Public Sub DuplicateCode_IsRefusedWithUniqueKeyMessage()
-        TableScreen.Scalar(db, "INSERT INTO TaxCodeTable (TaxCode, Active) VALUES (@p0, 1)", "T7 DUP")
+        db.Scalar("INSERT INTO TaxCodeTable (TaxCode, Active) VALUES (@p0, 1)", "T7 DUP")
         Using s As New TableScreen(db, New FuelBasicForm.BasicCodeForm, "Tax Code Table")
             s.Click("toolBrowse", "btnNew")
             s.Find(Of FuelTextBox)("txtCode").Text = "T7 DUP"
@@ -49,11 +49,11 @@ Public Class TableScreenTests
     ''' <summary>A row another user changed after it was read is not overwritten.</summary>
     <Fact>
     Public Sub ConcurrentChange_IsDetected()
-        TableScreen.Scalar(db, "INSERT INTO ManufacturerCodeTable (ManufacturerCode, Active) VALUES (@p0, 1)", "T7 MAKE")
+        db.Scalar("INSERT INTO ManufacturerCodeTable (ManufacturerCode, Active) VALUES (@p0, 1)", "T7 MAKE")
         Using s As New TableScreen(db, New FuelBasicForm.BasicCodeForm, "Manufacturer Code Table")
             Assert.Equal("T7 MAKE", s.Search("T7 MAKE")(0).Cells(0).Value)
             s.Click("toolBrowse", "btnEdit")
-            TableScreen.Scalar(db, "UPDATE ManufacturerCodeTable SET Active = 0 WHERE ManufacturerCode = @p0", "T7 MAKE")
+            db.Scalar("UPDATE ManufacturerCodeTable SET Active = 0 WHERE ManufacturerCode = @p0", "T7 MAKE")
             s.Find(Of FuelTextBox)("txtCode").Text = "T7 MINE"
             s.Click("toolEdit", "btnSave")
             Assert.NotEmpty(s.Boxes)
@@ -68,12 +68,12 @@ Public Class TableScreenTests
     ''' </summary>
     <Fact>
     Public Sub ReadOnlyPermission_OffersViewOnly()
-        TableScreen.Scalar(db, "INSERT INTO SystemControlTable (SystemCode) VALUES (@p0)", "T7 RO")
-        Dim systemID = TableScreen.Scalar(db, "SELECT SystemID FROM SystemControlTable WHERE SystemCode = @p0", "T7 RO")
-        TableScreen.Scalar(db, "INSERT INTO SecurityCodeTable (SystemID, Password, UserName) VALUES (@p0, @p1, @p2)", systemID, "RO7PW", "T7READER")
-        Dim userID = TableScreen.Scalar(db, "SELECT SecurityID FROM SecurityCodeTable WHERE UserName = @p0", "T7READER")
-        TableScreen.Scalar(db, "INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, @p1, 1, 1)", userID, "Unit Status Code Table")
-        TableScreen.Scalar(db, "EXEC sp_addlogin @p0, @p1", "T7READER", "RO7PW")
+        db.Scalar("INSERT INTO SystemControlTable (SystemCode) VALUES (@p0)", "T7 RO")
+        Dim systemID = db.Scalar("SELECT SystemID FROM SystemControlTable WHERE SystemCode = @p0", "T7 RO")
+        db.Scalar("INSERT INTO SecurityCodeTable (SystemID, Password, UserName) VALUES (@p0, @p1, @p2)", systemID, "RO7PW", "T7READER")
+        Dim userID = db.Scalar("SELECT SecurityID FROM SecurityCodeTable WHERE UserName = @p0", "T7READER")
+        db.Scalar("INSERT INTO SecurityPermissionTable (SecurityID, SecurityItem, Granted, ReadOnly) VALUES (@p0, @p1, 1, 1)", userID, "Unit Status Code Table")
+        db.Scalar("EXEC sp_addlogin @p0, @p1", "T7READER", "RO7PW")
         Using s As New TableScreen(db, New FuelBasicForm.BasicCodeForm, "Unit Status Code Table", "T7 RO", "T7READER", "RO7PW")
             Assert.True(CType(s.Child, FuelStandard.StandardForm).IsReadOnly)
             Dim browse = s.Find(Of ToolStrip)("toolBrowse")
@@ -172,8 +172,8 @@ Public Class TableScreenTests
                                   quantity = 50 : cost = 3.5
                                   s.Click("toolBrowse", "btnSpecial")
                                   s.OnDialog = Nothing
-                                  Assert.Equal(150.0, CDbl(TableScreen.Scalar(db, "SELECT QtyOnHand FROM TankCodeTable WHERE TankCode = @p0", "T7 TANK")), 2)
-                                  Assert.Equal(2.5, CDbl(TableScreen.Scalar(db, "SELECT FuelCost FROM TankCodeTable WHERE TankCode = @p0", "T7 TANK")), 3)
+                                  Assert.Equal(150.0, CDbl(db.Scalar("SELECT QtyOnHand FROM TankCodeTable WHERE TankCode = @p0", "T7 TANK")), 2)
+                                  Assert.Equal(2.5, CDbl(db.Scalar("SELECT FuelCost FROM TankCodeTable WHERE TankCode = @p0", "T7 TANK")), 3)
                               End Sub)
         End Using
     End Sub
@@ -243,7 +243,7 @@ Public Class TableScreenTests
     <Fact>
     Public Sub UnitMeterTable_ListsMetersReadOnly()
         Dim unitID = NewUnit("T7 METERED")
-        TableScreen.Scalar(db, "INSERT INTO UnitMeterTable (UnitID, StartDate, StopDate, Reading) VALUES (@p0, @p1, @p2, 1234.5)",
+        db.Scalar("INSERT INTO UnitMeterTable (UnitID, StartDate, StopDate, Reading) VALUES (@p0, @p1, @p2, 1234.5)",
                            unitID, New Date(2020, 1, 1), New Date(2099, 12, 31))
         Using s As New TableScreen(db, New FuelUnitMeter.UnitMeterForm, "Unit Meter Table")
             Assert.False(s.Find(Of ToolStrip)("toolBrowse").Items("btnNew").Visible)
@@ -264,8 +264,8 @@ Public Class TableScreenTests
     <Fact>
     Public Sub FluidTicketEntry_EnterAndPost()
         Dim unitID = NewUnit("T7 FUELED")
-        TableScreen.Scalar(db, "INSERT INTO TankCodeTable (TankCode, QtyOnHand, FuelCost) VALUES (@p0, 1000, 2)", "T7 DEPOT")
-        Dim tankID = TableScreen.Scalar(db, "SELECT TankID FROM TankCodeTable WHERE TankCode = @p0", "T7 DEPOT")
+        db.Scalar("INSERT INTO TankCodeTable (TankCode, QtyOnHand, FuelCost) VALUES (@p0, 1000, 2)", "T7 DEPOT")
+        Dim tankID = db.Scalar("SELECT TankID FROM TankCodeTable WHERE TankCode = @p0", "T7 DEPOT")
         Using s As New TableScreen(db, New FuelFluidTicket.FluidTicketEntryForm, "Fluid Ticket Entry Table")
             s.Click("toolBrowse", "btnNew")
             For Each list In {"listTypeFluid", "listTaxCode", "listDepartmentCode", "listEmployeeCode", "listLocationCode"}
@@ -282,13 +282,13 @@ Public Class TableScreenTests
             s.Click("toolEdit", "btnSave")
             Assert.Equal(1, Count("SELECT COUNT(*) FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID))
 
-            SelectRow(s, CStr(TableScreen.Scalar(db, "SELECT TicketID FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID)), "UnitCode", "T7 FUELED")
+            SelectRow(s, CStr(db.Scalar("SELECT TicketID FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID)), "UnitCode", "T7 FUELED")
             s.OnDialog = Sub(f) CType(f.Controls.Find("btnPostTickets", True)(0), Button).PerformClick()
             s.Click("toolBrowse", "btnSpecial")
             Assert.Equal(0, Count("SELECT COUNT(*) FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID))
             Assert.Equal(1, Count("SELECT COUNT(*) FROM PostedFluidTicketTable WHERE UnitID = @p0 AND Quantity = 20", unitID))
-            Assert.Equal(980.0, CDbl(TableScreen.Scalar(db, "SELECT QtyOnHand FROM TankCodeTable WHERE TankID = @p0", tankID)), 2)
-            Assert.Equal(1500.0, CDbl(TableScreen.Scalar(db, "SELECT LastOdometer FROM UnitMasterTable WHERE UnitID = @p0", unitID)), 1)
+            Assert.Equal(980.0, CDbl(db.Scalar("SELECT QtyOnHand FROM TankCodeTable WHERE TankID = @p0", tankID)), 2)
+            Assert.Equal(1500.0, CDbl(db.Scalar("SELECT LastOdometer FROM UnitMasterTable WHERE UnitID = @p0", unitID)), 1)
         End Using
     End Sub
 
@@ -296,9 +296,9 @@ Public Class TableScreenTests
     <Fact>
     Public Sub PostedTicketTable_FindEditDelete()
         Dim unitID = NewUnit("T7 POSTED")
-        TableScreen.Scalar(db, "INSERT INTO PostedFluidTicketTable (UnitID, ReadingDate, TicketDate, Quantity) VALUES (@p0, @p1, @p1, 12)", unitID, Date.Today)
+        db.Scalar("INSERT INTO PostedFluidTicketTable (UnitID, ReadingDate, TicketDate, Quantity) VALUES (@p0, @p1, @p1, 12)", unitID, Date.Today)
         Dim rows = "SELECT COUNT(*) FROM PostedFluidTicketTable WHERE UnitID = @p0"
-        Dim ticket = CStr(TableScreen.Scalar(db, "SELECT TicketID FROM PostedFluidTicketTable WHERE UnitID = @p0", unitID))
+        Dim ticket = CStr(db.Scalar("SELECT TicketID FROM PostedFluidTicketTable WHERE UnitID = @p0", unitID))
         Using s As New TableScreen(db, New FuelPostedTicket.PostedTicketForm, "Posted Fluid Ticket Table")
             Assert.False(s.Find(Of ToolStrip)("toolBrowse").Items("btnNew").Visible)
             SelectRow(s, ticket, "UnitCode", "T7 POSTED")
@@ -319,7 +319,7 @@ Public Class TableScreenTests
     ''' </summary>
     <Fact>
     Public Sub PickList_BrowsesAndShowsTable()
-        TableScreen.Scalar(db, "INSERT INTO DepartmentCodeTable (DepartmentCode, Active) VALUES (@p0, 1)", "T7 PICK")
+        db.Scalar("INSERT INTO DepartmentCodeTable (DepartmentCode, Active) VALUES (@p0, 1)", "T7 PICK")
         Using s As New TableScreen(db, New FuelEmpMaster.EmployeeMasterForm, "Employee Master Table")
             s.Click("toolBrowse", "btnNew")
             Dim list = s.Find(Of FuelListBox.FuelListBox)("listDepartment")
@@ -333,7 +333,7 @@ Public Class TableScreenTests
             tools.Items("btnShowBrowse").PerformClick()
             Assert.Equal("BrowseForm", opened)
             Assert.Equal("T7 PICK", list.Text)
-            Assert.Equal(TableScreen.Scalar(db, "SELECT DepartmentID FROM DepartmentCodeTable WHERE DepartmentCode = @p0", "T7 PICK"), list.Value)
+            Assert.Equal(db.Scalar("SELECT DepartmentID FROM DepartmentCodeTable WHERE DepartmentCode = @p0", "T7 PICK"), list.Value)
 
             tools.Items("btnDisplayTable").PerformClick()
             Assert.Contains(999124571, s.Main.Messages)

@@ -15,10 +15,6 @@ Public Class TableScreensBTests
         db = fixture
     End Sub
 
-    Private Function Scalar(sql As String) As Object
-        Return TableScreen.Scalar(db, sql)
-    End Function
-
     ''' <summary>The rows of the report viewer the screen's Preview opened; closes the viewer.</summary>
     Private Shared Function PreviewRows() As DataTable
         Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Last()
@@ -36,18 +32,18 @@ Public Class TableScreensBTests
             s.Find(Of FuelTextBox)("txtModelCode").ValidText = "TSB MODEL"
             s.Find(Of FuelNumber)("numMaxMPG").Text = "30"
             s.Click("toolEdit", "btnSave")
-            Assert.Equal(30, Scalar("Select MaxMPG From ModelCodeTable Where ModelCode = 'TSB MODEL'"))
-            Assert.Equal("UNKNOWN", Scalar("Select ModelCode From ModelCodeTable Where ModelID = 1"))
+            Assert.Equal(30, db.Scalar("Select MaxMPG From ModelCodeTable Where ModelCode = 'TSB MODEL'"))
+            Assert.Equal("UNKNOWN", db.Scalar("Select ModelCode From ModelCodeTable Where ModelID = 1"))
 
             Assert.Equal("TSB MODEL", s.Search("TSB MODEL")(0).Cells(0).Value)
             s.Click("toolBrowse", "btnEdit")
             s.Find(Of FuelNumber)("numMinMPG").Text = "12"
             s.Click("toolEdit", "btnSave")
-            Assert.Equal(12, Scalar("Select MinMPG From ModelCodeTable Where ModelCode = 'TSB MODEL'"))
+            Assert.Equal(12, db.Scalar("Select MinMPG From ModelCodeTable Where ModelCode = 'TSB MODEL'"))
 
             s.Search("TSB MODEL")
             s.Click("toolBrowse", "btnDelete")
-            Assert.Null(Scalar("Select ModelID From ModelCodeTable Where ModelCode = 'TSB MODEL'"))
+            Assert.Null(db.Scalar("Select ModelID From ModelCodeTable Where ModelCode = 'TSB MODEL'"))
             Assert.Equal(1, s.Boxes.Count)
         End Using
     End Sub
@@ -59,17 +55,17 @@ Public Class TableScreensBTests
             s.Find(Of FuelNumber)("numPumpNumber").Text = "77"
             s.Find(Of FuelListBox.FuelListBox)("listTankCode").ValidText = "UNKNOWN"
             s.Click("toolEdit", "btnSave")
-            Assert.Equal(1, Scalar("Select TankID From HoseCodeTable Where HoseNo = 77"))
+            Assert.Equal(1, db.Scalar("Select TankID From HoseCodeTable Where HoseNo = 77"))
 
             Assert.Equal("UNKNOWN", s.Search("77")(0).Cells(1).Value)
             s.Click("toolBrowse", "btnEdit")
             s.Find(Of FuelNumber)("numPumpNumber").Text = "78"
             s.Click("toolEdit", "btnSave")
-            Assert.Equal(1, Scalar("Select Count(*) From HoseCodeTable Where HoseNo = 78"))
+            Assert.Equal(1, db.Scalar("Select Count(*) From HoseCodeTable Where HoseNo = 78"))
 
             s.Search("78")
             s.Click("toolBrowse", "btnDelete")
-            Assert.Equal(0, Scalar("Select Count(*) From HoseCodeTable Where HoseNo In (77, 78)"))
+            Assert.Equal(0, db.Scalar("Select Count(*) From HoseCodeTable Where HoseNo In (77, 78)"))
             Assert.Equal(1, s.Boxes.Count)
         End Using
     End Sub
@@ -89,8 +85,8 @@ Public Class TableScreensBTests
                 s.Find(Of FuelTextBox)("txtPassword").ValidText = "TSBPASS1"
                 s.Find(Of FuelTextBox)("txtConfirmPassword").ValidText = "TSBPASS1"
                 s.Click("toolEdit", "btnSave")
-                Dim id = CInt(Scalar("Select SecurityID From SecurityCodeTable Where UserName = 'TSBUSER'"))
-                Assert.Equal(21, Scalar("Select Count(*) From SecurityPermissionTable Where Granted = 1 And SecurityID = " & id))
+                Dim id = CInt(db.Scalar("Select SecurityID From SecurityCodeTable Where UserName = 'TSBUSER'"))
+                Assert.Equal(21, db.Scalar("Select Count(*) From SecurityPermissionTable Where Granted = 1 And SecurityID = " & id))
 
                 Assert.Equal("TSBUSER", s.Search("TSBUSER")(0).Cells(0).Value)
                 s.Click("toolBrowse", "btnEdit")
@@ -104,10 +100,8 @@ Public Class TableScreensBTests
                 Assert.Equal(51, PreviewRows().Rows.Cast(Of DataRow).Count(Function(r) CInt(r("SecurityID")) = id))
 
                 ' A user signs on with the SQL Server login of the same name and password.
-                Scalar("EXEC sp_addlogin 'TSBUSER', 'TSBPASS1', 'FuelWiseVB'")
-                Dim user As New ConnectionClass With {.ServerName = db.ServerName, .CompanyName = "[DEFAULT]",
-                    .UserName = "tsbuser", .Password = "TSBPASS1", .UseSQLServerSecurity = True}
-                Assert.Equal(ConnectionErrors.NoError, user.OpenSQLConnection())
+                db.Scalar("EXEC sp_addlogin 'TSBUSER', 'TSBPASS1', 'FuelWiseVB'")
+                Dim user = db.SignOn("[DEFAULT]", "tsbuser", "TSBPASS1")
                 Assert.Equal(id, user.UserID)
                 user.CheckPermisionSecurity("Tank Code Table")
                 Assert.True(user.Granted And user.IsReadOnly)
@@ -119,15 +113,15 @@ Public Class TableScreensBTests
 
                 s.Search("TSBUSER")
                 s.Click("toolBrowse", "btnDelete")
-                Assert.Equal(0, Scalar("Select Count(*) From SecurityPermissionTable Where SecurityID = " & id))
-                Assert.Equal(0, Scalar("Select Count(*) From SecurityReportsTable Where SecurityID = " & id))
+                Assert.Equal(0, db.Scalar("Select Count(*) From SecurityPermissionTable Where SecurityID = " & id))
+                Assert.Equal(0, db.Scalar("Select Count(*) From SecurityReportsTable Where SecurityID = " & id))
                 Assert.Equal(1, s.Boxes.Count)
             End Using
         Finally
             ' A company with a user signs nobody else on: leave none behind for the other tests.
-            Dim id = Scalar("Select SecurityID From SecurityCodeTable Where UserName = 'TSBUSER'")
+            Dim id = db.Scalar("Select SecurityID From SecurityCodeTable Where UserName = 'TSBUSER'")
             For Each table In If(id Is Nothing, {}, {"SecurityPermissionTable", "SecurityReportsTable", "SecurityUtilitiesTable", "SecurityOtherTable", "SecurityCodeTable"})
-                TableScreen.Scalar(db, "Delete From " & table & " Where SecurityID = @p0", id)
+                db.Scalar("Delete From " & table & " Where SecurityID = @p0", id)
             Next
         End Try
     End Sub
@@ -140,7 +134,7 @@ Public Class TableScreensBTests
             s.Find(Of FuelTextBox)("txtPassword").ValidText = "ONE"
             s.Find(Of FuelTextBox)("txtConfirmPassword").ValidText = "TWO"
             s.Click("toolEdit", "btnSave")
-            Assert.Equal(0, Scalar("Select Count(*) From SecurityCodeTable Where UserName = 'TSB USER'"))
+            Assert.Equal(0, db.Scalar("Select Count(*) From SecurityCodeTable Where UserName = 'TSB USER'"))
             Assert.Equal({New FuelStrings.MessageText().ErrorMessage}, s.Boxes)
         End Using
     End Sub
@@ -156,7 +150,7 @@ Public Class TableScreensBTests
                 s.Click("toolBar", "btnEdit")
                 s.Find(Of FuelTextBox)("txtAddress3").ValidText = "TSB ADDRESS"
                 s.Click("toolBar", "btnSave")
-                Assert.Equal("TSB ADDRESS", Scalar("Select Address3 From SystemControlTable Where SystemID = 1"))
+                Assert.Equal("TSB ADDRESS", db.Scalar("Select Address3 From SystemControlTable Where SystemID = 1"))
 
                 s.Click("toolBar", "btnPreview")
                 Dim report = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Last().CrystalReport
@@ -167,7 +161,7 @@ Public Class TableScreensBTests
         Finally
             ' Saving stamps empty last backup/shrink dates with the time and clears CountryCode.
             Dim row = saved.Rows(0)
-            TableScreen.Scalar(db, "Update SystemControlTable Set Address3 = @p0, CountryCode = @p1, LastBackupDate = @p2, LastCompactDate = @p3 Where SystemID = 1",
+            db.Scalar("Update SystemControlTable Set Address3 = @p0, CountryCode = @p1, LastBackupDate = @p2, LastCompactDate = @p3 Where SystemID = 1",
                                row("Address3"), row("CountryCode"), row("LastBackupDate"), row("LastCompactDate"))
         End Try
     End Sub

@@ -1,0 +1,151 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports System.Runtime.CompilerServices
+Imports FuelConnection
+
+<Assembly: SettledMessageLoop>
+
+''' <summary>Steps the tests share: SQL with values as @p0, @p1, ..., signing on, the window messages.</summary>
+Friend Module TestHelpers
+
+    ''' <summary>A command on cn with values as @p0, @p1, ...</summary>
+    <Extension>
+    Function Command(cn As SqlConnection, sql As String, ParamArray values() As Object) As SqlCommand
+        Dim cmd As New SqlCommand(sql, cn)
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Return cmd
+    End Function
+
+    ''' <summary>Runs sql on cn with values as @p0, @p1, ...; returns the first value.</summary>
+    <Extension>
+    Function Scalar(cn As SqlConnection, sql As String, ParamArray values() As Object) As Object
+        Using cmd = cn.Command(sql, values)
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Runs sql on the test database with values as @p0, @p1, ...; returns the first value.</summary>
+    <Extension>
+    Function Scalar(db As SqlServerFixture, sql As String, ParamArray values() As Object) As Object
+        Using cn = db.OpenConnection()
+            Return cn.Scalar(sql, values)
+        End Using
+    End Function
+
+    ''' <summary>A ConnectionClass signed on to the test server (as sa unless another user is given).</summary>
+    <Extension>
+    Function SignOn(db As SqlServerFixture, Optional company As String = "[DEFAULT]", Optional user As String = Nothing,
+                    Optional password As String = Nothing) As ConnectionClass
+        Dim conn As New ConnectionClass With {.ServerName = db.ServerName, .CompanyName = company,
+            .UserName = If(user, db.UserName), .Password = If(password, db.Password), .UseSQLServerSecurity = True}
+        Assert.Equal(ConnectionErrors.NoError, conn.OpenSQLConnection())
+        Return conn
+    End Function
+
+    ''' <summary>
+    ''' Errors raised in window messages while no ModalAnswerer was open: they fail the test
+    ''' (SettledMessageLoop).
+    ''' </summary>
+    Friend ReadOnly Errors As New List(Of String)
+    Private installed As Boolean
+
+    ''' <summary>
+    ''' Handles the window messages still queued, e.g. for forms an earlier test closed. The first
+    ''' call installs the handler of errors in window messages for the whole run: without one, Mono
+    ''' ends the application on such an error, which closes every open form of the run.
+    ''' </summary>
+    Sub Settle()
+        If Not installed Then
+            AddHandler Application.ThreadException, AddressOf Failed
+            installed = True
+        End If
+        For i As Integer = 1 To 5
+            Try
+                Application.DoEvents()
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Kept with the open answerers' message box texts (or in Errors), except Mono's own errors for
+    ''' the mouse, cursor and paint messages that still reach forms already closed.
+    ''' </summary>
+    Private Sub Failed(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        If TypeOf e.Exception Is ObjectDisposedException OrElse e.Exception.StackTrace.Contains("XplatUIX11") Then Return
+        If ModalAnswerer.Open.Count = 0 Then Errors.Add(e.Exception.ToString())
+        For Each answerer In ModalAnswerer.Open
+            answerer.Seen.Add("ERROR " & e.Exception.ToString())
+        Next
+    End Sub
+End Module
+
+''' <summary>
+''' Every test starts with the window messages of the tests before it handled (Settle), and fails
+''' on an error in a window message that no ModalAnswerer kept.
+''' </summary>
+<AttributeUsage(AttributeTargets.Assembly)>
+Friend Class SettledMessageLoopAttribute
+    Inherits Sdk.BeforeAfterTestAttribute
+
+    Public Overrides Sub Before(methodUnderTest As MethodInfo)
+        Settle()
+        Errors.Clear()
+    End Sub
+
+    Public Overrides Sub After(methodUnderTest As MethodInfo)
+        Dim text As String = String.Join(vbLf, Errors)
+        Errors.Clear()
+        If text <> "" Then Throw New InvalidOperationException("Error in a window message: " & text)
+    End Sub
+End Class
+
+''' <summary>
+''' Answers, from a timer on the test thread, the modal windows the code under test opens: a
+''' message box gets its first button (OK or Yes; or the button named AnswerText) and its text is
+''' kept in Seen; the file dialog gets FileName and its Open or Save button; each other modal
+''' dialog is handed once to OnDialog. Errors in window messages meanwhile are kept in Seen too.
+''' </summary>
+Friend Class ModalAnswerer
+    Implements IDisposable
+    Friend Shared ReadOnly Open As New List(Of ModalAnswerer)
+    Public ReadOnly Seen As New List(Of String)
+    Public AnswerText As String
+    Public FileName As String
+    Public OnDialog As Action(Of Form)
+    Private WithEvents answer As New Timer With {.Interval = 50}
+    Private ReadOnly dialogs As New HashSet(Of Form)
+
+    Public Sub New()
+        Settle()
+        Open.Add(Me)
+        answer.Start()
+    End Sub
+
+    Private Sub Answer_Tick() Handles answer.Tick
+        For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+            Seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+            f.Controls.OfType(Of Button).First(Function(b) AnswerText Is Nothing OrElse b.Text = AnswerText).PerformClick()
+        Next
+        For Each f In Application.OpenForms.OfType(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name <> "MessageBoxForm").ToList()
+            If FileName IsNot Nothing AndAlso f.GetType().Name = "DialogForm" Then
+                Dim all = f.Controls.Cast(Of Control)()
+                all.OfType(Of ComboBox).Last(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
+                all.OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
+            ElseIf OnDialog IsNot Nothing AndAlso dialogs.Add(f) Then
+                ' Run after this tick, so that message boxes the dialog shows are answered by later ticks.
+                f.BeginInvoke(OnDialog, f)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Also handles the messages still queued for the forms the test closed.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        answer.Stop()
+        answer.Dispose()
+        Settle()
+        Open.Remove(Me)
+    End Sub
+End Class
