@@ -40,6 +40,7 @@ Public Class FuelListBox
     Dim intKeyOnEnter As Integer = 0
     Dim bShowShortCut As Boolean = True
     Dim bShouldValidate As Boolean = True
+    Dim bRefused As Boolean = False
 
     Public Event SelectedCodeChanged()
 
@@ -745,9 +746,16 @@ Public Class FuelListBox
     End Sub
 
     Private Sub txtDisplayText_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDisplayText.Validating
+        ' Mono validates again within the same key or mouse message: that repeat keeps the answer given.
+        If bRefused Then
+            e.Cancel = True
+            Return
+        End If
         If Me.Parent.Enabled = True Then
             If CheckValidCode() = False Then
                 e.Cancel = True
+                bRefused = True
+                BeginInvoke(New MethodInvoker(Sub() bRefused = False))
                 Me.Focus()
                 SelectAllOfTheText()
             End If

@@ -107,6 +107,7 @@ Partial Class RecoverFuel
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "RecoverFuel"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "RecoverFluidTickets"
         Me.ResumeLayout(False)

@@ -239,6 +239,26 @@ Public Class TableScreenTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A lookup box (013 FuelListBox) given a code its table lacks: Tab shows "You must enter a valid
+    ''' code." once, and the focus stays in the box with the code refused.
+    ''' </summary>
+    <Fact>
+    Public Sub LookupBox_RefusesAnUnknownCodeWithOneMessage()
+        Using s As New TableScreen(db, New FuelFluidTicket.FluidTicketEntryForm, "Fluid Ticket Entry Table")
+            s.Click("toolBrowse", "btnNew")
+            Dim box = s.Find(Of FuelListBox.FuelListBox)("listUnitID").Controls.Find("txtDisplayText", True).Single()
+            box.Focus()
+            box.Text = "T7 NO SUCH UNIT"
+            Dim tab = Message.Create(box.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)
+            box.PreProcessMessage(tab)
+            Application.DoEvents()
+            Assert.Equal({New FuelStrings.MessageText().MustEnterValidCode}, s.Boxes)
+            Assert.True(box.Focused)
+            s.Click("toolEdit", "btnUndo")
+        End Using
+    End Sub
+
     ''' <summary>Unit Meter Table (058): the meters of a unit are listed and open for viewing only.</summary>
     <Fact>
     Public Sub UnitMeterTable_ListsMetersReadOnly()

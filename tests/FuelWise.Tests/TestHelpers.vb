@@ -44,47 +44,29 @@ Friend Module TestHelpers
         Return conn
     End Function
 
-    ''' <summary>
-    ''' Errors raised in window messages while no ModalAnswerer was open: they fail the test
-    ''' (SettledMessageLoop).
-    ''' </summary>
+    ''' <summary>Errors raised in window messages: each fails the test (SettledMessageLoop).</summary>
     Friend ReadOnly Errors As New List(Of String)
     Private installed As Boolean
 
     ''' <summary>
     ''' Handles the window messages still queued, e.g. for forms an earlier test closed. The first
-    ''' call installs the handler of errors in window messages for the whole run: without one, Mono
-    ''' ends the application on such an error, which closes every open form of the run.
+    ''' call makes every error in a window message of the run a failure of the test it arises in:
+    ''' the program has no handler of such errors, and on Mono one of them can end it.
     ''' </summary>
     Sub Settle()
         If Not installed Then
-            AddHandler Application.ThreadException, AddressOf Failed
+            AddHandler Application.ThreadException, Sub(sender, e) Errors.Add(e.Exception.ToString())
             installed = True
         End If
         For i As Integer = 1 To 5
-            Try
-                Application.DoEvents()
-            Catch ex As Exception
-            End Try
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Kept with the open answerers' message box texts (or in Errors), except Mono's own errors for
-    ''' the mouse, cursor and paint messages that still reach forms already closed.
-    ''' </summary>
-    Private Sub Failed(sender As Object, e As Threading.ThreadExceptionEventArgs)
-        If TypeOf e.Exception Is ObjectDisposedException OrElse e.Exception.StackTrace.Contains("XplatUIX11") Then Return
-        If ModalAnswerer.Open.Count = 0 Then Errors.Add(e.Exception.ToString())
-        For Each answerer In ModalAnswerer.Open
-            answerer.Seen.Add("ERROR " & e.Exception.ToString())
+            Application.DoEvents()
         Next
     End Sub
 End Module
 
 ''' <summary>
 ''' Every test starts with the window messages of the tests before it handled (Settle), and fails
-''' on an error in a window message that no ModalAnswerer kept.
+''' on an error in a window message.
 ''' </summary>
 <AttributeUsage(AttributeTargets.Assembly)>
 Friend Class SettledMessageLoopAttribute
@@ -96,6 +78,7 @@ Friend Class SettledMessageLoopAttribute
     End Sub
 
     Public Overrides Sub After(methodUnderTest As MethodInfo)
+        Settle()
         Dim text As String = String.Join(vbLf, Errors)
         Errors.Clear()
         If text <> "" Then Throw New InvalidOperationException("Error in a window message: " & text)
@@ -106,7 +89,7 @@ End Class
 ''' Answers, from a timer on the test thread, the modal windows the code under test opens: a
 ''' message box gets its first button (OK or Yes; or the button named AnswerText) and its text is
 ''' kept in Seen; the file dialog gets FileName and its Open or Save button; each other modal
-''' dialog is handed once to OnDialog. Errors in window messages meanwhile are kept in Seen too.
+''' dialog is handed once to OnDialog.
 ''' </summary>
 Friend Class ModalAnswerer
     Implements IDisposable

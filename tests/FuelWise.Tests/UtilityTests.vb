@@ -113,15 +113,15 @@ Public Class UtilityTests
         AddPostedTicket(conn, intUnitID, Today.AddDays(-2), 150)
         AddPostedTicket(conn, intUnitID, Today.AddDays(-1), 220)
 
-        ' RecoverFuel_Load sets ShowInTaskbar = False. Changed once the window exists, Mono makes a new
-        ' window and leaves the old one on the screen, still bound to the form: after the form closes,
-        ' its mouse and paint messages raise errors in every later test. Set before Show, Load's
-        ' assignment changes nothing.
-        Dim frm As New FuelRecoverFuel.RecoverFuel With {.ConnectionClass = conn, .ShowInTaskbar = False}
-        Using answers As New ModalAnswerer
+        ' As the main window opens it; the window closes after its one message, and the program runs on.
+        Dim frm As New FuelRecoverFuel.RecoverFuel With {.ConnectionClass = conn}
+        Using owner As New Form, answers As New ModalAnswerer
+            owner.Show()
+            frm.Owner = owner
             frm.Show()
             Click(frm, "btnRecoverFluidTickets")
             Assert.Single(answers.Seen)
+            Assert.True(frm.IsDisposed)
         End Using
         Assert.Equal(150D, CDec(db.Scalar("Select LastReading From PostedFluidTicketTable Where UnitID = @p0 And NewReading = 220", intUnitID)))
         Assert.Equal(100D, CDec(db.Scalar("Select LastReading From PostedFluidTicketTable Where UnitID = @p0 And NewReading = 150", intUnitID)))
