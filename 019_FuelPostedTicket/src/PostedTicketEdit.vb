@@ -265,7 +265,7 @@ Public Class PostedTicketEdit
         lblLocationCode.Text = clsFormLabels.Location
 
         lblTicketID.Text = clsFormLabels.TicketID
-        numTicketID.TypeNumber = 0
+        numTicketID.TypeNumber = NumberFormat.Integer
         numTicketID.DecimalPlaces = 0
 
         dReadingDate.ValidateDateRange = False
@@ -273,24 +273,24 @@ Public Class PostedTicketEdit
 
         txtTransactionNO.MaxLength = 15
 
-        numQuantity.TypeNumber = 1
-        numQuantity.DecimalPlaces = 3
-        numCostPerUnit.TypeNumber = 1
-        numCostPerUnit.DecimalPlaces = 3
-        numTotalCost.TypeNumber = 1
-        numTotalCost.DecimalPlaces = 3
+        numQuantity.TypeNumber = NumberFormat.Double
+        numQuantity.DecimalPlaces = DecimalPlaces.Three
+        numCostPerUnit.TypeNumber = NumberFormat.Double
+        numCostPerUnit.DecimalPlaces = DecimalPlaces.Three
+        numTotalCost.TypeNumber = NumberFormat.Double
+        numTotalCost.DecimalPlaces = DecimalPlaces.Three
 
         cmbTypeUse.Items.Add("ROAD")
         cmbTypeUse.Items.Add("OFF ROAD")
 
-        numNewReading.TypeNumber = 1
-        numNewReading.DecimalPlaces = 1
-        numLastReading.TypeNumber = 1
-        numLastReading.DecimalPlaces = 1
-        numReadingChange.TypeNumber = 1
-        numReadingChange.DecimalPlaces = 1
-        numMPG.TypeNumber = 1
-        numMPG.DecimalPlaces = 3
+        numNewReading.TypeNumber = NumberFormat.Double
+        numNewReading.DecimalPlaces = DecimalPlaces.One
+        numLastReading.TypeNumber = NumberFormat.Double
+        numLastReading.DecimalPlaces = DecimalPlaces.One
+        numReadingChange.TypeNumber = NumberFormat.Double
+        numReadingChange.DecimalPlaces = DecimalPlaces.One
+        numMPG.TypeNumber = NumberFormat.Double
+        numMPG.DecimalPlaces = DecimalPlaces.Three
 
         listTaxCode.InitializeListBox(ConnectionClass, "Tax Code Table", "")
         listDepartmentCode.InitializeListBox(ConnectionClass, "Department Code Table", "")

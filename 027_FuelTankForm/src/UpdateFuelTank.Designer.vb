@@ -131,7 +131,7 @@ Partial Class UpdateFuelTank
         Me.numNewTotal.TabIndex = 5
         Me.numNewTotal.Text = "0"
         Me.numNewTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.numNewTotal.TypeNumber = 0
+        Me.numNewTotal.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Number
         '
         'lblNewTotal
         '
@@ -151,7 +151,7 @@ Partial Class UpdateFuelTank
         Me.numNewCost.TabIndex = 3
         Me.numNewCost.Text = "0"
         Me.numNewCost.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.numNewCost.TypeNumber = 0
+        Me.numNewCost.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Number
         '
         'lblNewCost
         '
@@ -171,7 +171,7 @@ Partial Class UpdateFuelTank
         Me.numNewQuantity.TabIndex = 1
         Me.numNewQuantity.Text = "0"
         Me.numNewQuantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.numNewQuantity.TypeNumber = 0
+        Me.numNewQuantity.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Number
         '
         'lblNewQuantity
         '
@@ -206,7 +206,7 @@ Partial Class UpdateFuelTank
         Me.numCurrentTotal.TabIndex = 5
         Me.numCurrentTotal.Text = "0"
         Me.numCurrentTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.numCurrentTotal.TypeNumber = 0
+        Me.numCurrentTotal.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Number
         '
         'lblCurrentTotal
         '
@@ -226,7 +226,7 @@ Partial Class UpdateFuelTank
         Me.numCurrentCost.TabIndex = 3
         Me.numCurrentCost.Text = "0"
         Me.numCurrentCost.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.numCurrentCost.TypeNumber = 0
+        Me.numCurrentCost.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Number
         '
         'lblCurrentCost
         '
@@ -246,7 +246,7 @@ Partial Class UpdateFuelTank
         Me.numCurrentQuantity.TabIndex = 1
         Me.numCurrentQuantity.Text = "0"
         Me.numCurrentQuantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.numCurrentQuantity.TypeNumber = 0
+        Me.numCurrentQuantity.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Number
         '
         'lblCurrentQuantity
         '

@@ -82,25 +82,25 @@ Public Class UpdateFuelTank
         lblCurrentTotal.Text = clsFormLabels.TotalCost
 
         numCurrentCost.DecimalPlaces = 3
-        numCurrentCost.TypeNumber = 2
+        numCurrentCost.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Money
         numCurrentCost.Enabled = False
 
         numCurrentQuantity.DecimalPlaces = 2
-        numCurrentQuantity.TypeNumber = 1
+        numCurrentQuantity.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Decimal
         numCurrentQuantity.Enabled = False
 
         numCurrentTotal.DecimalPlaces = 2
-        numCurrentTotal.TypeNumber = 2
+        numCurrentTotal.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Money
         numCurrentTotal.Enabled = False
 
         numNewCost.DecimalPlaces = 3
-        numNewCost.TypeNumber = 2
+        numNewCost.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Money
 
         numNewQuantity.DecimalPlaces = 2
-        numNewQuantity.TypeNumber = 1
+        numNewQuantity.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Decimal
 
         numNewTotal.DecimalPlaces = 2
-        numNewTotal.TypeNumber = 2
+        numNewTotal.TypeNumber = FuelControls.FuelNumber.TypeNumbers.Money
         numNewTotal.Enabled = False
 
         ' The designer leaves this unchecked, so setting it raises CheckedChanged, which runs

@@ -274,4 +274,30 @@ Public Class FuelNumber
     End Get
   End Property
 
+  ''' <summary>
+  ''' Names of the TypeNumber values described above (019 calls this enum NumberFormat).
+  ''' </summary>
+  Public Enum TypeNumbers
+    [Integer] = 0
+    Number = 1
+    [Decimal] = 1
+    [Double] = 1
+    Money = 2
+  End Enum
+
+  ''' <summary>
+  ''' TypeNumbers.Integer for C#, where TypeNumber takes an Integer and an enum needs a cast.
+  ''' </summary>
+  Public NotInheritable Class [Type]
+    Public Const [Integer] As Integer = TypeNumbers.Integer
+  End Class
+
 End Class
+
+''' <summary>
+''' Names of the DecimalPlaces values used.
+''' </summary>
+Public Enum DecimalPlaces
+  One = 1
+  Three = 3
+End Enum

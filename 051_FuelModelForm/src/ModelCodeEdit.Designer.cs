@@ -83,7 +83,7 @@ namespace FuelModelForm
                 this.numMaxMPG.TabIndex = 8;
                 this.numMaxMPG.Text = "0";
                 this.numMaxMPG.TextAlign = global::System.Windows.Forms.HorizontalAlignment.Right;
-                this.numMaxMPG.TypeNumber = 0;
+                this.numMaxMPG.TypeNumber = FuelControls.FuelNumber.Type.Integer;
                 // 
                 // txtModelCode
                 // 
@@ -123,7 +123,7 @@ namespace FuelModelForm
                 this.numMinMPG.TabIndex = 6;
                 this.numMinMPG.Text = "0";
                 this.numMinMPG.TextAlign = global::System.Windows.Forms.HorizontalAlignment.Right;
-                this.numMinMPG.TypeNumber = 0;
+                this.numMinMPG.TypeNumber = FuelControls.FuelNumber.Type.Integer;
                 // 
                 // lblModelCode
                 // 

@@ -67,9 +67,9 @@ namespace FuelModelForm
 			txtModelCode.MaxLength = 30;
 			// Both limits accept whole numbers only, so fractional economy values cannot be
 			// entered.
-			numMaxMPG.TypeNumber = 0;
+			numMaxMPG.TypeNumber = FuelControls.FuelNumber.Type.Integer;
 			numMaxMPG.DecimalPlaces = 0;
-			numMinMPG.TypeNumber = 0;
+			numMinMPG.TypeNumber = FuelControls.FuelNumber.Type.Integer;
 			numMinMPG.DecimalPlaces = 0;
 		}   //end of SetControlProperties
 		
