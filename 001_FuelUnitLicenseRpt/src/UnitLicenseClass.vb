@@ -24,25 +24,25 @@ Public Class UnitLicenseClass
                 Select Case CurrentSortOrder
                     Case clsSortOrders.LicenseTypeCode
                         Me.ReportTitleText = clsReportNames.LicenseList & _
-                            " " & clsCrystalReportLabels.BY & " " & clsSortOrders.LicenseTypeCode
+                            " " & clsCrystalReportLabels.BY & clsSortOrders.LicenseTypeCode
                     Case clsSortOrders.TaxCode
                         Me.ReportTitleText = clsReportNames.LicenseList & _
-                            " " & clsCrystalReportLabels.BY & " " & clsSortOrders.TaxCode
+                            " " & clsCrystalReportLabels.BY & clsSortOrders.TaxCode
                     Case Else
                         Me.ReportTitleText = clsReportNames.LicenseList & _
-                            " " & clsCrystalReportLabels.BY & " " & clsSortOrders.UnitID
+                            " " & clsCrystalReportLabels.BY & clsSortOrders.UnitID
                 End Select
             Case Else
                 Select Case CurrentSortOrder
                     Case clsSortOrders.LicenseTypeCode
                         Me.ReportTitleText = clsReportNames.LicenseExpirationList & _
-                            " " & clsCrystalReportLabels.BY & " " & clsSortOrders.LicenseTypeCode
+                            " " & clsCrystalReportLabels.BY & clsSortOrders.LicenseTypeCode
                     Case clsSortOrders.TaxCode
                         Me.ReportTitleText = clsReportNames.LicenseExpirationList & _
-                            " " & clsCrystalReportLabels.BY & " " & clsSortOrders.TaxCode
+                            " " & clsCrystalReportLabels.BY & clsSortOrders.TaxCode
                     Case Else
                         Me.ReportTitleText = clsReportNames.LicenseExpirationList & _
-                            " " & clsCrystalReportLabels.BY & " " & clsSortOrders.UnitID
+                            " " & clsCrystalReportLabels.BY & clsSortOrders.UnitID
                 End Select
         End Select
 

@@ -57,7 +57,7 @@ Public Class ReportTests
 
         Assert.Equal({"UL-A", "UL-C"}, Column(rows, "UnitCode"))
         Assert.Equal({"LIC-UL-A", "LIC-UL-C"}, Column(rows, "LicenseNumber"))
-        Assert.Equal(names.LicenseList & " " & labels.BY & " " & sorts.UnitID, Header(report, "ReportName"))
+        Assert.Equal(names.LicenseList & " " & labels.BY & sorts.UnitID, Header(report, "ReportName"))
         Assert.Equal(labels.From & "  UL-A  -   UL-C", Header(report, "Criteria1"))
         Assert.Equal(labels.ActiveOnlyYes, Header(report, "Criteria2"))
     End Sub
