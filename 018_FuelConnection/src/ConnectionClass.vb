@@ -156,9 +156,12 @@ Public Class ConnectionClass
         objSQLTransaction = objSQLConnection.BeginTransaction()
     End Sub
 
+    ''' <summary>
+    ''' The committed transaction stays in SQLTransaction until disposed (RecoverFuel disposes it
+    ''' there); SqlCommand takes a completed transaction for none.
+    ''' </summary>
     Public Sub CommitSQLTransaction()
         objSQLTransaction.Commit()
-        objSQLTransaction = Nothing
     End Sub
 
     ''' <summary>
@@ -257,7 +260,7 @@ Public Class ConnectionClass
     End Property
 
     ''' <summary>
-    ''' The current transaction, Nothing when none is open.
+    ''' The current or last committed transaction; Nothing after a rollback or DisposeSQLTransaction.
     ''' </summary>
     Public ReadOnly Property SQLTransaction() As SqlTransaction
         Get

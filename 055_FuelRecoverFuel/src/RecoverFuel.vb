@@ -305,7 +305,7 @@ Public Class RecoverFuel
         Finally
 
             ' This runs after both commit and failure.
-            clsConn.DisposeSQLTransaction()
+            clsConn.SQLTransaction.Dispose()
 
             Cursor = Cursors.Default
 
