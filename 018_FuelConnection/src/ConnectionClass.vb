@@ -51,7 +51,6 @@ Public Class ConnectionClass
         Dim rdrSQL As SqlDataReader
         Dim intUserCount As Integer
         Dim strStoredPassword As String = Space(0)
-        Dim clsKey As New FuelSoftKey.ValidateKey
 
         ' A second sign-on with this class starts over on a new connection.
         DisposeSQLTransaction()
@@ -132,14 +131,6 @@ Public Class ConnectionClass
                 objSQLConnection.Close()
                 Return ConnectionErrors.BadPassword
             End If
-        End If
-
-        ' The licence flags come from the software key, when it is valid.
-        If clsKey.ValidKey Then
-            bBasicSystem = clsKey.BasicSystem
-            bNetworkSystem = clsKey.NetworkSystem
-            bMultiCompany = clsKey.MultiCompany
-            strFuelPumpKey = clsKey.FuelPumpKey
         End If
 
         ' This workstation is signed on; the main window deletes the row when it closes.
