@@ -192,7 +192,7 @@ partial class Session
         return null;
     }
 
-    /// <summary>System procedures: attach and the login/user procedures act on the catalog.</summary>
+    /// <summary>System procedures: sp_attach_db and sp_addlogin act on the catalog, sp_dboption does nothing; no other is found.</summary>
     Sql.Result Proc(List<Tok> t, int at, Dictionary<string, object> p)
     {
         string proc = t[at].S.ToLowerInvariant();
@@ -219,27 +219,11 @@ partial class Session
                     Sql.Exec(master, "INSERT INTO SysDatabases VALUES ($n, $f)", ("$n", db), ("$f", found));
                     return null;
                 }
-            case "sp_detach_db":
-                Sql.Exec(master, "DELETE FROM SysDatabases WHERE name = $n AND name <> 'master'", ("$n", Arg(0, "@dbname"))); return null;
             case "sp_addlogin":
                 if (Sql.Query(master, "SELECT 1 FROM SysLogins WHERE name = $n", ("$n", Arg(0, "@loginame"))).Count > 0)
                     throw new SqlError(15025, $"The server principal '{Arg(0, "@loginame")}' already exists.");
                 Sql.Exec(master, "INSERT INTO SysLogins VALUES ($n, $p, coalesce($d, 'master'))", ("$n", Arg(0, "@loginame")), ("$p", Arg(1, "@passwd") ?? ""), ("$d", Arg(2, "@defdb")));
                 return null;
-            case "sp_droplogin":
-                Sql.Exec(master, "DELETE FROM SysLogins WHERE name = $n", ("$n", Arg(0, "@loginame"))); return null;
-            case "sp_defaultdb":
-                Sql.Exec(master, "UPDATE SysLogins SET dbname = $d WHERE name = $n", ("$n", Arg(0, "@loginame")), ("$d", Arg(1, "@defdb"))); return null;
-            case "sp_grantlogin": case "sp_revokelogin": return null; // Windows logins: not possible here
-            case "sp_adduser": case "sp_grantdbaccess":
-                {
-                    string login = Arg(0, "@loginame"), user = Arg(1, proc == "sp_adduser" ? "@name_in_db" : "@name_in_db") ?? login;
-                    Sql.Exec(master, "DELETE FROM SysUsers WHERE dbname = $d AND name = $u; INSERT INTO SysUsers VALUES ($d, $u, $l)", ("$d", DbName), ("$u", user), ("$l", login));
-                    return null;
-                }
-            case "sp_dropuser": case "sp_revokedbaccess":
-                Sql.Exec(master, "DELETE FROM SysUsers WHERE dbname = $d AND name = $u", ("$d", DbName), ("$u", Arg(0, "@name_in_db"))); return null;
-            case "sp_addrolemember": case "sp_droprolemember": case "sp_addsrvrolemember": case "sp_password": return null;
             default: throw new SqlError(2812, $"Could not find stored procedure '{t[at].S}'.");
         }
     }

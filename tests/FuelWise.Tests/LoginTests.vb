@@ -71,7 +71,8 @@ Public Class LoginTests
         Dim link As String = Path.Combine(exeFolder, "FuelWiseVB.MDF")
         Dim original As String = Path.Combine(db.DataFolder, "FuelWiseVB.MDF")
         SqlConnection.ClearAllPools()
-        Master("EXEC sp_detach_db @p0", db.DatabaseName)
+        ' Without its row in the stand-in's catalog, the server no longer lists the database.
+        Master("DELETE FROM SysDatabases WHERE Name = @p0", db.DatabaseName)
         File.Delete(link)
         Process.Start("ln", "-s """ & original & """ """ & link & """").WaitForExit()
         Try
@@ -88,7 +89,7 @@ Public Class LoginTests
             Assert.Empty(answers.Seen)
         Finally
             SqlConnection.ClearAllPools()
-            Master("EXEC sp_detach_db @p0", db.DatabaseName)
+            Master("DELETE FROM SysDatabases WHERE Name = @p0", db.DatabaseName)
             Master("EXEC sp_attach_db @dbname = N'FuelWiseVB', @filename1 = @p0", original)
             File.Delete(link)
         End Try
