@@ -51,7 +51,6 @@ Public Class ConnectionClass
         Dim rdrSQL As SqlDataReader
         Dim intUserCount As Integer
         Dim strStoredPassword As String = Space(0)
-        Dim clsKey As New FuelSoftKey.ValidateKey
 
         ' A second sign-on with this class starts over on a new connection.
         DisposeSQLTransaction()
@@ -134,14 +133,6 @@ Public Class ConnectionClass
             End If
         End If
 
-        ' The licence flags come from the software key, when it is valid.
-        If clsKey.ValidKey Then
-            bBasicSystem = clsKey.BasicSystem
-            bNetworkSystem = clsKey.NetworkSystem
-            bMultiCompany = clsKey.MultiCompany
-            strFuelPumpKey = clsKey.FuelPumpKey
-        End If
-
         ' This workstation is signed on; the main window deletes the row when it closes.
         cmdSQL.Parameters.Clear()
         cmdSQL.CommandText = "INSERT INTO UserTable (Workstation) VALUES (HOST_NAME());"
@@ -156,9 +147,12 @@ Public Class ConnectionClass
         objSQLTransaction = objSQLConnection.BeginTransaction()
     End Sub
 
+    ''' <summary>
+    ''' The committed transaction stays in SQLTransaction until disposed (RecoverFuel disposes it
+    ''' there); SqlCommand takes a completed transaction for none.
+    ''' </summary>
     Public Sub CommitSQLTransaction()
         objSQLTransaction.Commit()
-        objSQLTransaction = Nothing
     End Sub
 
     ''' <summary>
@@ -257,7 +251,7 @@ Public Class ConnectionClass
     End Property
 
     ''' <summary>
-    ''' The current transaction, Nothing when none is open.
+    ''' The current or last committed transaction; Nothing after a rollback or DisposeSQLTransaction.
     ''' </summary>
     Public ReadOnly Property SQLTransaction() As SqlTransaction
         Get
