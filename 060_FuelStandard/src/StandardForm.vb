@@ -135,6 +135,9 @@ Public Class StandardForm
             clsData.ConnectionClass = clsConn
             clsData.CreateSQL()
 
+            ' The edit panel comes scaled to the font here; the window is kept big enough to hold it.
+            MinimumSize = New Size(Math.Max(MinimumSize.Width, levelOne_Edit.Width + Width - ClientSize.Width), _
+                                   Math.Max(MinimumSize.Height, levelOne_Edit.Height + Height - ClientSize.Height))
             levelOne_Edit.Dock = DockStyle.Fill
             Me.Controls.Add(levelOne_Edit)
             levelOne_Browse.Dock = DockStyle.Fill
@@ -154,6 +157,8 @@ Public Class StandardForm
             levelOne_Edit.InitializeEditControl(clsConn, bIsReadOnly)
 
             RaiseEvent LoadFormSettings()
+            ' The saved size may be smaller than the minimum, which Mono does not enforce by itself.
+            Size = New Size(Math.Max(Width, MinimumSize.Width), Math.Max(Height, MinimumSize.Height))
 
             levelOne_Browse.MakeActiveControl(True)
         Catch ex As Exception
