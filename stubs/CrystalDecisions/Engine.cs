@@ -82,6 +82,18 @@ namespace CrystalDecisions.CrystalReports.Engine
 
         public void PrintToPrinter(int nCopies, bool collated, int startPageN, int endPageN)
         {
+            var settings = new PrinterSettings();
+            if (!string.IsNullOrEmpty(printOptions.PrinterName))
+                settings.PrinterName = printOptions.PrinterName;
+            settings.Copies = (short)Math.Max(1, nCopies);
+            settings.Collate = collated;
+            Print(settings, startPageN, endPageN);
+        }
+
+        /// <summary>Prints the content and the rows to the printer of these settings (also the
+        /// viewer's Print button).</summary>
+        internal void Print(PrinterSettings settings, int startPageN, int endPageN)
+        {
             var lines = new List<string>(ContentLines());
             if (dataSource != null)
             {
@@ -96,10 +108,7 @@ namespace CrystalDecisions.CrystalReports.Engine
             using (var doc = new PrintDocument())
             using (var font = new Font(FontFamily.GenericMonospace, 8f))
             {
-                if (!string.IsNullOrEmpty(printOptions.PrinterName))
-                    doc.PrinterSettings.PrinterName = printOptions.PrinterName;
-                doc.PrinterSettings.Copies = (short)Math.Max(1, nCopies);
-                doc.PrinterSettings.Collate = collated;
+                doc.PrinterSettings = settings;
 
                 int next = 0;
                 int page = 1;

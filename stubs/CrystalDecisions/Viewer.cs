@@ -1,7 +1,9 @@
 // Plain stand-in for the commercial report engine's viewer control, written from the calls the
 // program makes; it is not that product. It shows what the ReportDocument keeps: the text objects
 // of the unsuppressed sections in section order, the parameter values, then the data rows in a
-// read-only grid.
+// read-only grid. ShowPrintButton shows a Print button: a print dialog, then the report printed
+// to the chosen printer as ReportDocument.PrintToPrinter prints it.
+using System;
 using System.Linq;
 using System.Windows.Forms;
 using CrystalDecisions.CrystalReports.Engine;
@@ -17,7 +19,9 @@ namespace CrystalDecisions.Windows.Forms
     {
         private readonly TextBox header = new TextBox();
         private readonly DataGridView grid = new DataGridView();
+        private readonly ToolStrip toolbar = new ToolStrip();
         private object reportSource;
+        private bool showPrintButton;
 
         public CrystalReportViewer()
         {
@@ -29,8 +33,15 @@ namespace CrystalDecisions.Windows.Forms
             grid.AllowUserToAddRows = false;
             grid.AllowUserToDeleteRows = false;
             grid.Dock = DockStyle.Fill;
+            toolbar.Dock = DockStyle.Top;
+            toolbar.Visible = false;
+            var print = new ToolStripButton("Print");
+            print.Name = "btnPrint";
+            print.Click += PrintReport;
+            toolbar.Items.Add(print);
             Controls.Add(grid);
             Controls.Add(header);
+            Controls.Add(toolbar);
         }
 
         public int ActiveViewIndex { get; set; }
@@ -44,7 +55,15 @@ namespace CrystalDecisions.Windows.Forms
         public bool ShowGotoPageButton { get; set; }
         public bool ShowGroupTreeButton { get; set; }
         public bool ShowPageNavigateButtons { get; set; }
-        public bool ShowPrintButton { get; set; }
+        public bool ShowPrintButton
+        {
+            get { return showPrintButton; }
+            set
+            {
+                showPrintButton = value;
+                toolbar.Visible = value;
+            }
+        }
         public bool ShowRefreshButton { get; set; }
         public bool ShowTextSearchButton { get; set; }
         public bool ShowZoomButton { get; set; }
@@ -61,6 +80,26 @@ namespace CrystalDecisions.Windows.Forms
                 header.Lines = lines;
                 header.Height = (lines.Length + 1) * header.Font.Height + 8;
                 grid.DataSource = report == null ? null : report.DataSource;
+            }
+        }
+
+        private void PrintReport(object sender, EventArgs e)
+        {
+            var report = reportSource as ReportDocument;
+            if (report == null)
+                return;
+            using (var dialog = new PrintDialog())
+            {
+                if (dialog.ShowDialog(this) != DialogResult.OK)
+                    return;
+                try
+                {
+                    report.Print(dialog.PrinterSettings, 0, 0);
+                }
+                catch (Exception ex)
+                {
+                    MessageBox.Show(this, ex.Message, "Print", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                }
             }
         }
     }

@@ -180,6 +180,30 @@ Public Class ReportTests
         Assert.Equal(labels.ActiveOnlyNo, Header(report, "Criteria2"))
     End Sub
 
+    ''' <summary>The viewer Preview opens shows a Print button; it opens the print dialog, and Cancel prints nothing.</summary>
+    <Fact>
+    Public Sub PreviewPrintButtonOpensThePrintDialogAndCancelPrintsNothing()
+        Dim frm As New FuelBasicrRpts.BasicReport With {.Name = "Tax Code List", .ConnectionClass = conn}
+        Dim dialogs As New List(Of String)
+        Using answers As New ModalAnswerer With {.OnDialog = Sub(f)
+                                                                 dialogs.Add(f.Text)
+                                                                 f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
+                                                             End Sub}
+            frm.Show()
+            CType(frm.Controls("ToolStrip1"), ToolStrip).Items("btnPreview").PerformClick()
+            Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer)().Last()
+            Dim engineViewer = viewer.Controls.OfType(Of CrystalDecisions.Windows.Forms.CrystalReportViewer)().Single()
+            Dim print = engineViewer.Controls.OfType(Of ToolStrip)().Single().Items("btnPrint")
+            Assert.True(print.Visible)
+            print.PerformClick()
+            viewer.Close()
+            frm.Close()
+            ' Printing here (no printer) would fail with an error message.
+            Assert.Equal({"Print"}, dialogs)
+            Assert.Empty(answers.Seen)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("Type Fluid Code List", "TypeFluidCode")>
     <InlineData("Model Code List", "ModelCode")>
