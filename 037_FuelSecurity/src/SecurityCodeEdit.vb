@@ -101,6 +101,10 @@ Public Class SecurityCodeEdit
 
     Private Sub SecurityCodeEdit_CanSaveRecordEvent() Handles Me.CanSaveRecordEvent
         ValidateChildren()
+        ' Mono's ValidateChildren leaves a grid's ticked box uncommitted.
+        For Each dgv In {dgvTablePermissions, dgvReports, dgvUtilities}
+            dgv.EndEdit()
+        Next
         ValidatePasswords()
     End Sub
 

@@ -218,10 +218,11 @@ Public Class TableScreenTests
         End Using
     End Sub
 
-    ''' <summary>Unit Master Table (007): add, find and edit a unit (units are deleted by a utility).</summary>
+    ''' <summary>Unit Master Table (007): opens at least at its minimum size; add, find and edit a unit (units are deleted by a utility).</summary>
     <Fact>
     Public Sub UnitMasterTable_AddFindEdit()
         Using s As New TableScreen(db, New FuelUnitMaster.UnitMasterForm, "Unit Master Table")
+            Assert.True(s.Child.Width >= 850 AndAlso s.Child.Height >= 490, s.Child.Size.ToString())
             s.Click("toolBrowse", "btnNew")
             s.Find(Of FuelTextBox)("txtUnitID").Text = "T7 TRUCK"
             For Each list In {"listStatusCode", "listManufacturer", "listModel", "listDepartment", "listLocation", "listEmployee", "listTax", "listTypeFuel"}

@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Reflection
 Imports CrystalDecisions.Windows.Forms
 Imports FuelConnection
 Imports FuelControls
@@ -70,10 +71,18 @@ Public Class TableScreensBTests
         End Using
     End Sub
 
-    ''' <summary>Sets a permission row of a grid of the security edit screen, as ticking its box does.</summary>
+    ''' <summary>Ticks or clears a permission box of a grid of the security edit screen with the mouse.</summary>
     Private Shared Sub SetPermission(s As TableScreen, grid As String, item As String, column As String, value As Boolean)
-        Dim rows = CType(s.Find(Of DataGridView)(grid).DataSource, BindingSource).List.OfType(Of DataRowView)()
-        rows.Single(Function(r) CStr(r("SecurityItem")) = item).Row(column) = value
+        Dim dgv = s.Find(Of DataGridView)(grid)
+        s.Find(Of TabControl)("TabControl1").SelectedTab = CType(dgv.Parent, TabPage)
+        Dim index = Function(name As String) dgv.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.DataPropertyName = name).Index
+        Dim cell = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(index("SecurityItem")).Value) = item).Cells(index(column))
+        Assert.NotEqual(value, CBool(cell.Value))
+        Dim box = dgv.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+        For Each handler In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {click})
+        Next
     End Sub
 
     <Fact>
@@ -124,6 +133,17 @@ Public Class TableScreensBTests
                 db.Scalar("Delete From " & table & " Where SecurityID = @p0", id)
             Next
         End Try
+    End Sub
+
+    ''' <summary>Closing the Security Master Table closes just that window (037 Deactivate).</summary>
+    <Fact>
+    Public Sub SecurityScreenCloses()
+        Using s As New TableScreen(db, New FuelSecurity.SecurityCodeForm, "Security Master Table")
+            s.Child.Close()
+            Application.DoEvents()
+            Assert.True(s.Child.IsDisposed)
+            Assert.True(s.Main.Visible)
+        End Using
     End Sub
 
     <Fact>

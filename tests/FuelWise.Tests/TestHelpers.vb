@@ -55,6 +55,8 @@ Friend Module TestHelpers
     ''' </summary>
     Sub Settle()
         If Not installed Then
+            ' The run saves the programs' settings in a folder of its own: each run starts as a new user.
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", IO.Path.Combine(IO.Path.GetTempPath(), "fuelwise-settings-" & Guid.NewGuid().ToString("N")))
             AddHandler Application.ThreadException, Sub(sender, e) Errors.Add(e.Exception.ToString())
             installed = True
         End If
