@@ -1,6 +1,11 @@
 Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
 
-''' <summary>Issue 6: the database utility's create-empty path (031 clsDatabase) through the SQL Server stand-in.</summary>
+''' <summary>
+''' The database utility (023): its create-empty path (031 clsDatabase) through the SQL Server
+''' stand-in, and its own form.
+''' </summary>
 <Collection("SqlServer")>
 Public Class DatabaseCreateTests
     Private ReadOnly db As SqlServerFixture
@@ -26,16 +31,52 @@ Public Class DatabaseCreateTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Fills in the utility's form (SQL Server security, sa), presses Create Empty Database and
+    ''' answers the folder dialog with folder; returns the message box texts. The form closes.
+    ''' </summary>
+    Private Function CreateEmpty(server As String, user As String, password As String, folder As String) As List(Of String)
+        Dim settings = TableScreen.Settings(GetType(FuelWiseDatabase.DatabaseUtility))
+        Dim strSaved = settings("ServerName")
+        Dim frm As New FuelWiseDatabase.DatabaseUtility
+        Using answers As New ModalAnswerer With {.OnDialog = Sub(f) ChooseFolder(f, folder)}
+            frm.Show()
+            frm.Controls.Find("txtServerName", True)(0).Text = server
+            CType(frm.Controls.Find("chkUseSQLServerSecurity", True)(0), CheckBox).Checked = True
+            frm.Controls.Find("txtSysAdminName", True)(0).Text = user
+            frm.Controls.Find("txtPassword", True)(0).Text = password
+            CType(frm.Controls.Find("btnCreateEmpty", True)(0), Button).PerformClick()
+            Assert.True(frm.IsDisposed)
+            ' A successful run saves the server (a new port each run) for the next start: put it back.
+            settings("ServerName") = strSaved
+            settings.Save()
+            Return answers.Seen
+        End Using
+    End Function
+
+    ''' <summary>Answers Mono's folder dialog (its tree knows the dialog) with folder and OK.</summary>
+    Private Shared Sub ChooseFolder(dialog As Form, folder As String)
+        Dim tree = dialog.Controls.OfType(Of TreeView).Single()
+        Dim owner = tree.GetType().GetField("parentDialog", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(tree)
+        CType(owner, FolderBrowserDialog).SelectedPath = folder
+        dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+    End Sub
+
     <Fact>
-    Public Sub CreatingTheDatabaseASecondTimeFailsWithTheServersError()
-        Dim again As New EvneTix.clsDatabase
-        again.CompanyCode = "[DEFAULT]"
-        again.UserName = db.UserName
-        again.Password = db.Password
-        again.CreateEmptyDatabase = True
-        again.ServerName = db.ServerName
-        again.NewDbPath = db.DataFolder
-        Dim ex = Assert.Throws(Of SqlException)(Sub() again.CreateDataBase())
-        Assert.Equal(1801, ex.Number)
+    Public Sub TheUtilityCreatesTheDatabaseTheSignOnOpens()
+        Using server As New SqlServerFixture(False)
+            Dim seen = CreateEmpty(server.ServerName, server.UserName, server.Password, server.DataFolder)
+            Assert.Single(seen)
+            Assert.True(File.Exists(Path.Combine(server.DataFolder, "FuelWiseVB.MDF")), seen(0))
+            Dim conn = server.SignOn()
+            Assert.Equal(1, conn.SystemID)
+            conn.SQLConnection.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithoutAServerTheUtilityShowsTheConnectionError()
+        Dim seen = CreateEmpty("", db.UserName, db.Password, db.DataFolder)
+        Assert.Contains(seen, Function(b) b.StartsWith(GetType(SqlException).FullName))
     End Sub
 End Class

@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Diagnostics
 
 ''' <summary>
-''' Issue 10: the main program's start. Each test signs on through 011 LoginForm's own OK button, as
+''' The main program's start. Each test signs on through 011 LoginForm's own OK button, as
 ''' the application framework shows it; message boxes are answered and their texts kept.
 ''' </summary>
 <Collection("SqlServer")>
@@ -46,17 +46,6 @@ Public Class LoginTests
         Return Application.OpenForms.OfType(Of FuelMainForm.MainForm)().SingleOrDefault()
     End Function
 
-    Private Shared Function Menu(main As Form, name As String) As ToolStripItem
-        Dim items As New List(Of ToolStripItem)(main.MainMenuStrip.Items.Cast(Of ToolStripItem)())
-        Dim i As Integer = 0
-        While i < items.Count
-            If items(i).Name = name Then Return items(i)
-            If TypeOf items(i) Is ToolStripMenuItem Then items.AddRange(CType(items(i), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)())
-            i += 1
-        End While
-        Return Nothing
-    End Function
-
     Private Sub Master(sql As String, ParamArray values() As Object)
         Using cn As New SqlConnection(db.ConnectionString.Replace("Initial Catalog=" & db.DatabaseName, "Initial Catalog=master"))
             cn.Open()
@@ -81,7 +70,7 @@ Public Class LoginTests
                 Assert.StartsWith("FuelWise VB - [DEFAULT]", main.Text)
                 ' [DEFAULT] asks for reminders and has no users, so everything is granted.
                 Assert.Contains(main.MdiChildren, Function(f) f.Name = "Show Reminders Window")
-                Assert.True(Menu(main, "mnuUnitMasterTable").Enabled)
+                Assert.True(TableScreen.MenuItem(main, "mnuUnitMasterTable").Enabled)
             Finally
                 main.Close()
             End Try
@@ -104,11 +93,11 @@ Public Class LoginTests
         Dim main = SignOn("LOGINTEST", "CLERK", "PW1")
         Try
             Assert.NotNull(main)
-            Assert.True(Menu(main, "mnuFluidTicketEntryTable").Enabled)
-            Assert.False(Menu(main, "mnuPostedFluidTicketTable").Enabled)
-            Assert.False(Menu(main, "mnuUnitMasterTable").Enabled)
-            Assert.False(Menu(main, "mnuEmployeeMasterReports").Enabled)
-            Assert.False(Menu(main, "mnuShowReminders").Enabled)
+            Assert.True(TableScreen.MenuItem(main, "mnuFluidTicketEntryTable").Enabled)
+            Assert.False(TableScreen.MenuItem(main, "mnuPostedFluidTicketTable").Enabled)
+            Assert.False(TableScreen.MenuItem(main, "mnuUnitMasterTable").Enabled)
+            Assert.False(TableScreen.MenuItem(main, "mnuEmployeeMasterReports").Enabled)
+            Assert.False(TableScreen.MenuItem(main, "mnuShowReminders").Enabled)
             Assert.False(CType(main.Controls.Find("toolMain", True).Single(), ToolStrip).Items("btnUnitMaster").Available)
             ' The company asks for reminders, but he may not see them.
             Assert.Empty(main.MdiChildren)

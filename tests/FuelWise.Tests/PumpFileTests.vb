@@ -2,7 +2,7 @@ Imports System.IO
 Imports FuelConnection
 
 ''' <summary>
-''' Issue 11: behind the licence gate, each pump file reader of 005 imports a small file into
+''' Behind the licence gate, each pump file reader of 005 imports a small file into
 ''' FluidTicketEntryTable the way ImportFuelFile does once a reader is chosen: the file is picked in
 ''' the open-file dialog, copied, described by schema.ini (or its header row) and read through the
 ''' ODBC text driver stand-in (stubs/OdbcText). Hose 71 feeds tank PUMPFILE; hose 99 is unknown.

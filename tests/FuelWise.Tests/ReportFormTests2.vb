@@ -2,9 +2,10 @@ Imports FuelConnection
 Imports FuelStrings
 
 ''' <summary>
-''' Issue 8 (second half): each report form opened as the main window opens it, options chosen on
-''' its controls, Preview clicked; the report class it joins runs against the SQL Server stand-in
-''' and the test reads the rows and the title/criteria text objects of the report in the viewer.
+''' The report forms 036, 038, 041, 042, 043, 047, 048 and 066, each opened as the main window opens
+''' it, options chosen on its controls, Preview clicked; the report class it joins runs against the
+''' SQL Server stand-in and the test reads the rows and the title/criteria text objects of the
+''' report in the viewer.
 ''' </summary>
 <Collection("SqlServer")>
 Public Class ReportFormTests2

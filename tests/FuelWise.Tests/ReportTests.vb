@@ -3,7 +3,7 @@ Imports FuelConnection
 Imports FuelStrings
 
 ''' <summary>
-''' Issue 8 (first half): the report forms 001, 002, 008, 015, 017, 021, 022 and 026, opened as the
+''' The report forms 001, 002, 008, 015, 017, 021, 022 and 026, opened as the
 ''' main window opens them, with options chosen on their controls and Preview clicked. The report
 ''' class each form joins reads the rows the test entered through the SQL Server stand-in; the test
 ''' reads the rows and the title/criteria text objects of the report the viewer shows.

@@ -35,6 +35,11 @@ Public Class SqlServerFixture
     Private ReadOnly serversBefore As Integer = Servers()
 
     Public Sub New()
+        Me.New(True)
+    End Sub
+
+    ''' <summary>A server of its own; without createDatabase it holds no FuelWiseVB yet.</summary>
+    Friend Sub New(createDatabase As Boolean)
         Directory.CreateDirectory(DataFolder)
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
@@ -55,6 +60,7 @@ Public Class SqlServerFixture
         server.BeginErrorReadLine()
         Try
             WaitForPort(port)
+            If Not createDatabase Then Return
             Dim builder As New EvneTix.clsDatabase
             builder.CompanyCode = "[DEFAULT]"
             builder.UserName = UserName

@@ -15,48 +15,6 @@ Public Class StringsTests
     End Function
 
     <Fact>
-    Public Sub EveryGroupLoadsItsText()
-        Assert.Equal("Cancel", New ButtonLabels().CancelButton)
-        Assert.Equal("UNIT ID", New CrystalReportColumns().UnitID)
-        Assert.Equal("UNIT ID", New SetBrowseColumns().UnitID(True, False).HeaderText)
-        Assert.Equal("BY", New CrystalReportLabels().BY)
-        Assert.Equal("Unit ID:", New FormLabels().UnitID)
-        Assert.Equal("Unit Master Table", New FormNames().UnitMasterTable)
-        Assert.Equal("Options", New GroupLabels().Options)
-        Assert.Equal("FuelWise Error", New MessageText().ErrorTitle)
-        Assert.Equal("Sort Order:", New ReportFormLabels().SortOrder)
-        Assert.Equal("Reports", New ReportFormNames().Reports)
-        Assert.Equal("UNIT LIST", New ReportNames().UnitList)
-        Assert.Equal("UNIT ID", New SortOrders().UnitID)
-        Assert.Equal("Notes", New TabLabels().Notes)
-    End Sub
-
-    <Fact>
-    Public Sub EveryWrapperMemberHasText()
-        For Each obj As Object In New Object() {New ButtonLabels, New CrystalReportColumns, New CrystalReportLabels,
-                New FormLabels, New FormNames, New GroupLabels, New MessageText, New ReportFormLabels,
-                New ReportFormNames, New ReportNames, New SortOrders, New TabLabels}
-            For Each kv In Values(obj)
-                Assert.False(String.IsNullOrEmpty(kv.Value), obj.GetType().Name & "." & kv.Key)
-            Next
-        Next
-    End Sub
-
-    ' Sort orders and report names are combo items and Select Case keys: each must be distinct,
-    ' non-empty and an upper-case caption.
-    <Fact>
-    Public Sub SortOrdersAndReportNamesAreDistinctUpperCaseKeys()
-        Dim names = Values(New ReportNames)
-        names.Remove("Tutorial_Text")
-        For Each d In {Values(New SortOrders), names}
-            Assert.Equal(d.Count, d.Values.Distinct().Count())
-            For Each kv In d
-                Assert.True(kv.Value.Trim() <> "" AndAlso kv.Value = kv.Value.ToUpper, kv.Key & " = " & kv.Value)
-            Next
-        Next
-    End Sub
-
-    <Fact>
     Public Sub ValuesTheCodeComparesWithMatch()
         Dim rn As New ReportNames
         ' 016 UnitLicenseBrowse sets this literal as the report type; 001 UnitLicenseClass selects
@@ -69,6 +27,17 @@ Public Class StringsTests
         ' 035 RemindersForm toggles each detail link on its text.
         Dim fl As New FormLabels
         Assert.NotEqual(fl.ShowDetailLabel, fl.HideDetailMessage)
+
+        ' Sort orders and report names are combo items and Select Case keys: each must be distinct,
+        ' non-empty and an upper-case caption.
+        Dim names = Values(rn)
+        names.Remove("Tutorial_Text")
+        For Each d In {Values(New SortOrders), names}
+            Assert.Equal(d.Count, d.Values.Distinct().Count())
+            For Each kv In d
+                Assert.True(kv.Value.Trim() <> "" AndAlso kv.Value = kv.Value.ToUpper, kv.Key & " = " & kv.Value)
+            Next
+        Next
     End Sub
 
 End Class

@@ -92,6 +92,23 @@ Friend Class TableScreen
         End Function
     End Class
 
+    ''' <summary>The item of that name in the main window's menus.</summary>
+    Public Shared Function MenuItem(main As Form, name As String) As ToolStripItem
+        Dim items As New List(Of ToolStripItem)(main.MainMenuStrip.Items.Cast(Of ToolStripItem)())
+        Dim i As Integer = 0
+        While i < items.Count
+            If items(i).Name = name Then Return items(i)
+            If TypeOf items(i) Is ToolStripMenuItem Then items.AddRange(CType(items(i), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)())
+            i += 1
+        End While
+        Return Nothing
+    End Function
+
+    ''' <summary>My.Settings (the user settings file) of the part that holds type t.</summary>
+    Public Shared Function Settings(t As Type) As Configuration.ApplicationSettingsBase
+        Return CType(t.Assembly.GetType(t.Namespace & ".My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Child.Close()
         Main.Close()

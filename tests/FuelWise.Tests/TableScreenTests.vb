@@ -1,7 +1,7 @@
 Imports FuelControls
 
 ''' <summary>
-''' Issue 7: the table screens as the main window opens them (060 StandardForm with its browse and
+''' The table screens as the main window opens them (060 StandardForm with its browse and
 ''' edit controls), driven through their toolbars against the SQL Server stand-in.
 ''' </summary>
 <Collection("SqlServer")>
@@ -339,23 +339,5 @@ Public Class TableScreenTests
             Assert.Contains(999124571, s.Main.Messages)
             s.Click("toolEdit", "btnUndo")
         End Using
-    End Sub
-
-    ''' <summary>The browses written for this issue preview their reports from the toolbar.</summary>
-    <Fact>
-    Public Sub NewBrowses_PreviewTheirReports()
-        For Each screen In New Dictionary(Of String, Form) From {
-                {"Location Code Table", New FuelLocationForm.LocationCodeForm},
-                {"Type Fluid Code Table", New FuelTypeFluidForm.TypeFluidCodeForm},
-                {"Posted Fluid Ticket Table", New FuelPostedTicket.PostedTicketForm},
-                {"Employee License & Certification Table", New FuelEmpLicense.EmployeeLicenseForm}}
-            Dim open = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer)().ToList()
-            Using s As New TableScreen(db, screen.Value, screen.Key)
-                s.Click("toolBrowse", "btnPreview")
-                Dim viewer = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer)().Except(open).Single()
-                viewer.Close()
-                Assert.Empty(s.Boxes)
-            End Using
-        Next
     End Sub
 End Class

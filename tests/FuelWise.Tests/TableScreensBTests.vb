@@ -4,7 +4,7 @@ Imports FuelConnection
 Imports FuelControls
 
 ''' <summary>
-''' Issue 7 (table screens B): the model, hose, security and system control screens opened as the
+''' Table screens, second part: the model, hose, security and system control screens opened as the
 ''' main window opens them (TableScreen) and driven through their toolbars against the stand-in.
 ''' </summary>
 <Collection("SqlServer")>

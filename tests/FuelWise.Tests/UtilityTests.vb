@@ -135,14 +135,120 @@ Public Class UtilityTests
         Dim intUnitID As Integer = AddUnit(conn, "UTCODES", 0)
         db.Scalar("Update UnitMasterTable Set DepartmentID = @p0 Where UnitID = @p1", intDelete, intUnitID)
 
-        Dim clsDelete As New FuelDeleteCodes.DepartmentCodeTable
-        clsDelete.ConnectionClass = conn
-        clsDelete.CodeToKeep = intKeep
-        clsDelete.CodeToDelete = intDelete
-        clsDelete.ExecuteDelete()
-
+        Using answers As New ModalAnswerer
+            OnMainWindow(conn, Sub(main)
+                                   Menu(main, "mnuDeleteMasterCodes")
+                                   Dim frm = main.MdiChildren.OfType(Of FuelDeleteCodes.DeleteCodes).Single()
+                                   CType(frm.Controls.Find("cmbSelectTable", True)(0), ComboBox).SelectedItem = "Department Code Table"
+                                   EnterCode(frm, "listCodeToKeep", "UTKEEP")
+                                   EnterCode(frm, "listCodeToDelete", "UTDROP")
+                                   Click(frm, "btnDeleteCode")
+                               End Sub)
+            Assert.Empty(answers.Seen)
+        End Using
         Assert.Equal(intKeep, CInt(db.Scalar("Select DepartmentID From UnitMasterTable Where UnitID = @p0", intUnitID)))
         Assert.Equal(0, CInt(db.Scalar("Select Count(*) From DepartmentCodeTable Where DepartmentID = @p0", intDelete)))
+    End Sub
+
+    <Fact>
+    Public Sub ImportWithoutAPumpKeyImportsNothing()
+        Dim strTickets As String = "Select Count(*) From FluidTicketEntryTable"
+        Dim intTickets As Integer = CInt(db.Scalar(strTickets))
+        Using answers As New ModalAnswerer
+            OnMainWindow(db.SignOn(), Sub(main)
+                                          Menu(main, "mnuFuelPumpInterface")
+                                          Dim frm = main.MdiChildren.OfType(Of FuelInterface.frmImportTickets).Single()
+                                          Click(frm, "btnImportTickets")
+                                          Assert.True(frm.Visible)
+                                      End Sub)
+            Assert.Empty(answers.Seen)
+        End Using
+        Assert.Equal(intTickets, CInt(db.Scalar(strTickets)))
+    End Sub
+
+    <Fact>
+    Public Sub AWrongSoftwareKeyIsRefusedAndTheMainWindowStaysAsItWas()
+        Dim settings = TableScreen.Settings(GetType(FuelSoftKey.ValidateKey))
+        Dim strSaved = settings("SoftwareKey")
+        Try
+            Using answers As New ModalAnswerer With {.OnDialog = Sub(f)
+                                                                     f.Controls.Find("txtSoftwareKey", True)(0).Text = "NOT-A-VALID-KEY-XYZ"
+                                                                     Click(f, "btnOK")
+                                                                     Click(f, "btnCancel")
+                                                                 End Sub}
+                OnMainWindow(db.SignOn(), Sub(main)
+                                              Dim item = TableScreen.MenuItem(main, "mnuFuelPumpInterface")
+                                              Menu(main, "mnuChangeSoftwareKey")
+                                              Assert.Empty(Application.OpenForms.OfType(Of FuelSoftKey.ChangeSoftwareKey))
+                                              Assert.True(item.Enabled)
+                                          End Sub)
+                Assert.Equal({New FuelStrings.MessageText().MustEnterSoftwareKey}, answers.Seen)
+            End Using
+        Finally
+            settings("SoftwareKey") = strSaved
+            settings.Save()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ShrinkNowSetsTheLastShrinkDate()
+        Dim strLast As String = "Select LastCompactDate From SystemControlTable Where SystemCode = '[DEFAULT]'"
+        db.Scalar("Update SystemControlTable Set LastCompactDate = @p0 Where SystemCode = '[DEFAULT]'", Today.AddDays(-30))
+        Using answers As New ModalAnswerer
+            OnMainWindow(db.SignOn(), Sub(main)
+                                          Menu(main, "mnuDatabaseMaintenance")
+                                          Click(main.MdiChildren.OfType(Of FuelBackup.BackupForm).Single(), "btnShrinkNow")
+                                      End Sub)
+            Assert.Equal({New FuelStrings.MessageText().ShrinkComplete}, answers.Seen)
+        End Using
+        Assert.Equal(Today, CDate(db.Scalar(strLast)).Date)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramsVersion()
+        Dim strShown As String = Nothing
+        Using answers As New ModalAnswerer With {.OnDialog = Sub(f)
+                                                                 strShown = f.Text & "|" & f.Controls.Find("lblVersion", True)(0).Text
+                                                                 Click(f, "btnOK")
+                                                             End Sub}
+            OnMainWindow(db.SignOn(), Sub(main) Menu(main, "mnuAboutFuelWiseVB"))
+            Assert.Empty(answers.Seen)
+        End Using
+        Assert.Equal(New FuelStrings.FormNames().AboutFuelWiseVB & "|" & New FuelStrings.FormLabels().Version &
+                     GetType(FuelAbout.AboutFuelWise).Assembly.GetName().Version.ToString, strShown)
+    End Sub
+
+    <Fact>
+    Public Sub ShowTutorialBringsThePanelBackForTheNextStartToo()
+        Dim settings = TableScreen.Settings(GetType(FuelMainForm.MainForm))
+        Dim bSaved = settings("ShowTutorial")
+        Try
+            OnMainWindow(db.SignOn(), Sub(main)
+                                          Dim panel = main.Controls.Find("panelTutorial", True)(0)
+                                          Click(main, "btnHideTutorial")
+                                          Assert.False(panel.Visible)
+                                          Menu(main, "mnuShowTutorial")
+                                          Assert.True(panel.Visible)
+                                      End Sub)
+            settings.Reload()
+            Assert.True(CBool(settings("ShowTutorial")))
+        Finally
+            settings("ShowTutorial") = bSaved
+            settings.Save()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ArrangeWindowsCascadesTheOpenWindows()
+        OnMainWindow(db.SignOn(), Sub(main)
+                                      Menu(main, "mnuDatabaseMaintenance")
+                                      Menu(main, "mnuFuelPumpInterface")
+                                      Dim both = {main.MdiChildren.OfType(Of FuelBackup.BackupForm).Single(), main.MdiChildren.OfType(Of FuelInterface.frmImportTickets).Single()}
+                                      Assert.Equal(both(0).Location, both(1).Location)
+                                      Menu(main, "mnuArrangeWindows")
+                                      Dim places = main.MdiChildren.Select(Function(f) f.Location).ToList()
+                                      Assert.Equal(places.Count, places.Distinct().Count())
+                                  End Sub)
     End Sub
 
     <Fact>
@@ -167,6 +273,26 @@ Public Class UtilityTests
     End Sub
 
 #Region "Helpers"
+    ''' <summary>
+    ''' Opens the main window on conn as the sign-on hands it over (its Load opens the reminders
+    ''' window, if the company asks for it), runs steps on it and closes it.
+    ''' </summary>
+    Private Shared Sub OnMainWindow(ByVal conn As ConnectionClass, ByVal steps As Action(Of FuelMainForm.MainForm))
+        Dim main As New FuelMainForm.MainForm With {.ConnectionClass = conn}
+        main.Show()
+        Try
+            steps(main)
+        Finally
+            main.Close()
+            Assert.True(main.IsDisposed, "the main window stays open: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name)))
+        End Try
+    End Sub
+
+    ''' <summary>Clicks the main window's menu item of that name.</summary>
+    Private Shared Sub Menu(ByVal main As Form, ByVal strItem As String)
+        TableScreen.MenuItem(main, strItem).PerformClick()
+    End Sub
+
     Private Function AddUnit(ByVal conn As ConnectionClass, ByVal strCode As String, ByVal decOdometer As Decimal) As Integer
         db.Scalar("Insert Into UnitMasterTable (SystemID, UnitCode, PrimaryMeter, LastOdometer) Values (@p0, @p1, 'ODOMETER', @p2)", conn.SystemID, strCode, decOdometer)
         Return CInt(db.Scalar("Select UnitID From UnitMasterTable Where UnitCode = @p0", strCode))
