@@ -36,20 +36,19 @@ Public Class DatabaseCreateTests
     ''' answers the folder dialog with folder; returns the message box texts. The form closes.
     ''' </summary>
     Private Function CreateEmpty(server As String, user As String, password As String, folder As String) As List(Of String)
-        Dim settings = TableScreen.Settings(GetType(FuelWiseDatabase.DatabaseUtility))
-        Dim strSaved = settings("ServerName")
         Dim frm As New FuelWiseDatabase.DatabaseUtility
         Using answers As New ModalAnswerer With {.OnDialog = Sub(f) ChooseFolder(f, folder)}
-            frm.Show()
-            frm.Controls.Find("txtServerName", True)(0).Text = server
-            CType(frm.Controls.Find("chkUseSQLServerSecurity", True)(0), CheckBox).Checked = True
-            frm.Controls.Find("txtSysAdminName", True)(0).Text = user
-            frm.Controls.Find("txtPassword", True)(0).Text = password
-            CType(frm.Controls.Find("btnCreateEmpty", True)(0), Button).PerformClick()
-            Assert.True(frm.IsDisposed)
             ' A successful run saves the server (a new port each run) for the next start: put it back.
-            settings("ServerName") = strSaved
-            settings.Save()
+            TableScreen.KeepSetting(GetType(FuelWiseDatabase.DatabaseUtility), "ServerName",
+                                    Sub()
+                                        frm.Show()
+                                        frm.Controls.Find("txtServerName", True)(0).Text = server
+                                        CType(frm.Controls.Find("chkUseSQLServerSecurity", True)(0), CheckBox).Checked = True
+                                        frm.Controls.Find("txtSysAdminName", True)(0).Text = user
+                                        frm.Controls.Find("txtPassword", True)(0).Text = password
+                                        CType(frm.Controls.Find("btnCreateEmpty", True)(0), Button).PerformClick()
+                                    End Sub)
+            Assert.True(frm.IsDisposed)
             Return answers.Seen
         End Using
     End Function

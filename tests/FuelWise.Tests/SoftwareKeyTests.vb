@@ -3,18 +3,13 @@ Imports FuelSoftKey
 Public Class SoftwareKeyTests
     <Fact>
     Public Sub MalformedKeyIsRefusedAndCleared()
-        Dim settings = TableScreen.Settings(GetType(ValidateKey))
-        Dim strSaved = settings("SoftwareKey")
-        Try
-            Dim clsKey As New ValidateKey
-            clsKey.ChangeKey("NOT-A-KEY")
-            Assert.False(clsKey.ValidKey)
-            Assert.False(clsKey.BasicSystem)
-            settings.Reload()
-            Assert.Equal("", CStr(settings("SoftwareKey")))
-        Finally
-            settings("SoftwareKey") = strSaved
-            settings.Save()
-        End Try
+        TableScreen.KeepSetting(GetType(ValidateKey), "SoftwareKey", Sub(settings)
+                                                                           Dim clsKey As New ValidateKey
+                                                                           clsKey.ChangeKey("NOT-A-KEY")
+                                                                           Assert.False(clsKey.ValidKey)
+                                                                           Assert.False(clsKey.BasicSystem)
+                                                                           settings.Reload()
+                                                                           Assert.Equal("", CStr(settings("SoftwareKey")))
+                                                                       End Sub)
     End Sub
 End Class

@@ -104,10 +104,20 @@ Friend Class TableScreen
         Return Nothing
     End Function
 
-    ''' <summary>My.Settings (the user settings file) of the part that holds type t.</summary>
-    Public Shared Function Settings(t As Type) As Configuration.ApplicationSettingsBase
-        Return CType(t.Assembly.GetType(t.Namespace & ".My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
-    End Function
+    ''' <summary>
+    ''' Runs steps with My.Settings (the user settings file) of the part that holds type t, then
+    ''' puts the setting of that name back as it was.
+    ''' </summary>
+    Public Shared Sub KeepSetting(t As Type, name As String, steps As Action(Of Configuration.ApplicationSettingsBase))
+        Dim settings = CType(t.Assembly.GetType(t.Namespace & ".My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        Dim saved = settings(name)
+        Try
+            steps(settings)
+        Finally
+            settings(name) = saved
+            settings.Save()
+        End Try
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Child.Close()

@@ -168,26 +168,23 @@ Public Class UtilityTests
 
     <Fact>
     Public Sub AWrongSoftwareKeyIsRefusedAndTheMainWindowStaysAsItWas()
-        Dim settings = TableScreen.Settings(GetType(FuelSoftKey.ValidateKey))
-        Dim strSaved = settings("SoftwareKey")
-        Try
-            Using answers As New ModalAnswerer With {.OnDialog = Sub(f)
-                                                                     f.Controls.Find("txtSoftwareKey", True)(0).Text = "NOT-A-VALID-KEY-XYZ"
-                                                                     Click(f, "btnOK")
-                                                                     Click(f, "btnCancel")
-                                                                 End Sub}
-                OnMainWindow(db.SignOn(), Sub(main)
-                                              Dim item = TableScreen.MenuItem(main, "mnuFuelPumpInterface")
-                                              Menu(main, "mnuChangeSoftwareKey")
-                                              Assert.Empty(Application.OpenForms.OfType(Of FuelSoftKey.ChangeSoftwareKey))
-                                              Assert.True(item.Enabled)
-                                          End Sub)
-                Assert.Equal({New FuelStrings.MessageText().MustEnterSoftwareKey}, answers.Seen)
-            End Using
-        Finally
-            settings("SoftwareKey") = strSaved
-            settings.Save()
-        End Try
+        ' The dialog saves the key typed: put the saved one back.
+        TableScreen.KeepSetting(GetType(FuelSoftKey.ValidateKey), "SoftwareKey",
+            Sub()
+                Using answers As New ModalAnswerer With {.OnDialog = Sub(f)
+                                                                         f.Controls.Find("txtSoftwareKey", True)(0).Text = "NOT-A-VALID-KEY-XYZ"
+                                                                         Click(f, "btnOK")
+                                                                         Click(f, "btnCancel")
+                                                                     End Sub}
+                    OnMainWindow(db.SignOn(), Sub(main)
+                                                  Dim item = TableScreen.MenuItem(main, "mnuFuelPumpInterface")
+                                                  Menu(main, "mnuChangeSoftwareKey")
+                                                  Assert.Empty(Application.OpenForms.OfType(Of FuelSoftKey.ChangeSoftwareKey))
+                                                  Assert.True(item.Enabled)
+                                              End Sub)
+                    Assert.Equal({New FuelStrings.MessageText().MustEnterSoftwareKey}, answers.Seen)
+                End Using
+            End Sub)
     End Sub
 
     <Fact>
@@ -220,22 +217,18 @@ Public Class UtilityTests
 
     <Fact>
     Public Sub ShowTutorialBringsThePanelBackForTheNextStartToo()
-        Dim settings = TableScreen.Settings(GetType(FuelMainForm.MainForm))
-        Dim bSaved = settings("ShowTutorial")
-        Try
-            OnMainWindow(db.SignOn(), Sub(main)
-                                          Dim panel = main.Controls.Find("panelTutorial", True)(0)
-                                          Click(main, "btnHideTutorial")
-                                          Assert.False(panel.Visible)
-                                          Menu(main, "mnuShowTutorial")
-                                          Assert.True(panel.Visible)
-                                      End Sub)
-            settings.Reload()
-            Assert.True(CBool(settings("ShowTutorial")))
-        Finally
-            settings("ShowTutorial") = bSaved
-            settings.Save()
-        End Try
+        TableScreen.KeepSetting(GetType(FuelMainForm.MainForm), "ShowTutorial",
+            Sub(settings)
+                OnMainWindow(db.SignOn(), Sub(main)
+                                              Dim panel = main.Controls.Find("panelTutorial", True)(0)
+                                              Click(main, "btnHideTutorial")
+                                              Assert.False(panel.Visible)
+                                              Menu(main, "mnuShowTutorial")
+                                              Assert.True(panel.Visible)
+                                          End Sub)
+                settings.Reload()
+                Assert.True(CBool(settings("ShowTutorial")))
+            End Sub)
     End Sub
 
     <Fact>
