@@ -92,6 +92,33 @@ Friend Class TableScreen
         End Function
     End Class
 
+    ''' <summary>The item of that name in the main window's menus.</summary>
+    Public Shared Function MenuItem(main As Form, name As String) As ToolStripItem
+        Dim items As New List(Of ToolStripItem)(main.MainMenuStrip.Items.Cast(Of ToolStripItem)())
+        Dim i As Integer = 0
+        While i < items.Count
+            If items(i).Name = name Then Return items(i)
+            If TypeOf items(i) Is ToolStripMenuItem Then items.AddRange(CType(items(i), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)())
+            i += 1
+        End While
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Runs steps with My.Settings (the user settings file) of the part that holds type t, then
+    ''' puts the setting of that name back as it was.
+    ''' </summary>
+    Public Shared Sub KeepSetting(t As Type, name As String, steps As Action(Of Configuration.ApplicationSettingsBase))
+        Dim settings = CType(t.Assembly.GetType(t.Namespace & ".My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        Dim saved = settings(name)
+        Try
+            steps(settings)
+        Finally
+            settings(name) = saved
+            settings.Save()
+        End Try
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Child.Close()
         Main.Close()
