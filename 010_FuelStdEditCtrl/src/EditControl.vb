@@ -311,18 +311,21 @@ Public Class EditControl
                 Case 547
                     clsConn.RollBackTransaction()
                     ' For constraint and other errors, the pending table changes are rejected as
-                    ' well as rolled back.
+                    ' well as rolled back, and the browse is shown: the fields would otherwise be
+                    ' bound to the browse's current row, and the next Save would overwrite it.
                     clsData.TableRejectChanges()
                     MessageBox.Show(clsMessageText.ConstraintException() _
                         & vbCrLf & vbCrLf & clsMessageText.ErrorMessage() _
                         & sql.Message, clsMessageText.ErrorTitle(), MessageBoxButtons.OK, _
                         MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                    RaiseEvent ShowBrowseControl()
                 Case Else
                     clsConn.RollBackTransaction()
                     clsData.TableRejectChanges()
                     MessageBox.Show(clsMessageText.ErrorMessage() & sql.Message & vbCrLf & vbCrLf & _
                         clsMessageText.ErrorMessage() & sql.ToString(), clsMessageText.ErrorTitle(), MessageBoxButtons.OK, _
                         MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                    RaiseEvent ShowBrowseControl()
             End Select
             bSaved = False
             Exit Function
@@ -332,6 +335,7 @@ Public Class EditControl
             MessageBox.Show(clsMessageText.ErrorMessage() & ex.Message & vbCrLf & vbCrLf & _
                 clsMessageText.ErrorMessage() & ex.ToString(), clsMessageText.ErrorTitle(), MessageBoxButtons.OK, _
                 MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            RaiseEvent ShowBrowseControl()
             bSaved = False
             Exit Function
         Finally

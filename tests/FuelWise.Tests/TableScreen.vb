@@ -67,9 +67,13 @@ Friend Class TableScreen
         Return CType(If(found.FirstOrDefault(Function(c) c.Visible), found.First()), T)
     End Function
 
-    ''' <summary>Clicks a button of the visible browse (toolBrowse) or edit (toolEdit) toolbar.</summary>
+    ''' <summary>
+    ''' Clicks a button of the visible browse (toolBrowse) or edit (toolEdit) toolbar; a disabled
+    ''' one does nothing, as for a user (Mono's PerformClick does not check).
+    ''' </summary>
     Public Sub Click(strip As String, button As String)
-        Find(Of ToolStrip)(strip).Items(button).PerformClick()
+        Dim item = Find(Of ToolStrip)(strip).Items(button)
+        If item.Enabled Then item.PerformClick()
         Application.DoEvents()
     End Sub
 

@@ -46,6 +46,25 @@ Public Class TableScreenTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM TaxCodeTable WHERE TaxCode = @p0", "T7 DUP"))
     End Sub
 
+    ''' <summary>
+    ''' A new record the database refuses (empty code) returns to the browse: the next Save cannot
+    ''' write into a record the user did not open.
+    ''' </summary>
+    <Fact>
+    Public Sub RefusedSave_ReturnsToTheBrowse()
+        db.Scalar("INSERT INTO LicenseTypeCodeTable (LicenseTypeCode, Active) VALUES (@p0, 1)", "T7 SHOP")
+        Using s As New TableScreen(db, New FuelBasicForm.BasicCodeForm, "License Code Table")
+            SelectRow(s, "T7 SHOP", "LicenseTypeCode", "T7 SHOP")
+            s.Click("toolBrowse", "btnNew")
+            s.Click("toolEdit", "btnSave")
+            Assert.Contains(s.Boxes, Function(b) b.StartsWith(New FuelStrings.MessageText().ConstraintException()))
+            Assert.True(s.Find(Of ToolStrip)("toolBrowse").Visible)
+            s.Find(Of FuelTextBox)("txtCode").Text = "T7 YARD"
+            s.Click("toolEdit", "btnSave")
+        End Using
+        Assert.Equal(0, Count("SELECT COUNT(*) FROM LicenseTypeCodeTable WHERE LicenseTypeCode = @p0", "T7 YARD"))
+    End Sub
+
     ''' <summary>A row another user changed after it was read is not overwritten.</summary>
     <Fact>
     Public Sub ConcurrentChange_IsDetected()
