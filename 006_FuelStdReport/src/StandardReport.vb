@@ -44,7 +44,8 @@ Public Class StandardReport
         Try
 
             ' Releases helper references on close, so nothing that runs after closing may use
-            ' them.
+            ' them. A close that is cancelled (a lookup box refuses its code) keeps the form in use.
+            If e.Cancel Then Exit Sub
             clsSortOrders = Nothing
             clsFormLabels = Nothing
             clsFormNames = Nothing

@@ -584,6 +584,7 @@ Public Class FuelListBox
 
     Private Sub txtDisplayText_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDisplayText.TextChanged
         strCriteria = txtDisplayText.Text
+        bRefused = False
         ErrorProvider1.SetError(Me, Space(0))
     End Sub
 
@@ -745,17 +746,26 @@ Public Class FuelListBox
 
     End Sub
 
-    Private Sub txtDisplayText_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDisplayText.Validating
-        ' Mono validates again within the same key or mouse message: that repeat keeps the answer given.
-        If bRefused Then
-            e.Cancel = True
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        ' When another box refuses its code as the focus moves into this one, Mono leaves that box's
+        ' text as this box's ActiveControl; focusing this box would then throw. Its own text takes
+        ' the focus instead, and the refused box gets it back.
+        If m.Msg = &H7 AndAlso Not IsNothing(ActiveControl) AndAlso Not Contains(ActiveControl) Then
+            txtDisplayText.Focus()
             Return
         End If
-        If Me.Parent.Enabled = True Then
-            If CheckValidCode() = False Then
+        MyBase.WndProc(m)
+    End Sub
+
+    Private Sub txtDisplayText_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDisplayText.Validating
+        ' Mono validates the box again within the same key or mouse message, and each time its window
+        ' is activated again (as a window manager does when the message box closes): a refused code
+        ' stays refused, without another message, and keeps the focus until the text changes. A
+        ' disabled box holds no choice and is not validated, as on Windows.
+        If Me.Enabled = True Then
+            If bRefused OrElse CheckValidCode() = False Then
                 e.Cancel = True
                 bRefused = True
-                BeginInvoke(New MethodInvoker(Sub() bRefused = False))
                 Me.Focus()
                 SelectAllOfTheText()
             End If

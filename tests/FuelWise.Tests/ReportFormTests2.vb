@@ -224,6 +224,38 @@ Public Class ReportFormTests2
         Assert.Equal(DateRange(New Date(1994, 4, 1), New Date(1994, 4, 30)), Header(report, "Criteria2"))
     End Sub
 
+    ''' <summary>
+    ''' A code refused on a report form in the main window (013 FuelListBox into the next box): the
+    ''' window activated again and its close button add no message, the form stays usable, and
+    ''' once the code is corrected the report previews.
+    ''' </summary>
+    <Fact>
+    Public Sub RefusedCodeThenCloseButtonThenCorrectedCodePreviews()
+        Dim rows As DataTable = Nothing
+        Using answers As New ModalAnswerer, main As New TableScreen.MainWindow With {.IsMdiContainer = True}
+            main.Show()
+            Dim frm As New FuelTaxRpts.FluidTaxReports With {.MdiParent = main}
+            Dim report = Preview(conn, frm, "Fuel Tax Reports",
+                Sub(c)
+                    Dim box = c("listFirstCode").Controls("txtDisplayText")
+                    Dim tab = Sub()
+                                  box.PreProcessMessage(Message.Create(box.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero))
+                                  Application.DoEvents()
+                              End Sub
+                    box.Focus()
+                    box.Text = "ZZZ"
+                    tab()
+                    main.Activate()
+                    frm.Close()
+                    Application.DoEvents()
+                    box.Text = "UNKNOWN"
+                    tab()
+                End Sub, rows)
+            Assert.Equal({New MessageText().MustEnterValidCode}, answers.Seen)
+            Assert.StartsWith(rptLabels.From & "  UNKNOWN  -", Header(report, "Criteria1"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FuelTaxTotalsByTaxCodeKeepTaxReportedFuelOfTheRange()
         Dim fuel = Fluid("FTFUEL", "FUEL")

@@ -273,6 +273,9 @@ Public Class TableScreenTests
             Dim tab = Message.Create(box.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero)
             box.PreProcessMessage(tab)
             Application.DoEvents()
+            ' As a window manager does once the message box is gone: the main window is activated again.
+            s.Main.Activate()
+            Application.DoEvents()
             Assert.Equal({New FuelStrings.MessageText().MustEnterValidCode}, s.Boxes)
             Assert.True(box.Focused)
             s.Click("toolEdit", "btnUndo")

@@ -150,6 +150,20 @@ Public Class UtilityTests
         Assert.Equal(0, CInt(db.Scalar("Select Count(*) From DepartmentCodeTable Where DepartmentID = @p0", intDelete)))
     End Sub
 
+    ''' <summary>Delete Master Codes opened with no table chosen closes, and so does the main window.</summary>
+    <Fact>
+    Public Sub DeleteMasterCodesClosesWithNothingChosen()
+        Using answers As New ModalAnswerer
+            OnMainWindow(db.SignOn(), Sub(main)
+                                          Menu(main, "mnuDeleteMasterCodes")
+                                          Dim frm = main.MdiChildren.OfType(Of FuelDeleteCodes.DeleteCodes).Single()
+                                          Click(frm, "btnCancel")
+                                          Assert.True(frm.IsDisposed)
+                                      End Sub)
+            Assert.Empty(answers.Seen)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ImportWithoutAPumpKeyImportsNothing()
         Dim strTickets As String = "Select Count(*) From FluidTicketEntryTable"
