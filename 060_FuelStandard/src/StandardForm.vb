@@ -26,6 +26,7 @@ Public Class StandardForm
     Private txtTutorial As TextBox
     Private strTutorialText As String = Space(0)
     Private bIsReadOnly As Boolean = False
+    Private szEdit As Size
 #End Region
 
 #Region "Events"
@@ -135,9 +136,14 @@ Public Class StandardForm
             clsData.ConnectionClass = clsConn
             clsData.CreateSQL()
 
-            ' The edit panel comes scaled to the font here; the window is kept big enough to hold it.
-            MinimumSize = New Size(Math.Max(MinimumSize.Width, levelOne_Edit.Width + Width - ClientSize.Width), _
-                                   Math.Max(MinimumSize.Height, levelOne_Edit.Height + Height - ClientSize.Height))
+            ' The edit panel comes scaled to the font here; the window is kept big enough to hold it
+            ' (SizeFromClientSize, as a window still collapsed here has a clipped client area).
+            szEdit = levelOne_Edit.Size
+            MinimumSize = New Size(Math.Max(MinimumSize.Width, SizeFromClientSize(szEdit).Width), _
+                                   Math.Max(MinimumSize.Height, SizeFromClientSize(szEdit).Height))
+            ' Mono scales an edit panel's fields after its own size handlers (007, 037) have fitted them
+            ' to the scaled panel; a change of size when docked fits them again.
+            levelOne_Edit.Width -= 1
             levelOne_Edit.Dock = DockStyle.Fill
             Me.Controls.Add(levelOne_Edit)
             levelOne_Browse.Dock = DockStyle.Fill
@@ -191,11 +197,14 @@ Public Class StandardForm
 #Region "Browse and Edit Controls"
     Private Sub levelOne_Browse_ShowEditControl() Handles levelOne_Browse.ShowEditControl
         levelOne_Browse.MakeActiveControl(False)
+        ' A window smaller than the edit panel (maximized beside the instructions) scrolls to its fields.
+        AutoScrollMinSize = szEdit
         levelOne_Edit.MakeActiveControl(True)
     End Sub
 
     Private Sub levelOne_Edit_ShowBrowseControl() Handles levelOne_Edit.ShowBrowseControl
         levelOne_Edit.MakeActiveControl(False)
+        AutoScrollMinSize = Size.Empty
         levelOne_Browse.MakeActiveControl(True)
     End Sub
 
