@@ -46,6 +46,10 @@ Public Class StandardReport
             ' Releases helper references on close, so nothing that runs after closing may use
             ' them. A close that is cancelled (a lookup box refuses its code) keeps the form in use.
             If e.Cancel Then Exit Sub
+            ' On Mono, Escape in the Preview drop-down leaves ToolStrip1 holding the keyboard, and the
+            ' message loop asks it for its handle after it is disposed: a second Escape releases it.
+            ToolStrip1.PreProcessMessage(System.Windows.Forms.Message.Create(ToolStrip1.Handle, &H100, _
+                New IntPtr(Keys.Escape), IntPtr.Zero))
             clsSortOrders = Nothing
             clsFormLabels = Nothing
             clsFormNames = Nothing
