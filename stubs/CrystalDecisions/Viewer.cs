@@ -22,6 +22,7 @@ namespace CrystalDecisions.Windows.Forms
         private readonly ToolStrip toolbar = new ToolStrip();
         private object reportSource;
         private bool showPrintButton;
+        private int headerHeight;
 
         public CrystalReportViewer()
         {
@@ -78,9 +79,17 @@ namespace CrystalDecisions.Windows.Forms
                 var report = value as ReportDocument;
                 string[] lines = report == null ? new string[0] : report.ContentLines().ToArray();
                 header.Lines = lines;
-                header.Height = (lines.Length + 1) * header.Font.Height + 8;
+                headerHeight = (lines.Length + 1) * header.Font.Height + 8;
+                OnResize(EventArgs.Empty);
                 grid.DataSource = report == null ? null : report.DataSource;
             }
+        }
+
+        // The heading box, which scrolls, takes at most half the viewer, so the rows show too.
+        protected override void OnResize(EventArgs e)
+        {
+            base.OnResize(e);
+            header.Height = Math.Min(headerHeight, Height / 2);
         }
 
         private void PrintReport(object sender, EventArgs e)
