@@ -256,36 +256,6 @@ Public Class ReportFormTests2
         End Using
     End Sub
 
-    ''' <summary>
-    ''' Units > Reports > Unit Master List from the main window: its Preview drop-down dismissed by
-    ''' Escape, the form closed, then a key goes through a message loop (a message box's) and the
-    ''' main window opens the screen again.
-    ''' </summary>
-    <Fact>
-    Public Sub EscapeInPreviewDropDownThenCloseKeepsTheProgramRunning()
-        Using answers As New ModalAnswerer
-            Dim main As New FuelMainForm.MainForm With {.ConnectionClass = conn}
-            main.Show()
-            Try
-                TableScreen.MenuItem(main, "mnuUnitMasterLists").PerformClick()
-                Dim frm = main.MdiChildren.OfType(Of FuelUnitMastRpt.UnitMasterReports)().Single()
-                Dim menu = CType(CType(frm.Controls("ToolStrip1"), ToolStrip).Items("mnuFile"), ToolStripDropDownButton)
-                menu.ShowDropDown()
-                menu.DropDown.PreProcessMessage(Message.Create(menu.DropDown.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero))
-                frm.Close()
-                ' A key for the message box's loop, as Mono's X11 driver queues one.
-                Dim winforms = GetType(Form).Assembly, msg = winforms.GetType("System.Windows.Forms.Msg")
-                winforms.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing,
-                    {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).Invoke(Nothing, {main.Handle, [Enum].ToObject(msg, &H100), New IntPtr(Keys.Escape), IntPtr.Zero})
-                MessageBox.Show("")
-                TableScreen.MenuItem(main, "mnuUnitMasterLists").PerformClick()
-                Assert.Single(main.MdiChildren.OfType(Of FuelUnitMastRpt.UnitMasterReports)())
-            Finally
-                main.Close()
-            End Try
-        End Using
-    End Sub
-
     <Fact>
     Public Sub FuelTaxTotalsByTaxCodeKeepTaxReportedFuelOfTheRange()
         Dim fuel = Fluid("FTFUEL", "FUEL")

@@ -164,6 +164,32 @@ Public Class UtilityTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Units > Reports > Unit Master List: its Preview drop-down dismissed by Escape, the form
+    ''' closed, then a key goes through a message loop (a message box's) and the main window opens
+    ''' the screen again.
+    ''' </summary>
+    <Fact>
+    Public Sub EscapeInPreviewDropDownThenCloseKeepsTheProgramRunning()
+        Using answers As New ModalAnswerer
+            OnMainWindow(db.SignOn(), Sub(main)
+                                          Menu(main, "mnuUnitMasterLists")
+                                          Dim frm = main.MdiChildren.OfType(Of FuelUnitMastRpt.UnitMasterReports)().Single()
+                                          Dim btnFile = CType(CType(frm.Controls("ToolStrip1"), ToolStrip).Items("mnuFile"), ToolStripDropDownButton)
+                                          btnFile.ShowDropDown()
+                                          btnFile.DropDown.PreProcessMessage(Message.Create(btnFile.DropDown.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero))
+                                          frm.Close()
+                                          ' A key for the message box's loop, as Mono's X11 driver queues one.
+                                          Dim winforms = GetType(Form).Assembly, msg = winforms.GetType("System.Windows.Forms.Msg")
+                                          winforms.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", BindingFlags.NonPublic Or BindingFlags.Static, Nothing,
+                                              {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).Invoke(Nothing, {main.Handle, [Enum].ToObject(msg, &H100), New IntPtr(Keys.Escape), IntPtr.Zero})
+                                          MessageBox.Show("")
+                                          Menu(main, "mnuUnitMasterLists")
+                                          Assert.Single(main.MdiChildren.OfType(Of FuelUnitMastRpt.UnitMasterReports)())
+                                      End Sub)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ImportWithoutAPumpKeyImportsNothing()
         Dim strTickets As String = "Select Count(*) From FluidTicketEntryTable"
