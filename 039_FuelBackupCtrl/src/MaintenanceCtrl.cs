@@ -36,14 +36,14 @@ namespace FuelBackupCtrl
 
         /// <summary>
         /// The shrink and the LastCompactDate update go to the server as one batch on the shared
-        /// connection. The stored date is the local DateAndTime.Now text, so its format follows the
-        /// machine's culture.
+        /// connection.
         /// </summary>
         private void ShrinkDatabase()
         {
             SqlCommand cmdMyShrinkDatabase = new SqlCommand();
             string strDTS = DateAndTime.Now.ToString();
-            cmdMyShrinkDatabase.CommandText = "dbcc shrinkdatabase(FuelWiseVB);" + "Update SystemControlTable Set [LastCompactDate] = " + "'" + strDTS + "'" + ";";
+            cmdMyShrinkDatabase.CommandText = "dbcc shrinkdatabase(FuelWiseVB);" + "Update SystemControlTable Set [LastCompactDate] = @LastCompactDate;";
+            cmdMyShrinkDatabase.Parameters.AddWithValue("@LastCompactDate", Conversions.ToDate(strDTS));
             cmdMyShrinkDatabase.Connection = ConnectionClass.SQLConnection;
             cmdMyShrinkDatabase.ExecuteNonQuery();
             cmdMyShrinkDatabase = null;
@@ -83,8 +83,9 @@ namespace FuelBackupCtrl
                 // INIT overwrites any backup sets already in the chosen file rather than appending
                 // to it. The path is written by the SQL Server service, so the location must be
                 // reachable from the server.
-                cmdMyBackupDatabase.CommandText = "Backup Database FuelWiseVB TO Disk = @BackupFile With Blocksize = 512, DESCRIPTION = 'FuelWise VB Backup', INIT;" + "Update SystemControlTable Set [LastBackupDate] = " + "'" + strDTS1 + "'" + ";";
+                cmdMyBackupDatabase.CommandText = "Backup Database FuelWiseVB TO Disk = @BackupFile With Blocksize = 512, DESCRIPTION = 'FuelWise VB Backup', INIT;" + "Update SystemControlTable Set [LastBackupDate] = @LastBackupDate;";
                 cmdMyBackupDatabase.Parameters.AddWithValue("@BackupFile", saveFileDialog1.FileName);
+                cmdMyBackupDatabase.Parameters.AddWithValue("@LastBackupDate", Conversions.ToDate(strDTS1));
                 cmdMyBackupDatabase.Connection = ConnectionClass.SQLConnection;
                 cmdMyBackupDatabase.ExecuteNonQuery();
                 return true;

@@ -44,6 +44,17 @@ Friend Module TestHelpers
         Return conn
     End Function
 
+    ''' <summary>Runs steps with the thread's culture set to the named one (e.g. a day-first one), then restores it.</summary>
+    Sub InCulture(strCulture As String, steps As Action)
+        Dim oldCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(strCulture)
+        Try
+            steps()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = oldCulture
+        End Try
+    End Sub
+
     ''' <summary>Errors raised in window messages: each fails the test (SettledMessageLoop).</summary>
     Friend ReadOnly Errors As New List(Of String)
     Private installed As Boolean

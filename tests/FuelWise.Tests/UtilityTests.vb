@@ -14,16 +14,22 @@ Public Class UtilityTests
         db = fixture
     End Sub
 
-    <Fact>
-    Public Sub BackupWritesTheFileAndSetsLastBackupDate()
-        Dim strFile As String = Path.Combine(db.DataFolder, "utility-backup.dat")
+    ' A day-first culture on the client must not change the dates the server stores.
+    <Theory>
+    <InlineData("en-US")>
+    <InlineData("en-GB")>
+    Public Sub BackupWritesTheFileAndSetsLastBackupDate(strCulture As String)
+        Dim strFile As String = Path.Combine(db.DataFolder, "utility-backup-" & strCulture & ".dat")
         Dim frm As New FuelBackup.BackupForm With {.ConnectionClass = db.SignOn()}
-        Using answers As New ModalAnswerer With {.FileName = strFile}
-            frm.Show()
-            Click(frm, "btnBackupNow")
-            frm.Close()
-            Assert.True(File.Exists(strFile), String.Join(" | ", answers.Seen))
-        End Using
+        db.Scalar("Update SystemControlTable Set LastBackupDate = @p0 Where SystemCode = '[DEFAULT]'", Today.AddDays(-30))
+        InCulture(strCulture, Sub()
+                                  Using answers As New ModalAnswerer With {.FileName = strFile}
+                                      frm.Show()
+                                      Click(frm, "btnBackupNow")
+                                      frm.Close()
+                                      Assert.True(File.Exists(strFile), String.Join(" | ", answers.Seen))
+                                  End Using
+                              End Sub)
         Assert.Equal(Today, CDate(db.Scalar("Select LastBackupDate From SystemControlTable Where SystemCode = '[DEFAULT]'")).Date)
     End Sub
 
@@ -227,14 +233,16 @@ Public Class UtilityTests
             End Sub)
     End Sub
 
-    <Fact>
-    Public Sub ShrinkNowSetsTheLastShrinkDate()
+    <Theory>
+    <InlineData("en-US")>
+    <InlineData("en-GB")>
+    Public Sub ShrinkNowSetsTheLastShrinkDate(strCulture As String)
         Dim strLast As String = "Select LastCompactDate From SystemControlTable Where SystemCode = '[DEFAULT]'"
         db.Scalar("Update SystemControlTable Set LastCompactDate = @p0 Where SystemCode = '[DEFAULT]'", Today.AddDays(-30))
         Using answers As New ModalAnswerer
             OnMainWindow(db.SignOn(), Sub(main)
                                           Menu(main, "mnuDatabaseMaintenance")
-                                          Click(main.MdiChildren.OfType(Of FuelBackup.BackupForm).Single(), "btnShrinkNow")
+                                          InCulture(strCulture, Sub() Click(main.MdiChildren.OfType(Of FuelBackup.BackupForm).Single(), "btnShrinkNow"))
                                       End Sub)
             Assert.Equal({New FuelStrings.MessageText().ShrinkComplete}, answers.Seen)
         End Using
