@@ -233,12 +233,15 @@ Public Class NewMeterForm
                       clsConn.SystemID.ToString & ", " & _
                       intUnitCode & ", " & _
                       intNextMeterNumber & ", '" & _
-                      strMeterType & "', '" & _
-                      dteStopDate.ToShortDateString & "', '" & _
-                      strStopDate & "', " & _
+                      strMeterType & "', " & _
+                      "@StartDate, " & _
+                      "@StopDate, " & _
                       "@Description, " & _
                       sngOldMeter & ");"
          sqlCmd.Parameters.AddWithValue("@Description", txtNotes.ValidText.ToString)
+         sqlCmd.Parameters.AddWithValue("@StartDate", dteStopDate)
+         sqlCmd.Parameters.AddWithValue("@StopDate", CDate(strStopDate))
+         sqlCmd.Parameters.AddWithValue("@Now", Now)
          sqlCmd.ExecuteNonQuery()
 
          ' A non-numeric entry starts the new meter at 0.
@@ -256,26 +259,26 @@ Public Class NewMeterForm
                ' with OdometerID 4 and LastOdometer 0.
                sqlCmd.CommandText = "Update UnitMasterTable Set UnitMasterTable.LastOdometer = " & sngNewMeter.ToString & ", " & _
                                              "UnitMasterTable.OdometerID = UnitMasterTable.OdometerID + 1, " & _
-                                             "UnitMasterTable.OdometerDate = '" & strStopDate & "', " & _
-                                             "UnitMasterTable.OdometerUpdate = '" & Now & "' " & _
+                                             "UnitMasterTable.OdometerDate = @StopDate, " & _
+                                             "UnitMasterTable.OdometerUpdate = @Now " & _
                                             "Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
             Case ("HOUR METER")
                sqlCmd.CommandText = "Update UnitMasterTable Set UnitMasterTable.LastHourMeter = " & sngNewMeter.ToString & ", " & _
                                              "UnitMasterTable.HourMeterID = UnitMasterTable.HourMeterID + 1, " & _
-                                             "UnitMasterTable.HourMeterDate = '" & strStopDate & "', " & _
-                                             "UnitMasterTable.HourMeterUpdate = '" & Now & "' " & _
+                                             "UnitMasterTable.HourMeterDate = @StopDate, " & _
+                                             "UnitMasterTable.HourMeterUpdate = @Now " & _
                                             "Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
             Case ("OTHER METER")
                sqlCmd.CommandText = "Update UnitMasterTable Set UnitMasterTable.LastOtherMeter = " & sngNewMeter.ToString & ", " & _
                                              "UnitMasterTable.OtherMeterID = UnitMasterTable.OtherMeterID + 1, " & _
-                                             "UnitMasterTable.OtherMeterDate = '" & strStopDate & "', " & _
-                                             "UnitMasterTable.OtherMeterUpdate = '" & Now & "' " & _
+                                             "UnitMasterTable.OtherMeterDate = @StopDate, " & _
+                                             "UnitMasterTable.OtherMeterUpdate = @Now " & _
                                             "Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
             Case ("FUEL METER")
                sqlCmd.CommandText = "Update UnitMasterTable Set UnitMasterTable.LastFuelMeter = " & sngNewMeter.ToString & ", " & _
                                              "UnitMasterTable.FuelMeterID = UnitMasterTable.FuelMeterID + 1, " & _
-                                             "UnitMasterTable.FuelMeterDate = '" & strStopDate & "', " & _
-                                             "UnitMasterTable.FuelMeterUpdate = '" & Now & "' " & _
+                                             "UnitMasterTable.FuelMeterDate = @StopDate, " & _
+                                             "UnitMasterTable.FuelMeterUpdate = @Now " & _
                                             "Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
          End Select
          sqlCmd.ExecuteNonQuery()

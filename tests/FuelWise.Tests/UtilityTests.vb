@@ -73,22 +73,30 @@ Public Class UtilityTests
         Assert.Equal("UTNEW", CStr(db.Scalar("Select UnitCode From UnitMasterTable Where UnitID = @p0", intUnitID)))
     End Sub
 
-    <Fact>
-    Public Sub NewMeterArchivesTheOldReading()
+    <Theory>
+    <InlineData("en-US")>
+    <InlineData("en-GB")>
+    Public Sub NewMeterArchivesTheOldReading(strCulture As String)
         Dim conn As ConnectionClass = db.SignOn()
-        Dim intUnitID As Integer = AddUnit(conn, "UTMETER", 1234.5)
+        Dim strUnit As String = "UTMETER" & strCulture.Substring(3)
+        Dim intUnitID As Integer = AddUnit(conn, strUnit, 1234.5)
+        db.Scalar("Update UnitMasterTable Set OdometerDate = @p0 Where UnitID = @p1", New Date(2020, 1, 15), intUnitID)
 
         Dim frm As New FuelNewMeter.NewMeterForm With {.ConnectionClass = conn}
-        Using answers As New ModalAnswerer
-            frm.Show()
-            EnterCode(frm, "listUnitID", "UTMETER")
-            CType(frm.Controls.Find("cmbMeterType", True)(0), ComboBox).SelectedIndex = 0
-            CType(frm.Controls.Find("numNewMeter", True)(0), FuelControls.FuelNumber).ValidText = 10
-            Click(frm, "btnCreateNewMeter")
-            frm.Close()
-            Assert.Equal(2, answers.Seen.Count)
-        End Using
+        InCulture(strCulture, Sub()
+                                  Using answers As New ModalAnswerer
+                                      frm.Show()
+                                      EnterCode(frm, "listUnitID", strUnit)
+                                      CType(frm.Controls.Find("cmbMeterType", True)(0), ComboBox).SelectedIndex = 0
+                                      CType(frm.Controls.Find("numNewMeter", True)(0), FuelControls.FuelNumber).ValidText = 10
+                                      Click(frm, "btnCreateNewMeter")
+                                      frm.Close()
+                                      Assert.Equal(2, answers.Seen.Count)
+                                  End Using
+                              End Sub)
         Assert.Equal(1234.5D, CDec(db.Scalar("Select Reading From UnitMeterTable Where UnitID = @p0 And MeterNumber = 1 And MeterType = 'ODOMETER'", intUnitID)))
+        Assert.Equal(New Date(2020, 1, 15), CDate(db.Scalar("Select StartDate From UnitMeterTable Where UnitID = @p0 And MeterNumber = 1", intUnitID)))
+        Assert.Equal(Today, CDate(db.Scalar("Select OdometerUpdate From UnitMasterTable Where UnitID = @p0", intUnitID)).Date)
         Assert.Equal(2, CInt(db.Scalar("Select OdometerID From UnitMasterTable Where UnitID = @p0", intUnitID)))
         Assert.Equal(10D, CDec(db.Scalar("Select LastOdometer From UnitMasterTable Where UnitID = @p0", intUnitID)))
     End Sub
