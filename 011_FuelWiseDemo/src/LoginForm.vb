@@ -172,10 +172,10 @@ Public Class LoginForm
     Private Sub LoadSettings()
 
         ' Pre-load the List boxes with data
-        Dim booItemimFound As Boolean = True 'Temporary variable to control flow
+        Dim booLocalNameMissing As Boolean = True 'Temporary variable to control flow
         Dim strItem As String  'Item to add to list
 
-        ' Get the local server name and if it is not in the array, add it (TFS Defect #929)
+        ' Get the local server name and if it is not in the array, add it
         Dim strLocalName As String = SystemInformation.ComputerName & "\FleetWise"
 
         ' Upper-cased to match the names SaveSettings stores. For example "pc01\FleetWise" becomes
@@ -196,12 +196,12 @@ Public Class LoginForm
             ' once it is found. When no server names are saved it stays True.
             For Each strItem In My.Settings.ServerNames
                 If strLocalName = strItem Then
-                    booItemimFound = False
+                    booLocalNameMissing = False
                 End If
             Next
         End If
 
-        If booItemimFound Then
+        If booLocalNameMissing Then
             cmbServerName.Items.Add(strLocalName)
             cmbServerName.Text = strLocalName
         Else
@@ -210,7 +210,6 @@ Public Class LoginForm
                 cmbServerName.SelectedIndex = 0
             End If
         End If
-        ' End of Defect #929 fix
 
         If IsNothing(My.Settings.CompanyNames) = False Then
             For Each strItem In My.Settings.CompanyNames
@@ -224,11 +223,10 @@ Public Class LoginForm
             ' selects.
             cmbCompanyName.Items.Add("[DEFAULT]")
         End If
-        ' TFS Defect #929
+        ' When no saved last company matched, the first entry is selected.
         If cmbCompanyName.Text = Space(0) And cmbCompanyName.Items.Count > 0 Then
             cmbCompanyName.SelectedIndex = 0
         End If
-        ' End of defect #929 fix
 
         ' Set the Use SQL Server Security to previous state
         Me.chkUseSQLServerSecurity.Checked = My.Settings.UseSQLServerSecurity
