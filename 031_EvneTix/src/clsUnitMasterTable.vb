@@ -10,7 +10,7 @@ Inherits clsTableStandard
     Protected Overrides Sub ConvertTable()
         Dim cmdOLEUnitSupplementTable As OleDb.OleDbCommand
         Dim cmdOLECount As OleDb.OleDbCommand
-        Dim cmdOLECountGallons As OleDb.OleDbCommand
+        Dim cmdOLECountHourMeter As OleDb.OleDbCommand
         Dim cmdOLECountOtherMeter As OleDb.OleDbCommand
         Dim daOLE As New OleDb.OleDbDataAdapter
         Dim daAuxillary As OleDb.OleDbDataAdapter
@@ -27,7 +27,7 @@ Inherits clsTableStandard
         cmdOLEUnitSupplementTable = New OleDbCommand
         cmdOLECount = New OleDbCommand
         intOdometerCount = 0
-        cmdOLECountGallons = New OleDbCommand
+        cmdOLECountHourMeter = New OleDbCommand
         intHourCount = 0
         cmdOLECountOtherMeter = New OleDbCommand
         intOtherMeterCount = 0
@@ -75,7 +75,7 @@ Inherits clsTableStandard
             intOdometerCount = CInt(cmdOLECount.ExecuteScalar) + 1
 
             'Hour Meter: Find start of life count.
-            With cmdOLECountGallons
+            With cmdOLECountHourMeter
                 'Set Data Command
                 .CommandText = "SELECT Count([NewMeter]) AS NewMeters  FROM (PostedFluidTicketTable) WHERE PostedFluidTicketTable.UnitCode = ? AND PostedFluidTicketTable.NewMeter = True AND PostedFluidTicketTable.MeterType = 'HOUR METER';"
                 .Connection = OLEConnection
@@ -83,9 +83,8 @@ Inherits clsTableStandard
                 .Parameters.Clear()
                 .Parameters.AddWithValue("@UnitCode", CStr(drData("UnitCode")))
             End With
-            ' Despite its name, cmdOLECountGallons counts HOUR METER replacements. The plus-one
-            ' rule is the same as for the odometer.
-            intHourCount = CInt(cmdOLECountGallons.ExecuteScalar) + 1
+            ' The plus-one rule is the same as for the odometer.
+            intHourCount = CInt(cmdOLECountHourMeter.ExecuteScalar) + 1
 
             'Other Meter: Find start of life count.
             With cmdOLECountOtherMeter
