@@ -77,7 +77,7 @@ Public Class FluidTicketEntryEdit
         listTypeFluid.Text = clsUnit.TypeFluidCode
         listTypeFluid.PrimaryKey = clsUnit.TypeFluidID
         txtManufacturer.Text = clsUnit.ManufacturerCode
-        txtModel.Text = clsUnit.ModeCode
+        txtModel.Text = clsUnit.ModelCode
         cmbMeterType.Text = clsUnit.PrimaryMeter
         cmbTypeUse.Text = clsUnit.OnOffRoadUse
         chkFuelTaxRpt.Checked = clsUnit.FuelTaxReport
@@ -240,7 +240,7 @@ Public Class FluidTicketEntryEdit
 
         ' Assign the defaults
         txtManufacturer.Text = clsUnit.ManufacturerCode
-        txtModel.Text = clsUnit.ModeCode
+        txtModel.Text = clsUnit.ModelCode
 
         ' Get the meter number
         GetMeterNumber()

@@ -258,22 +258,19 @@ Public Class UnitMasterTable
         End Get
     End Property
 
-    ''' <summary>
-    ''' Returns the unit status code, not the unit code.
-    ''' </summary>
-    ReadOnly Property UnitCodeCode() As String
+    ReadOnly Property UnitStatusCode() As String
         Get
             Return strUnitStatusCode
         End Get
     End Property
 
-    ReadOnly Property ModeID() As Integer
+    ReadOnly Property ModelID() As Integer
         Get
             Return intModelID
         End Get
     End Property
 
-    ReadOnly Property ModeCode() As String
+    ReadOnly Property ModelCode() As String
         Get
             Return strModelCode
         End Get
