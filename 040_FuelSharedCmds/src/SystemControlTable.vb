@@ -146,7 +146,7 @@ Public Class SystemControlTable
     ''' </summary>
     Public Function GetSystemID(ByVal strLocalSystemCode As String) As Integer
         Dim sqlCmd1 As New SqlClient.SqlCommand
-        Dim blnValue As Object
+        Dim objSystemID As Object
         Dim intValue As Integer
 
         sqlCmd1.Connection = ConnectionClass.SQLConnection
@@ -157,9 +157,9 @@ Public Class SystemControlTable
         sqlCmd1.Parameters.AddWithValue("@SystemCode", If(strLocalSystemCode, String.Empty))
         ' If several rows share the code, ExecuteScalar returns the SystemID from the first row
         ' the server gives back.
-        blnValue = sqlCmd1.ExecuteScalar
-        If IsNumeric(blnValue) Then
-            intValue = blnValue
+        objSystemID = sqlCmd1.ExecuteScalar
+        If IsNumeric(objSystemID) Then
+            intValue = objSystemID
         Else
             intValue = 0
         End If
