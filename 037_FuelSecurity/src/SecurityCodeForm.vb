@@ -443,7 +443,7 @@ Public Class SecurityReportClass
 
     End Sub
 
-    Private Sub RepairCodeReportClass_FormatReport() Handles MyBase.FormatReport
+    Private Sub SecurityReportClass_FormatReport() Handles MyBase.FormatReport
         ReportTitle = clsReportNames.SecurityList()
         ReportTitleText = clsReportNames.SecurityList()
 
@@ -475,12 +475,12 @@ Public Class SecurityReportClass
 
     End Sub
 
-    Private Sub RepairCodeReportClass_GetReport() Handles MyBase.GetReport
+    Private Sub SecurityReportClass_GetReport() Handles MyBase.GetReport
         rptSecurity = New SECURITY01
         crReport = rptSecurity
     End Sub
 
-    Private Sub RepairCodeReportClass_GetSQLCommand() Handles MyBase.GetSQLCommand
+    Private Sub SecurityReportClass_GetSQLCommand() Handles MyBase.GetSQLCommand
 
 
         SQLCommand = "SELECT " & _
