@@ -160,16 +160,16 @@ Public Class FuelTime
         ' Passing False ignores user overrides from the regional settings, so the culture's
         ' default short time pattern is used. Example: "H.mm" is stored as "H:MM".
         Dim dateTimeInfo As System.Globalization.DateTimeFormatInfo = New System.Globalization.CultureInfo(culture.ToString, False).DateTimeFormat
-        Dim strDateTimeSeparator As String = dateTimeInfo.ShortTimePattern.ToUpper
+        Dim strShortTimePattern As String = dateTimeInfo.ShortTimePattern.ToUpper
         'Replace any other delimters with common ":"
-        strDateTimeSeparator = strDateTimeSeparator.Replace(".", ":")
-        strDateTimeSeparator = strDateTimeSeparator.Replace(",", ":")
-        strDateTimeSeparator = strDateTimeSeparator.Replace(";", ":")
-        strDateTimeSeparator = strDateTimeSeparator.Replace(":", ":")
-        strDateTimeSeparator = strDateTimeSeparator.Replace("/", ":")
+        strShortTimePattern = strShortTimePattern.Replace(".", ":")
+        strShortTimePattern = strShortTimePattern.Replace(",", ":")
+        strShortTimePattern = strShortTimePattern.Replace(";", ":")
+        strShortTimePattern = strShortTimePattern.Replace(":", ":")
+        strShortTimePattern = strShortTimePattern.Replace("/", ":")
 
         'Set module level variable
-        strTimePattern = strDateTimeSeparator
+        strTimePattern = strShortTimePattern
     End Sub
 
     ''' <summary>
