@@ -29,7 +29,7 @@ Public Class BasicCodeForm
         DataClass = clsTable
     End Sub
 
-    Private Sub BasicCodeFormm_GetInitialSettings() Handles Me.GetInitialSettings
+    Private Sub BasicCodeForm_GetInitialSettings() Handles Me.GetInitialSettings
         Dim clsEdit As New BasicCodeEdit
         Dim clsBrowse As New BasicCodeBrowse
 
