@@ -60,8 +60,7 @@ Public Class clsDatabase
         Dim cmdSQL As New SqlCommand
         ' The name FuelWiseVB is also written as a literal in the ALTER DATABASE, ChangeDatabase
         ' and sp_dboption commands, so renaming the database means changing every one of them.
-        Dim strDatabaseName As String = Ctype("FuelWiseVB", String)
-        Dim strDBPath As String = Ctype(DataPath, String)
+        Dim strDatabaseName As String = "FuelWiseVB"
         ' Doubling single quotes lets the path sit inside the T-SQL string literals below, e.g.
         ' C:\O'Neil\Data becomes C:\O''Neil\Data. Unlike DataPath, NewDbPath is used as set and is
         ' not stripped of a trailing backslash before "\FuelWiseVB.MDF" is appended.
@@ -91,7 +90,7 @@ Public Class clsDatabase
         End With
 
         'Register the Database to the VB.Net Registry
-        RegisterDatabase(Ctype(CurrentServerNumber, Int32), strDatabaseName)
+        RegisterDatabase(CurrentServerNumber, strDatabaseName)
 
         'Change the open database to the FuelWiseVB Database
         cnSQL.ChangeDatabase("FuelWiseVB")
