@@ -192,13 +192,13 @@ Public Class FuelNumber
       End If
       Select Case numTypeNumber
         Case 2
-          MyBase.Text = FormatCurrency(dblValue, CInt(numDecimalPlaces), TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+          MyBase.Text = FormatCurrency(dblValue, numDecimalPlaces, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         Case 1
           MyBase.Text = FormatNumber(dblValue, numDecimalPlaces, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         Case 0
           MyBase.Text = FormatNumber(dblValue, 0, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         Case 3
-          MyBase.Text = FormatPercent(CDbl(dblValue), CInt(numDecimalPlaces), TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+          MyBase.Text = FormatPercent(dblValue, numDecimalPlaces, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         Case 4
           ' No leading zero and no separators: 0.5 with 2 places gives .50.
           MyBase.Text = FormatNumber(dblValue, numDecimalPlaces, TriState.False, TriState.UseDefault, TriState.UseDefault)
