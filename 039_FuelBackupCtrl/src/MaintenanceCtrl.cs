@@ -74,7 +74,7 @@ namespace FuelBackupCtrl
             // The chosen file does not have to exist yet, but its folder must exist.
             saveFileDialog1.CheckFileExists = false;
             saveFileDialog1.CheckPathExists = true;
-            saveFileDialog1.FileName = "FuelWiseBackup" + "-" + strDTS2 + ".dat";
+            saveFileDialog1.FileName = constBackupRoot + "-" + strDTS2 + ".dat";
             saveFileDialog1.Filter = "SQL Backup files (*.dat)|*.dat";
             saveFileDialog1.RestoreDirectory = true;
             // The parent form owns the dialog, so the dialog stays on top of it while it is open.
@@ -186,8 +186,7 @@ namespace FuelBackupCtrl
                 // Keeps the Visual Basic Err state in step while the full exception text is shown
                 // to the user.
                 ProjectData.SetProjectError(ex);
-                Exception e1 = ex;
-                MessageBox.Show(e1.ToString(), clsMessageText.ErrorTitle(), MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1);
+                MessageBox.Show(ex.ToString(), clsMessageText.ErrorTitle(), MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1);
                 ProjectData.ClearProjectError();
             }
             finally
@@ -216,8 +215,7 @@ namespace FuelBackupCtrl
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                Exception e1 = ex;
-                MessageBox.Show(e1.ToString(), clsMessageText.ErrorTitle(), MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1);
+                MessageBox.Show(ex.ToString(), clsMessageText.ErrorTitle(), MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1);
                 ProjectData.ClearProjectError();
             }
             finally
@@ -249,8 +247,7 @@ namespace FuelBackupCtrl
             catch (Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                Exception e1 = ex;
-                MessageBox.Show(e1.ToString(), clsMessageText.ErrorTitle(), MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1);
+                MessageBox.Show(ex.ToString(), clsMessageText.ErrorTitle(), MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1);
                 ProjectData.ClearProjectError();
             }
             finally
