@@ -384,7 +384,6 @@ Protected Function RelatedInventoryID(ByVal strLocation As String, ByVal strPart
     Dim strCodeID As String = Space(0)
     Dim intLocationID As Integer
     Dim intPartID As Integer
-    Dim intItemID As Integer
 
     ' Empty or null codes resolve to ID 1, so the pair falls back to the unknown location and
     ' part.
@@ -405,8 +404,7 @@ Protected Function RelatedInventoryID(ByVal strLocation As String, ByVal strPart
             End If
         End If
 
-        intItemID = intFoundID
-        Return intItemID
+        Return intFoundID
     Catch ex As Exception
         MessageBox.Show(ex.ToString)
     End Try
