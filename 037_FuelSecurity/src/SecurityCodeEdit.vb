@@ -51,7 +51,7 @@ Public Class SecurityCodeEdit
         'BEGIN REFRESH PROCESS
         Dim msg As Message
 
-        msg = Message.Create(Me.Handle, 999666321, _
+        msg = Message.Create(Me.Handle, FuelShared.MessageConstants.UpdateSecurityMsg, _
         New IntPtr(0), New IntPtr(0))        'send refresh message to parent
         ParentForm.MdiParent.PreProcessMessage(msg)
         'END REFRESH PROCESS

@@ -38,7 +38,7 @@ Public Class SecurityCodeForm
 
     Private Sub SecurityCodeForm_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         Dim M As Message
-        M = Message.Create(Me.Handle, 999666321, New System.IntPtr(0), New System.IntPtr(0))
+        M = Message.Create(Me.Handle, FuelShared.MessageConstants.UpdateSecurityMsg, New System.IntPtr(0), New System.IntPtr(0))
         ' Mono has already taken a closing window from its parent here.
         If ParentForm IsNot Nothing Then ParentForm.PreProcessMessage(M)
     End Sub

@@ -592,35 +592,35 @@ Public Class MainForm
         Select Case msg.Msg
             ' This message re-runs SetMenuSecurity, letting another window refresh the menus after
             ' permissions change.
-            Case 999666321
+            Case FuelShared.MessageConstants.UpdateSecurityMsg
                 SetMenuSecurity()
-            Case 999124571
+            Case FuelShared.MessageConstants.DepartmentCodeTable
                 Me.mnuDepartmentCodeTable.PerformClick()
-            Case 999124572
+            Case FuelShared.MessageConstants.EmployeeMasterTable
                 Me.mnuEmployeeMasterTable.PerformClick()
-            Case 999124595
+            Case FuelShared.MessageConstants.FluidTicketEntryTable
                 Me.mnuFluidTicketEntryTable.PerformClick()
-            Case 999124606
+            Case FuelShared.MessageConstants.LicenseTypeCodeTable
                 Me.mnuLicenseTypeCodeTable.PerformClick()
-            Case 999124574
+            Case FuelShared.MessageConstants.LocationCodeTable
                 Me.mnuLocationCodeTable.PerformClick()
-            Case 999124575
+            Case FuelShared.MessageConstants.ManufacurerCodeTable
                 Me.mnuManufacturerCodeTable.PerformClick()
-            Case 999124576
+            Case FuelShared.MessageConstants.ModelCodeTable
                 Me.mnuModelCodeTable.PerformClick()
-            Case 999124596
+            Case FuelShared.MessageConstants.PostedFluidTicketTable
                 Me.mnuPostedFluidTicketTable.PerformClick()
-            Case 999124583
+            Case FuelShared.MessageConstants.TankCodeTable
                 Me.mnuTankCodeTable.PerformClick()
-            Case 999124582
+            Case FuelShared.MessageConstants.TaxCodeTable
                 Me.mnuTaxCodeTable.PerformClick()
-            Case 999124589
+            Case FuelShared.MessageConstants.TypeFluidCodeTable
                 Me.mnuTypeFluidCodeTable.PerformClick()
-            Case 999124590
+            Case FuelShared.MessageConstants.UnitMasterTable
                 Me.mnuUnitMasterTable.PerformClick()
-            Case 999124604
+            Case FuelShared.MessageConstants.UnitStatusCodeTable
                 Me.mnuUnitStatusCodeTable.PerformClick()
-            Case 999124591
+            Case FuelShared.MessageConstants.VendorCodeTable
                 Me.mnuVendorCodeTable.PerformClick()
 
         End Select
