@@ -139,12 +139,12 @@ Public Class NewMeterForm
    Private Sub CreateNewMeter()
       Dim dRow As DataRow
       Dim intNextMeterNumber As Integer
-      Dim dteStopDate As Date
+      Dim dteStartDate As Date
       Dim sngOldMeter As Single
       Dim sngNewMeter As Single
       Dim sngMeterTemp As Single
       Dim strIDField As String, strDateField As String, strMeterField As String, strMeterType As String
-      Dim intUnitCode As Integer = listUnitID.Value()
+      Dim intUnitID As Integer = listUnitID.Value()
       Dim strStopDate As String
 
       strIDField = Space(0)
@@ -154,7 +154,7 @@ Public Class NewMeterForm
       strStopDate = Space(0)
 
       intNextMeterNumber = 0
-      dteStopDate = CDate(Nothing)
+      dteStartDate = CDate(Nothing)
       sngOldMeter = 0
       sngNewMeter = 0
       sngMeterTemp = 0
@@ -202,7 +202,7 @@ Public Class NewMeterForm
 
          ' These three columns are read before anything changes. If the unit has no row, the
          ' counter and reading stay 0 and the date stays at its default.
-         sqlCmd.CommandText = "Select " & strIDField & ", " & strDateField & ", " & strMeterField & " From UnitMasterTable Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
+         sqlCmd.CommandText = "Select " & strIDField & ", " & strDateField & ", " & strMeterField & " From UnitMasterTable Where (UnitMasterTable.UnitID = " & intUnitID & ");"
          sqlDA.SelectCommand = sqlCmd
          ' Clearing first guarantees Rows(0) belongs to this unit and not to a previous save.
          localDT.Clear()
@@ -212,7 +212,7 @@ Public Class NewMeterForm
             ' A NULL in any of these columns makes the conversion throw, and the catch rolls back
             ' the whole change.
             intNextMeterNumber = CInt(dRow.Item(strIDField))
-            dteStopDate = CDate(dRow.Item(strDateField))
+            dteStartDate = CDate(dRow.Item(strDateField))
             sngOldMeter = CSng(dRow.Item(strMeterField))
          End If
 
@@ -231,7 +231,7 @@ Public Class NewMeterForm
               "([SystemID], [UnitID], [MeterNumber], [MeterType], [StartDate], [StopDate], [Description], [Reading]) " & _
               "VALUES ( " & _
                       clsConn.SystemID.ToString & ", " & _
-                      intUnitCode & ", " & _
+                      intUnitID & ", " & _
                       intNextMeterNumber & ", '" & _
                       strMeterType & "', " & _
                       "@StartDate, " & _
@@ -239,7 +239,7 @@ Public Class NewMeterForm
                       "@Description, " & _
                       sngOldMeter & ");"
          sqlCmd.Parameters.AddWithValue("@Description", txtNotes.ValidText.ToString)
-         sqlCmd.Parameters.AddWithValue("@StartDate", dteStopDate)
+         sqlCmd.Parameters.AddWithValue("@StartDate", dteStartDate)
          sqlCmd.Parameters.AddWithValue("@StopDate", CDate(strStopDate))
          sqlCmd.Parameters.AddWithValue("@Now", Now)
          sqlCmd.ExecuteNonQuery()
@@ -261,25 +261,25 @@ Public Class NewMeterForm
                                              "UnitMasterTable.OdometerID = UnitMasterTable.OdometerID + 1, " & _
                                              "UnitMasterTable.OdometerDate = @StopDate, " & _
                                              "UnitMasterTable.OdometerUpdate = @Now " & _
-                                            "Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
+                                            "Where (UnitMasterTable.UnitID = " & intUnitID & ");"
             Case ("HOUR METER")
                sqlCmd.CommandText = "Update UnitMasterTable Set UnitMasterTable.LastHourMeter = " & sngNewMeter.ToString & ", " & _
                                              "UnitMasterTable.HourMeterID = UnitMasterTable.HourMeterID + 1, " & _
                                              "UnitMasterTable.HourMeterDate = @StopDate, " & _
                                              "UnitMasterTable.HourMeterUpdate = @Now " & _
-                                            "Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
+                                            "Where (UnitMasterTable.UnitID = " & intUnitID & ");"
             Case ("OTHER METER")
                sqlCmd.CommandText = "Update UnitMasterTable Set UnitMasterTable.LastOtherMeter = " & sngNewMeter.ToString & ", " & _
                                              "UnitMasterTable.OtherMeterID = UnitMasterTable.OtherMeterID + 1, " & _
                                              "UnitMasterTable.OtherMeterDate = @StopDate, " & _
                                              "UnitMasterTable.OtherMeterUpdate = @Now " & _
-                                            "Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
+                                            "Where (UnitMasterTable.UnitID = " & intUnitID & ");"
             Case ("FUEL METER")
                sqlCmd.CommandText = "Update UnitMasterTable Set UnitMasterTable.LastFuelMeter = " & sngNewMeter.ToString & ", " & _
                                              "UnitMasterTable.FuelMeterID = UnitMasterTable.FuelMeterID + 1, " & _
                                              "UnitMasterTable.FuelMeterDate = @StopDate, " & _
                                              "UnitMasterTable.FuelMeterUpdate = @Now " & _
-                                            "Where (UnitMasterTable.UnitID = " & intUnitCode & ");"
+                                            "Where (UnitMasterTable.UnitID = " & intUnitID & ");"
          End Select
          sqlCmd.ExecuteNonQuery()
 
