@@ -172,12 +172,12 @@ Public Class MainForm
                 frmInterface = Nothing
                 Exit Sub
             Case "Recover Fluid Tickets"
-                Dim frmBackUp As New FuelRecoverFuel.RecoverFuel
-                frmBackUp.Name = strFormName
-                frmBackUp.Owner = Me
-                frmBackUp.ConnectionClass = clsConn
-                frmBackUp.Show()
-                frmBackUp = Nothing
+                Dim frmRecoverFuel As New FuelRecoverFuel.RecoverFuel
+                frmRecoverFuel.Name = strFormName
+                frmRecoverFuel.Owner = Me
+                frmRecoverFuel.ConnectionClass = clsConn
+                frmRecoverFuel.Show()
+                frmRecoverFuel = Nothing
                 Exit Sub
             ' The reminders window is a child window, so after the first time it is brought to the
             ' front instead of being opened again.
