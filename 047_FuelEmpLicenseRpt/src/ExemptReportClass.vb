@@ -56,8 +56,8 @@ Public Class ExemptReportClass
 
     Private Sub EmployeeCodeReportClass_GetSQLCommand() Handles Me.GetSQLCommand
 
-        Dim rptGroupCode As String = Space(0)
-        Dim sTaxCode As String = Space(0)
+        Dim strGroupCodeField As String = Space(0)
+        Dim strColumn1Field As String = Space(0)
 
         ' The report fields bind to the GroupCode and Column1 aliases. Column1 always holds the
         ' code that is not being grouped on; for example, TaxCode order groups by tax code and
@@ -65,20 +65,20 @@ Public Class ExemptReportClass
         Select Case CurrentSortOrder
 
             Case clsSortOrders.LicenseTypeCode
-                rptGroupCode = "LicenseTypeCodeTable.LicenseTypeCode AS GroupCode, "
-                sTaxCode = "TaxCodeTable.TaxCode AS Column1, "
+                strGroupCodeField = "LicenseTypeCodeTable.LicenseTypeCode AS GroupCode, "
+                strColumn1Field = "TaxCodeTable.TaxCode AS Column1, "
 
             Case clsSortOrders.TaxCode
-                rptGroupCode = "TaxCodeTable.TaxCode AS GroupCode, "
-                sTaxCode = "LicenseTypeCodeTable.LicenseTypeCode AS Column1, "
+                strGroupCodeField = "TaxCodeTable.TaxCode AS GroupCode, "
+                strColumn1Field = "LicenseTypeCodeTable.LicenseTypeCode AS Column1, "
 
             Case Else
-                rptGroupCode = "EmployeeMasterTable.EmployeeCode AS GroupCode, "
-                sTaxCode = "LicenseTypeCodeTable.LicenseTypeCode AS Column1, "
+                strGroupCodeField = "EmployeeMasterTable.EmployeeCode AS GroupCode, "
+                strColumn1Field = "LicenseTypeCodeTable.LicenseTypeCode AS Column1, "
 
         End Select
 
-        SQLCommand = "Select " & rptGroupCode & sTaxCode & _
+        SQLCommand = "Select " & strGroupCodeField & strColumn1Field & _
              "EmployeeLicenseTable.SystemID, " & _
              "EmployeeLicenseTable.LicenseNumber, " & _
              "EmployeeLicenseTable.Exempt, " & _

@@ -111,17 +111,17 @@ Public Class FuelExceptionClass
     ''' layouts read one column name.
     ''' </summary>
     Private Sub FuelExceptionClass_GetSQLCommand() Handles Me.GetSQLCommand
-        Dim strTypeCodeField As String
+        Dim strGroupCodeField As String
 
-        strTypeCodeField = Space(0)
+        strGroupCodeField = Space(0)
         Select Case CurrentSortOrder
-            Case clsSortOrders.UnitID : strTypeCodeField = "[UnitMasterTable].[UnitCode] AS GroupCode,  "
-            Case clsSortOrders.DepartmentCode : strTypeCodeField = "[DepartmentCodeTable].[DepartmentCode] AS GroupCode,  "
-            Case clsSortOrders.LocationCode : strTypeCodeField = "[LocationCodeTable].[LocationCode] AS GroupCode,  "
+            Case clsSortOrders.UnitID : strGroupCodeField = "[UnitMasterTable].[UnitCode] AS GroupCode,  "
+            Case clsSortOrders.DepartmentCode : strGroupCodeField = "[DepartmentCodeTable].[DepartmentCode] AS GroupCode,  "
+            Case clsSortOrders.LocationCode : strGroupCodeField = "[LocationCodeTable].[LocationCode] AS GroupCode,  "
         End Select
 
         'Define SQL Command
-        SQLCommand = "Select " & strTypeCodeField & _
+        SQLCommand = "Select " & strGroupCodeField & _
             "[PostedFluidTicketTable].[TicketID], [PostedFluidTicketTable].[SystemID], " & _
             "[PostedFluidTicketTable].[UnitID], [UnitMasterTable].[UnitCode], [UnitMasterTable].[Active], " & _
             "[UnitMasterTable].[FuelTankSize], [ModelCodeTable].[ModelCode], [ModelCodeTable].[MinMPG], " & _

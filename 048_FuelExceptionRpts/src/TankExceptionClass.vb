@@ -120,21 +120,21 @@ Public Class TankExceptionClass
     Private Sub TankExceptionClass_GetSQLCommand() Handles Me.GetSQLCommand
         ' Stays empty when the sort order matches none of the cases below, and then no GroupCode
         ' column is selected.
-        Dim strSpace As String = Space(0)
+        Dim strGroupCodeField As String = Space(0)
 
         Select Case CurrentSortOrder
             Case clsSortOrders.UnitID
                 ' Each order puts its grouping code first under the same GroupCode alias, so the
                 ' result keeps one column name whichever order is chosen.
-                strSpace = "[UnitMasterTable].[UnitCode] AS GroupCode,  "
+                strGroupCodeField = "[UnitMasterTable].[UnitCode] AS GroupCode,  "
             Case clsSortOrders.DepartmentCode
-                strSpace = "[DepartmentCodeTable].[DepartmentCode] AS GroupCode,  "
+                strGroupCodeField = "[DepartmentCodeTable].[DepartmentCode] AS GroupCode,  "
             Case clsSortOrders.LocationCode
-                strSpace = "[LocationCodeTable].[LocationCode] AS GroupCode,  "
+                strGroupCodeField = "[LocationCodeTable].[LocationCode] AS GroupCode,  "
         End Select
         ' Inner joins drop any ticket whose unit, model, fluid type, department, employee or
         ' location row is missing.
-        SQLCommand = "Select " & strSpace & "[PostedFluidTicketTable].[TicketID], " & _
+        SQLCommand = "Select " & strGroupCodeField & "[PostedFluidTicketTable].[TicketID], " & _
                     "[PostedFluidTicketTable].[SystemID], [PostedFluidTicketTable].[UnitID], " & _
                     "[UnitMasterTable].[UnitCode], [UnitMasterTable].[Active], " & _
                     "[UnitMasterTable].[FuelTankSize], " & _
