@@ -24,7 +24,7 @@ Public Class ExemptReportClass
     ''' FormatLicense02 reads rptGroup, which GetReport creates only for the LicenseTypeCode and
     ''' TaxCode orders, so these two Select blocks must stay in step.
     ''' </summary>
-    Private Sub EmployeeCodeReportClass_FormatReport() Handles Me.FormatReport
+    Private Sub ExemptReportClass_FormatReport() Handles Me.FormatReport
 
         Select Case CurrentSortOrder
 
@@ -38,7 +38,7 @@ Public Class ExemptReportClass
 
     End Sub
 
-    Private Sub EmployeeCodeReportClass_GetReport() Handles Me.GetReport
+    Private Sub ExemptReportClass_GetReport() Handles Me.GetReport
 
         Select Case CurrentSortOrder
 
@@ -54,7 +54,7 @@ Public Class ExemptReportClass
 
     End Sub
 
-    Private Sub EmployeeCodeReportClass_GetSQLCommand() Handles Me.GetSQLCommand
+    Private Sub ExemptReportClass_GetSQLCommand() Handles Me.GetSQLCommand
 
         Dim strGroupCodeField As String = Space(0)
         Dim strColumn1Field As String = Space(0)

@@ -47,7 +47,7 @@ Public Class PurgeTables
         clsConn = Nothing
     End Sub
 
-    Private Sub DeleteCodes_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub PurgeTables_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Me.Text = clsFormNames.PurgeTables
         Dim dDefaultDate As New Date
         'Set Form Position

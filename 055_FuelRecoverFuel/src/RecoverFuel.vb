@@ -41,7 +41,7 @@ Public Class RecoverFuel
     ''' Handles the recover button. The form closes whatever the outcome, because Recalculate
     ''' reports its own errors.
     ''' </summary>
-    Private Sub btnCreateSchedules_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRecoverFluidTickets.Click
+    Private Sub btnRecoverFluidTickets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRecoverFluidTickets.Click
 
         Recalculate()
 
