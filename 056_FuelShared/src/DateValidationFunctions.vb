@@ -11,7 +11,7 @@ Imports System.Windows.Forms
 Public Class DateValidationFunctions
 
     Private dDateValue As DateTime = New DateTime()
-    Private clsFormLabels As New FuelStrings.MessageText
+    Private clsMessageText As New FuelStrings.MessageText
     Private bValidKeyPressed As Boolean = True
     Private bIsValidDate As Boolean = True
     Private strDatePattern As String
@@ -50,7 +50,7 @@ Public Class DateValidationFunctions
         Catch ex As Exception
             ' On failure strDatePattern stays Nothing, which matches no case in ParseDate, so
             ' digit-only entries then pass through unchanged.
-            MessageBox.Show(clsFormLabels.ErrorMessage & ex.ToString, clsFormLabels.ErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            MessageBox.Show(clsMessageText.ErrorMessage & ex.ToString, clsMessageText.ErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
@@ -258,9 +258,9 @@ Public Class DateValidationFunctions
                         ' than 30 days before now, or more than 180 days after, sets a
                         ' message, but the date is still stored and counted as valid.
                         If DateDiff(DateInterval.Day, dDateValue, Now) > 30 Then 'Date is too old
-                            strErrorMessage = clsFormLabels.OldDateErrorMessage        'Date entered is to old; old date message to user
+                            strErrorMessage = clsMessageText.OldDateErrorMessage        'Date entered is to old; old date message to user
                         ElseIf DateDiff(DateInterval.Day, Now, dDateValue) > 180 Then 'Date is too far in the future
-                            strErrorMessage = clsFormLabels.NewDateErrorMessage        'Date entered is to new; new date message to user
+                            strErrorMessage = clsMessageText.NewDateErrorMessage        'Date entered is to new; new date message to user
                         Else 'All is good with the day
                             strErrorMessage = Space(0)
                         End If
@@ -272,7 +272,7 @@ Public Class DateValidationFunctions
                     Exit Sub 'no more to do exit
                 Else
 
-                    strErrorMessage = clsFormLabels.DateRangeErrorMessage
+                    strErrorMessage = clsMessageText.DateRangeErrorMessage
                     bIsValidDate = False
                     Exit Sub 'no more to do exit
                 End If
@@ -290,14 +290,14 @@ Public Class DateValidationFunctions
                     Exit Sub 'No error
                 End If
 
-                strErrorMessage = clsFormLabels.DateValidErrorMessage
+                strErrorMessage = clsMessageText.DateValidErrorMessage
                 strValidDate = Space(0)
                 dDateValue = Nothing
                 bIsValidDate = False
             End If
 
         Catch ex As Exception
-            MessageBox.Show(clsFormLabels.ErrorMessage & ex.ToString, clsFormLabels.ErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            MessageBox.Show(clsMessageText.ErrorMessage & ex.ToString, clsMessageText.ErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
 
         End Try
 
