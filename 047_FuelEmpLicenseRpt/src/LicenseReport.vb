@@ -1,8 +1,7 @@
 Option Explicit On
 
-Imports Fuel
-Imports Fuel.Strings
-Imports fuelcontrols
+Imports FuelStrings
+Imports FuelControls
 
 Partial Public Class LicenseReport
     Inherits FuelStdReport.StandardReport
