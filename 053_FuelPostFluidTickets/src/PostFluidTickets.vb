@@ -601,9 +601,9 @@ Public Class PostFluidTickets
     Private Sub CreateCommands()
         ' The helper classes receive the same connection object, so their reads and writes run on
         ' this connection and transaction.
-        DirectCast(clsMeter, SharedStandard).ConnectionClass = clsConn
-        DirectCast(clsUnit, SharedStandard).ConnectionClass = clsConn
-        DirectCast(clsTank, SharedStandard).ConnectionClass = clsConn
+        clsMeter.ConnectionClass = clsConn
+        clsUnit.ConnectionClass = clsConn
+        clsTank.ConnectionClass = clsConn
 
         ' All commands are rebuilt on each post, so they pick up the connection, transaction and
         ' SystemID current at that moment.
