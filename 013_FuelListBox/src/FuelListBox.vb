@@ -142,33 +142,33 @@ Public Class FuelListBox
         bShouldValidate = False
         Select Case strFormName
             Case "Department Code Table"
-                intTable = 999124571
+                intTable = FuelShared.MessageConstants.DepartmentCodeTable
             Case "Employee Master Table"
-                intTable = 999124572
+                intTable = FuelShared.MessageConstants.EmployeeMasterTable
             Case "Fluid Ticket Entry Table"
-                intTable = 999124595
+                intTable = FuelShared.MessageConstants.FluidTicketEntryTable
             Case "Location Code Table"
-                intTable = 999124574
+                intTable = FuelShared.MessageConstants.LocationCodeTable
             Case "License Code Table"
-                intTable = 999124606
+                intTable = FuelShared.MessageConstants.LicenseTypeCodeTable
             Case "Manufacturer Code Table"
-                intTable = 999124575
+                intTable = FuelShared.MessageConstants.ManufacurerCodeTable
             Case "Model Code Table"
-                intTable = 999124576
+                intTable = FuelShared.MessageConstants.ModelCodeTable
             Case "Posted Fluid Ticket Table"
-                intTable = 999124596
+                intTable = FuelShared.MessageConstants.PostedFluidTicketTable
             Case "Tank Code Table"
-                intTable = 999124583
+                intTable = FuelShared.MessageConstants.TankCodeTable
             Case "Tax Code Table"
-                intTable = 999124582
+                intTable = FuelShared.MessageConstants.TaxCodeTable
             Case "Type Fluid Code Table"
-                intTable = 999124589
+                intTable = FuelShared.MessageConstants.TypeFluidCodeTable
             Case "Unit Master Table"
-                intTable = 999124590
+                intTable = FuelShared.MessageConstants.UnitMasterTable
             Case "Unit Status Code Table"
-                intTable = 999124604
+                intTable = FuelShared.MessageConstants.UnitStatusCodeTable
             Case "Vendor Code Table"
-                intTable = 999124591
+                intTable = FuelShared.MessageConstants.VendorCodeTable
         End Select
         If intTable > 0 Then
             ParentForm.PreProcessMessage(Message.Create(Me.Handle, intTable, New System.IntPtr(0), New IntPtr(0)))
