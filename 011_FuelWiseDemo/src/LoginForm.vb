@@ -341,7 +341,7 @@ Public Class LoginForm
         ' here.
         Select Case clsConn.OpenSQLConnection()
 
-            Case 4
+            Case ConnectionErrors.BadCompanyName
                 ' Company Name is invalid
                 intErrorInd = 2
                 ' The company list is replaced by the names the connection class supplies.
@@ -356,7 +356,7 @@ Public Class LoginForm
                 cmbCompanyName.SelectedIndex = 0
                 SignOn = False
 
-            Case 6
+            Case ConnectionErrors.BadPassword
                 ' User Name or Password not accepted
                 txtPassword.Text = Space(0)
                 txtUserName.Text = Space(0)
@@ -364,13 +364,13 @@ Public Class LoginForm
                 SignOn = False
 
 
-            Case 2
+            Case ConnectionErrors.BadServerName
                 ' Failed SQL Connection - Server Name Invalid
                 intErrorInd = 1
                 SignOn = False
 
 
-            Case 5
+            Case ConnectionErrors.BadUserName
                 ' User Name or Password not accepted
                 txtPassword.Text = Space(0)
                 txtUserName.Text = Space(0)
