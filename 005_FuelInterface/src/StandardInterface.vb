@@ -1019,7 +1019,7 @@ Public Class StandardInterface
 	End Sub
 	Private Sub ParseFileName()
 		Dim strTempName As String = Space(0)
-		Dim iFirstSeparator As Integer = 0
+		Dim iNameStart As Integer = 0
 		Dim iLenName As Integer
 
 		strTempName = strFullFileName
@@ -1027,10 +1027,10 @@ Public Class StandardInterface
 		' The index after the last backslash. For C:\Fuel\jan.csv the backslash is at 7, giving 8,
 		' so the name is jan.csv and the path is C:\Fuel\. With no backslash, the index is 0 and
 		' the path is empty.
-		iFirstSeparator = strTempName.LastIndexOf("\") + 1
-		strImportFileName = strTempName.Substring(iFirstSeparator)
+		iNameStart = strTempName.LastIndexOf("\") + 1
+		strImportFileName = strTempName.Substring(iNameStart)
 		'The path runs up to and including the last "\"
-		strImportFilePath = strTempName.Substring(0, (iLenName - (iLenName - iFirstSeparator)))
+		strImportFilePath = strTempName.Substring(0, (iLenName - (iLenName - iNameStart)))
 	End Sub
 
 #End Region
