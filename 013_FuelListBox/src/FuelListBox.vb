@@ -697,7 +697,7 @@ Public Class FuelListBox
 
                 intStart = txtDisplayText.SelectionStart
                 intSelected = txtDisplayText.SelectionLength
-                Dim strDescription As String = Space(0)
+                Dim strFoundCode As String = Space(0)
 
                 e.Handled = True
 
@@ -711,19 +711,19 @@ Public Class FuelListBox
                 If LoadRecord("MoveTyping") Then
                     CurrentDataRowView = bSource.Current
                     If IsDBNull(CurrentDataRowView("Code")) Or IsNothing(CurrentDataRowView("Code")) Then
-                        strDescription = Space(0)
+                        strFoundCode = Space(0)
                     Else
-                        strDescription = CurrentDataRowView("Code")
+                        strFoundCode = CurrentDataRowView("Code")
                     End If
-                    If (strCriteria.Length > strDescription.Length) Then
+                    If (strCriteria.Length > strFoundCode.Length) Then
                         txtDisplayText.Text = strCriteria
                         txtDisplayText.SelectionStart = strCriteria.Length
                         intPrimaryKey = 0
                     Else
 
-                        If String.Equals(strCriteria, strDescription.Substring(0, strCriteria.Length)) Then
+                        If String.Equals(strCriteria, strFoundCode.Substring(0, strCriteria.Length)) Then
                             intPrimaryKey = CurrentDataRowView("ID")
-                            txtDisplayText.Text = strDescription
+                            txtDisplayText.Text = strFoundCode
                             txtDisplayText.SelectionStart = intStart + 1
                             txtDisplayText.SelectionLength = txtDisplayText.Text.Length - txtDisplayText.SelectionStart
                         Else
