@@ -91,9 +91,9 @@ Public Class BrowseForm
                             End Select
                         Case Else
                             Select Case e.KeyValue
-                                ' Key value 222 is Keys.OemQuotes. Blocking it keeps single quotes
-                                ' out of string criteria as they are typed.
-                                Case 222
+                                ' Blocking Keys.OemQuotes keeps single quotes out of string
+                                ' criteria as they are typed.
+                                Case Keys.OemQuotes
                                     e.SuppressKeyPress = True
                                     Beep()
                             End Select

@@ -592,7 +592,7 @@ Public Class FuelListBox
         bKeyHandled = True
 
         Select Case e.KeyCode
-            Case 38     'Up
+            Case Keys.Up
                 e.Handled = True
                 strCriteria = txtDisplayText.Text
                 If LoadRecord("MovePrevious") Then
@@ -602,7 +602,7 @@ Public Class FuelListBox
                 End If
                 DisplayRecord()
                 SelectAllOfTheText()
-            Case 40
+            Case Keys.Down
                 e.Handled = True     'Down
                 strCriteria = txtDisplayText.Text
                 If LoadRecord("MoveNext") Then
@@ -612,7 +612,7 @@ Public Class FuelListBox
                 End If
                 DisplayRecord()
                 SelectAllOfTheText()
-            Case 33      'Page Up
+            Case Keys.PageUp
                 e.Handled = True
                 If LoadRecord("MoveFirst") Then
                     DisplayRecord()
@@ -620,7 +620,7 @@ Public Class FuelListBox
                     DisplayUnknownRecord()
                 End If
                 SelectAllOfTheText()
-            Case 34      'Page Down
+            Case Keys.PageDown
                 e.Handled = True
                 If LoadRecord("MoveLast") Then
                     DisplayRecord()
@@ -628,7 +628,7 @@ Public Class FuelListBox
                     DisplayUnknownRecord()
                 End If
                 SelectAllOfTheText()
-            Case 13     'Enter
+            Case Keys.Enter
                 e.Handled = True
                 strCriteria = txtDisplayText.Text
                 If LoadRecord("MoveCode") Then
@@ -641,7 +641,7 @@ Public Class FuelListBox
                     RaiseEvent SelectedCodeChanged()
                 End If
 
-            Case 27
+            Case Keys.Escape
                 DisplayUnknownRecord()
                 SelectAllOfTheText()
 
@@ -650,9 +650,9 @@ Public Class FuelListBox
                 If clsListBox.AllowAdd = False Then
                     If clsListBox.StringCriteria = False Then
                         Select Case e.KeyCode
-                            Case 96 To 105
+                            Case Keys.NumPad0 To Keys.NumPad9
                                 ErrorProvider1.SetError(Me, Space(0))
-                            Case 48 To 57
+                            Case Keys.D0 To Keys.D9
                                 ErrorProvider1.SetError(Me, Space(0))
                             Case Else
                                 e.Handled = True
