@@ -55,9 +55,9 @@ Public Class ReportClass
     Private bFilterBoolean2 As Boolean = False
     Private strFilterString1 As String = Space(0)
     Private strFilterString2 As String = Space(0)
-    Private strFilterNumber1 As Double = 0
-    Private strFilterNumber2 As Double = 0
-    Private strFilterNumber3 As Double = 0
+    Private dblFilterNumber1 As Double = 0
+    Private dblFilterNumber2 As Double = 0
+    Private dblFilterNumber3 As Double = 0
     Private dFirstDate As Date = "2000-01-01"
     ''' <summary>
     ''' Now is read when the instance is created, so the default last date is the creation day, not
@@ -292,28 +292,28 @@ Public Class ReportClass
 
     Public Property FilterNumber1() As Double
         Get
-            Return strFilterNumber1
+            Return dblFilterNumber1
         End Get
         Set(ByVal Value As Double)
-            strFilterNumber1 = Value
+            dblFilterNumber1 = Value
         End Set
     End Property
 
     Public Property FilterNumber2() As Double
         Get
-            Return strFilterNumber2
+            Return dblFilterNumber2
         End Get
         Set(ByVal Value As Double)
-            strFilterNumber2 = Value
+            dblFilterNumber2 = Value
         End Set
     End Property
 
     Public Property FilterNumber3() As Double
         Get
-            Return strFilterNumber3
+            Return dblFilterNumber3
         End Get
         Set(ByVal Value As Double)
-            strFilterNumber3 = Value
+            dblFilterNumber3 = Value
         End Set
     End Property
 
@@ -451,7 +451,7 @@ Public Class ReportClass
     ''' returned as far as it was filled, possibly empty, but never Nothing.
     ''' </summary>
     Public Function CreateDataTable() As DataTable
-        Dim dtRadTable As DataTable = New DataTable
+        Dim dtReportTable As DataTable = New DataTable
         Try
 
             ' Handlers must set SQLCommand here; the command text is read only after the event
@@ -468,13 +468,13 @@ Public Class ReportClass
 
             ' Fill opens a closed connection and closes it again afterwards, and leaves an already
             ' open one open.
-            sqlDA.Fill(dtRadTable)
+            sqlDA.Fill(dtReportTable)
 
         Catch exc As Exception
             MessageBox.Show(clsMessageText.ErrorMessage() & exc.ToString, clsMessageText.ErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
 
-        Return dtRadTable
+        Return dtReportTable
     End Function
 
     Public Sub New()

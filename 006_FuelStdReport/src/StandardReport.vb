@@ -18,7 +18,7 @@ Public Class StandardReport
     Public clsReportNames As New ReportNames
     Protected clsMessageText As New MessageText
     Protected clsButtonLabels As New ButtonLabels
-    Public clsReportLevels As New CrystalReportLabels
+    Public clsCrystalReportLabels As New CrystalReportLabels
     Public clsReportFormLabels As New ReportFormLabels
 
     Private txtTutorial As New TextBox
@@ -56,7 +56,7 @@ Public Class StandardReport
             clsReportNames = Nothing
             clsMessageText = Nothing
             clsButtonLabels = Nothing
-            clsReportLevels = Nothing
+            clsCrystalReportLabels = Nothing
             clsReportFormLabels = Nothing
             rptClass = Nothing
             clsConn = Nothing
@@ -165,8 +165,8 @@ Public Class StandardReport
         Get
             Return txtTutorial
         End Get
-        Set(ByVal strValue As TextBox)
-            txtTutorial = strValue
+        Set(ByVal txtValue As TextBox)
+            txtTutorial = txtValue
         End Set
     End Property
 
