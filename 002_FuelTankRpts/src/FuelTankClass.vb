@@ -15,10 +15,10 @@ Public Class FuelTankClass
     ''' dereferences Nothing.
     ''' </summary>
     Private Sub FuelTankClass_FormatReport() Handles Me.FormatReport
-        ' The "PUMP CODE LIST" text must match in all three handlers; any other value, including
-        ' empty, selects the tank list.
+        ' SpecialReportNames.PumpCodeList selects the pump list in all three handlers; any other
+        ' value, including empty, selects the tank list.
         Select Case CurrentTypeReport
-            Case "PUMP CODE LIST"
+            Case SpecialReportNames.PumpCodeList
                 FormatPumpReport()
             Case Else
                 FormatTankReport()
@@ -27,7 +27,7 @@ Public Class FuelTankClass
 
     Private Sub FuelTankClass_GetReport() Handles Me.GetReport
         Select Case CurrentTypeReport
-            Case "PUMP CODE LIST"
+            Case SpecialReportNames.PumpCodeList
                 rptPumpCodeList = New TANK02
                 crReport = rptPumpCodeList
             Case Else
@@ -38,7 +38,7 @@ Public Class FuelTankClass
 
     Private Sub FuelTankClass_GetSQLCommand() Handles Me.GetSQLCommand
         Select Case CurrentTypeReport
-            Case "PUMP CODE LIST"
+            Case SpecialReportNames.PumpCodeList
                 GetPumpSQL()
             Case Else
                 GetTankSQL()

@@ -45,11 +45,11 @@ Public Class FuelTankReports
                 rptClass = New FuelTankClass
                 ' This string alone tells the pump list from the tank list, since both use the
                 ' same class.
-                rptClass.CurrentTypeReport = "PUMP CODE LIST"
+                rptClass.CurrentTypeReport = SpecialReportNames.PumpCodeList
             ' Any other type text, including the tank list, lands here.
             Case Else
                 rptClass = New FuelTankClass
-                rptClass.CurrentTypeReport = "TANK CODE LIST"
+                rptClass.CurrentTypeReport = SpecialReportNames.TankCodeList
         End Select
 
         ' This must follow the Select, which replaces rptClass. Each value is passed whether or

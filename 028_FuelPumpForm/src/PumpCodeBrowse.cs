@@ -65,7 +65,7 @@ namespace FuelPumpForm
 		{
 			// The report title string selects which report FuelTankClass prints.
 			ReportClass = new FuelTankRpts.FuelTankClass();
-			ReportClass.CurrentTypeReport = "PUMP CODE LIST";
+			ReportClass.CurrentTypeReport = SpecialReportNames.PumpCodeList;
 		}
 	}
 }
