@@ -102,7 +102,7 @@ partial class Session
         {
             string table = Name(t, t[1].Is("INTO") ? 2 : 1);
             if (Columns(table).Any(c => c.type == "INTEGER"))
-                ScopeIdentity = LastIdentity = raw_last(Db);
+                ScopeIdentity = LastIdentity = LastInsertRowId(Db);
         }
         return r;
     }
@@ -124,7 +124,7 @@ partial class Session
         }
     }
 
-    static long raw_last(SqliteConnection c) => SQLitePCL.raw.sqlite3_last_insert_rowid(c.Handle);
+    static long LastInsertRowId(SqliteConnection c) => SQLitePCL.raw.sqlite3_last_insert_rowid(c.Handle);
 
     /// <summary>SQLSTANDIN_TRACE=1 traces each batch and its SQLite form to stderr; any other value names a file to append to.</summary>
     static readonly string Trace = Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE");
@@ -159,13 +159,13 @@ partial class Session
 
     static object Value(Tok k, Dictionary<string, object> p) => k.K == 'p' ? (p.TryGetValue(k.S.ToLowerInvariant(), out var v) ? v : throw new SqlError(137, $"Must declare the scalar variable \"{k.S}\".", 15)) : k.K == 'n' ? decimal.Parse(k.S, System.Globalization.CultureInfo.InvariantCulture) : k.S;
 
-    static string WinPath(string path) => path.Replace('\\', '/');
+    static string UnixPath(string path) => path.Replace('\\', '/');
 
     Sql.Result CreateDatabase(List<Tok> t, Dictionary<string, object> p)
     {
         string name = t[2].S, file = null;
         for (int i = 3; i < t.Count - 2; i++)
-            if (t[i].Is("FILENAME") && t[i + 1].S == "=") { file = WinPath(Sql.ToText(Value(t[i + 2], p))); break; }
+            if (t[i].Is("FILENAME") && t[i + 1].S == "=") { file = UnixPath(Sql.ToText(Value(t[i + 2], p))); break; }
         using var master = OpenDb(Program.MasterFile, null);
         if (DbFile(master, name) != null) throw new SqlError(1801, $"Database '{name}' already exists. Choose a different database name.");
         file = Path.GetFullPath(file ?? Path.Combine(Program.DataDir, name + ".mdf"));
@@ -185,7 +185,7 @@ partial class Session
     Sql.Result Backup(List<Tok> t, Dictionary<string, object> p)
     {
         int i = t.FindIndex(x => x.Is("DISK"));
-        string file = Path.GetFullPath(WinPath(Sql.ToText(Value(t[i + 2], p))));
+        string file = Path.GetFullPath(UnixPath(Sql.ToText(Value(t[i + 2], p))));
         if (File.Exists(file)) File.Delete(file);
         using var c = OpenNamed(t[2].S);
         Sql.Exec(c, "VACUUM INTO $f", ("$f", file));
@@ -212,8 +212,8 @@ partial class Session
                 {
                     string db = Arg(0, "@dbname"), file = Arg(1, "@filename1");
                     if (DbFile(master, db) != null) throw new SqlError(1801, $"Database '{db}' already exists. Choose a different database name.");
-                    string found = Path.GetPathRoot(Path.GetFullPath(WinPath(file)));
-                    foreach (var part in Path.GetFullPath(WinPath(file)).Split('/', StringSplitOptions.RemoveEmptyEntries))
+                    string found = Path.GetPathRoot(Path.GetFullPath(UnixPath(file)));
+                    foreach (var part in Path.GetFullPath(UnixPath(file)).Split('/', StringSplitOptions.RemoveEmptyEntries))
                         found = found == null || !Directory.Exists(found) ? null : Directory.EnumerateFileSystemEntries(found).FirstOrDefault(f => Path.GetFileName(f).Equals(part, StringComparison.OrdinalIgnoreCase));
                     if (found == null || !File.Exists(found)) throw new SqlError(5120, $"Unable to open the physical file \"{file}\". Operating system error 2: \"2(The system cannot find the file specified.)\".");
                     Sql.Exec(master, "INSERT INTO SysDatabases VALUES ($n, $f)", ("$n", db), ("$f", found));

@@ -379,7 +379,7 @@ Public Class TableScreenTests
             Assert.Equal(db.Scalar("SELECT DepartmentID FROM DepartmentCodeTable WHERE DepartmentCode = @p0", "T7 PICK"), list.Value)
 
             tools.Items("btnDisplayTable").PerformClick()
-            Assert.Contains(999124571, s.Main.Messages)
+            Assert.Contains(FuelShared.MessageConstants.DepartmentCodeTable, s.Main.Messages)
             s.Click("toolEdit", "btnUndo")
         End Using
     End Sub
