@@ -253,7 +253,6 @@ Public Class FluidTicketEntryEdit
         CalculateCost()
         CalculateReading()
 
-        '[ BUG 5668]
         listUnitID.Focus()
 
     End Sub
@@ -316,7 +315,6 @@ Public Class FluidTicketEntryEdit
                 dTicketDate.ValidText = d_TicketDate
                 dReadingDate.Focus()
             Else
-                '[ BUG 5668]
                 listUnitID.Focus()
             End If
         End If
