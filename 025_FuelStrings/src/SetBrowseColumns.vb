@@ -1435,12 +1435,12 @@ Public Class SetBrowseColumns
         Return dataGridTextColumn
     End Function
     ''' <summary>
-    ''' Here the switch is named bUseID. False binds TicketID and True binds Code. The n0 format
+    ''' False binds TicketID and True binds Code. The n0 format
     ''' below applies to whichever property is bound, but only when its value is numeric.
     ''' </summary>
-    Public Function TicketID(ByVal bFrozen As Boolean, Optional ByVal bUseID As Boolean = False) As DataGridViewTextBoxColumn
+    Public Function TicketID(ByVal bFrozen As Boolean, Optional ByVal bUseCode As Boolean = False) As DataGridViewTextBoxColumn
         dataGridTextColumn = New DataGridViewTextBoxColumn()
-        If Not bUseID Then
+        If Not bUseCode Then
             dataGridTextColumn.DataPropertyName = "TicketID"
         Else
             dataGridTextColumn.DataPropertyName = "Code"
