@@ -17,12 +17,12 @@ Public Class TankCodeBrowse
     End Sub
 
     Private Sub TankCodeBrowse_SpecialButtonClicked() Handles MyBase.SpecialButtonClicked
-        Dim y As New UpdateFuelTank
-        y.ConnectionClass = ConnectionClass
-        y.TankCodeTable = clsData
-        y.StartPosition = FormStartPosition.CenterScreen
-        y.ShowInTaskbar = False
-        y.ShowDialog()
+        Dim frmUpdateTank As New UpdateFuelTank
+        frmUpdateTank.ConnectionClass = ConnectionClass
+        frmUpdateTank.TankCodeTable = clsData
+        frmUpdateTank.StartPosition = FormStartPosition.CenterScreen
+        frmUpdateTank.ShowInTaskbar = False
+        frmUpdateTank.ShowDialog()
         ' ShowDialog blocks until the dialog closes, so the table is refilled only after any stock
         ' update and the grid then shows the new quantities.
         clsData.FillTable()
