@@ -1,6 +1,6 @@
 Public Class VendorReport
 
-    Private Sub FluidTaxReports_GetReporCriteria() Handles Me.GetReporCriteria
+    Private Sub VendorReport_GetReporCriteria() Handles Me.GetReporCriteria
         ' The level goes over as display text, one of the two labels added when the form
         ' initializes.
         rptClass.CurrentReportLevel() = cmbReportLevel.Text
@@ -10,7 +10,7 @@ Public Class VendorReport
         rptClass.LastDate = dEndDate.UniversalDate
     End Sub
 
-    Private Sub FluidTaxReports_InitializeForm() Handles Me.InitializeForm
+    Private Sub VendorReport_InitializeForm() Handles Me.InitializeForm
         rptClass = New VendorClass
         rptClass.ConnectionClass = ConnectionClass
 
@@ -35,7 +35,7 @@ Public Class VendorReport
 
     End Sub
 
-    Private Sub FluidTaxReports_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub VendorReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = clsFormNames.FuelVendorReports
         lblReportLevel.Text = clsReportFormLabels.ReportLevel
         lblFirstCode.Text = clsReportFormLabels.FirstCode

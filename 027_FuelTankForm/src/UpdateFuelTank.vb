@@ -17,7 +17,7 @@ Public Class UpdateFuelTank
         Me.Close()
     End Sub
 
-    Private Sub btnPostTickets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateTank.Click
+    Private Sub btnUpdateTank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateTank.Click
         ' Save before closing, because FormClosed clears the tank table reference this needs.
         Call UpdateTank()
         Me.Close()
