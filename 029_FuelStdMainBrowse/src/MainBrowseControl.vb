@@ -104,8 +104,8 @@ Public Class MainBrowseControl
 
     End Sub
 
-    ' Preveiw a report.
-    Private Sub PreveiwCommand(ByVal bToPrinter As Boolean)
+    ' Preview a report.
+    Private Sub PreviewCommand(ByVal bToPrinter As Boolean)
 
         Try
 
@@ -277,14 +277,14 @@ Public Class MainBrowseControl
 
     ' Handle double-click on the control.
     Private Sub dataView_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles dataView.DoubleClick
-        Dim regRect As Integer = dataView.ColumnHeadersHeight
+        Dim intHeaderHeight As Integer = dataView.ColumnHeadersHeight
         ' e must be a MouseEventArgs here, or CType throws InvalidCastException. On an empty grid
         ' only a double-click below the column headers opens a new record.
         Dim intY As Integer = CType(e, System.Windows.Forms.MouseEventArgs).Y
         If dataView.RowCount > 0 Then
             EditCommand()
         Else
-            If intY > regRect Then
+            If intY > intHeaderHeight Then
                 NewCommand()
             End If
         End If
@@ -371,7 +371,7 @@ Public Class MainBrowseControl
         Set(ByVal Value As Boolean)
             If Not IsReadOnly Then
                 bHasPrintButton = Value
-                If bHasPrintWhenZeroRecords And CBool(RecordCount = 0) Then
+                If bHasPrintWhenZeroRecords And RecordCount = 0 Then
                     btnPrint.Enabled = Value
                 Else
                     btnPrint.Enabled = False
@@ -428,7 +428,7 @@ Public Class MainBrowseControl
             bHasPrintWhenZeroRecords = Value
             ' Preview and Print are disabled only when the flag is off and there are no rows;
             ' Print is re-enabled only if the window has a print button.
-            If Not Value And CBool(RecordCount = 0) Then
+            If Not Value And RecordCount = 0 Then
                 btnPreview.Enabled = False
                 btnPrint.Enabled = False
             Else
@@ -516,7 +516,7 @@ Public Class MainBrowseControl
             Case Keys.P
                 ' ALT-P - Preview.
                 If btnPreview.Enabled Then
-                    PreveiwCommand(False)
+                    PreviewCommand(False)
                 End If
 
             Case Keys.X
@@ -1042,12 +1042,12 @@ Public Class MainBrowseControl
         btnDelete.Enabled = False
         btnDelete.Visible = False
 
-        ' The Preveiw button is active for active read-only. If
+        ' The Preview button is active for active read-only. If
         ' it's supposed to be disabled. Then, at the end.
         btnPreview.Visible = True
         ' Preview is off only when there are no rows and printing with zero rows is not allowed;
         ' with 0 rows and the flag at its default True it stays enabled.
-        If Not bHasPrintWhenZeroRecords And CBool(RecordCount = 0) Then
+        If Not bHasPrintWhenZeroRecords And RecordCount = 0 Then
             btnPreview.Enabled = False
         Else
             btnPreview.Enabled = True
@@ -1059,7 +1059,7 @@ Public Class MainBrowseControl
             btnPrint.Visible = True
             ' If the window has a print button, then it's always 
             ' active for read only.
-            If Not bHasPrintWhenZeroRecords And CBool(RecordCount = 0) Then
+            If Not bHasPrintWhenZeroRecords And RecordCount = 0 Then
                 btnPrint.Enabled = False
             Else
                 btnPrint.Enabled = True
@@ -1119,10 +1119,10 @@ Public Class MainBrowseControl
         ' Delete may be visible here but is always disabled.
         btnDelete.Enabled = False
 
-        ' The Preveiew button is active for active read-only. If
+        ' The Preview button is active for active read-only. If
         ' it's supposed to be disabled. Then, at the end.
         btnPreview.Visible = True
-        If Not bHasPrintWhenZeroRecords And CBool(RecordCount = 0) Then
+        If Not bHasPrintWhenZeroRecords And RecordCount = 0 Then
             btnPreview.Enabled = False
         Else
             btnPreview.Enabled = True
@@ -1134,7 +1134,7 @@ Public Class MainBrowseControl
             btnPrint.Visible = True
             ' If the window has a print button, then it's always 
             ' active for read only.
-            If Not bHasPrintWhenZeroRecords And CBool(RecordCount = 0) Then
+            If Not bHasPrintWhenZeroRecords And RecordCount = 0 Then
                 btnPrint.Enabled = False
             Else
                 btnPrint.Enabled = True
@@ -1213,10 +1213,10 @@ Public Class MainBrowseControl
             btnDelete.Enabled = False
         End If
 
-        ' The Preveiew button is active for active read-only. If
+        ' The Preview button is active for active read-only. If
         ' it's supposed to be disabled. Then, at the end.
         btnPreview.Visible = True
-        If Not bHasPrintWhenZeroRecords And CBool(RecordCount = 0) Then
+        If Not bHasPrintWhenZeroRecords And RecordCount = 0 Then
             btnPreview.Enabled = False
         Else
             btnPreview.Enabled = True
@@ -1228,7 +1228,7 @@ Public Class MainBrowseControl
             btnPrint.Visible = True
             ' If the window has a print button, then it's always 
             ' active for read only.
-            If Not bHasPrintWhenZeroRecords And CBool(RecordCount = 0) Then
+            If Not bHasPrintWhenZeroRecords And RecordCount = 0 Then
                 btnPrint.Enabled = False
             Else
                 btnPrint.Enabled = True
@@ -1347,10 +1347,10 @@ Public Class MainBrowseControl
     End Sub
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
         ' Preview passes False and Print passes True to the same routine.
-        PreveiwCommand(False)
+        PreviewCommand(False)
     End Sub
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        PreveiwCommand(True)
+        PreviewCommand(True)
     End Sub
     Private Sub btnSpecial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpecial.Click
         SpecialCommand()
