@@ -49,8 +49,6 @@ Public Class ModelCodeClass
 
     Private Sub ModelCodeClass_GetSQLCommand() Handles MyBase.GetSQLCommand
 
-        Dim szSpaces As String = Space(0)
-
         SqlCommand = "Select * From ModelCodeTable "
         ' Doubling quotes keeps a code such as O'B inside its literal as 'O''B'. BETWEEN includes
         ' both ends. If the first code sorts after the last, no rows match.

@@ -11,7 +11,7 @@ Public Class TankCodeForm
     ''' Level one of this form pairs the tank browse grid with the tank edit control.
     ''' </summary>
     Private Sub TankCodeForm_GetInitialSettings() Handles MyBase.GetInitialSettings
-        SetLevelOneBrowse = CType(New TankCodeBrowse, MainBrowseControl)
+        SetLevelOneBrowse = New TankCodeBrowse
         SetLevelOneEdit = New TankCodeEdit
         Text = clsFormNames.TankCodeTable
     End Sub
