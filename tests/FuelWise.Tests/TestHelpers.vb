@@ -68,6 +68,9 @@ Friend Module TestHelpers
         If Not installed Then
             ' The run saves the programs' settings in a folder of its own: each run starts as a new user.
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", IO.Path.Combine(IO.Path.GetTempPath(), "fuelwise-settings-" & Guid.NewGuid().ToString("N")))
+            ' Mono's file dialog falls back to the desktop folder when the folder it last showed (a
+            ' pump test's deleted one) is gone; without that folder its message box interrupts the answer.
+            IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
             AddHandler Application.ThreadException, Sub(sender, e) Errors.Add(e.Exception.ToString())
             installed = True
         End If
