@@ -212,9 +212,9 @@ Public Class PetroVendInterface
         dtTime = CStr(dr("TranTime"))
         dtDate = New DateTime
 
-        ' TranDate is YYYYMMDD text and is rearranged to MM/DD/YYYY. Convert.ToDateTime parses
-        ' with the current culture, so this only reads correctly where month comes first.
-        dtStr = Mid(dtStr, 5, 2) & "/" & Right(dtStr, 2) & "/" & Left(dtStr, 4)
+        ' TranDate is YYYYMMDD text and is rearranged to YYYY-MM-DD, which Convert.ToDateTime
+        ' reads alike in every culture.
+        dtStr = Left(dtStr, 4) & "-" & Mid(dtStr, 5, 2) & "-" & Right(dtStr, 2)
 
         dtDate = Convert.ToDateTime(dtStr & " " & dtTime)
 

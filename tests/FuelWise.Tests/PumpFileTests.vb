@@ -66,14 +66,20 @@ Public Class PumpFileTests
         Assert.Equal({PumpFileTank(), 1}, tanks)
     End Sub
 
-    <Fact>
-    Public Sub PetroVendReadsTheHeaderRowFile()
-        Dim tanks = Import(New FuelInterface.PetroVendInterface,
+    ' A day-first culture on the client must read TranDate (yyyyMMdd) as the same day.
+    <Theory>
+    <InlineData("en-US")>
+    <InlineData("en-GB")>
+    Public Sub PetroVendReadsTheHeaderRowFile(strCulture As String)
+        Dim strSeq As String = "PV" & strCulture.Substring(3)
+        Dim tanks As List(Of Integer) = Nothing
+        InCulture(strCulture, Sub() tanks = Import(New FuelInterface.PetroVendInterface,
             {"SeqNo,Vehicle,PumpNo,TranDate,TranTime,PricePerUnit,Quantity,Odometer",
-             "PV0102,UNIT1,99,20260110,08:40,2.5,10,12400",
-             "PV0101,UNIT1,71,20260110,08:30,2.5,12,12345"}, "PV01%")
+             strSeq & "02,UNIT1,99,20260115,08:40,2.5,10,12400",
+             strSeq & "01,UNIT1,71,20260115,08:30,2.5,12,12345"}, strSeq & "%"))
         ' PetroVend takes the tank from its tank code, which no file column gives: the UNKNOWN tank.
         Assert.Equal({1, 1}, tanks)
+        Assert.Equal(#1/15/2026 8:30:00 AM#, CDate(db.Scalar("SELECT ReadingDate FROM FluidTicketEntryTable WHERE PumpTransactionNo LIKE @p0", strSeq & "01%")))
     End Sub
 
     <Fact>
