@@ -360,9 +360,9 @@ Public Class SystemControlForm
         row("BackupDays") = numBackupDays.Value
         row("CompactDays") = numShrinkDays.Value
 
-        ' CountryCode has no control on this form. Every save overwrites it with a zero-length
-        ' string, whatever the row held before.
-        row("CountryCode") = Space(0)
+        ' CountryCode has no control on this form. A save keeps the value the row already held,
+        ' and only a missing value is stored as a zero-length string.
+        If IsDBNull(row("CountryCode")) Then row("CountryCode") = Space(0)
 
         row("FuelOutSidePurchase") = chkFuelOutSidePurchase.ValidValue
         row("FuelCostPerUnit") = chkFuelCostPerUnit.ValidValue
@@ -556,7 +556,7 @@ Public Class SystemControlForm
     Public Overrides Function PreProcessMessage(ByRef msg As System.Windows.Forms.Message) As Boolean
 
         'Call the method in the parent class which determines how to process key messages, example CNTR_S
-        Me.ParentForm.PreProcessMessage(msg)
+        Return Me.ParentForm.PreProcessMessage(msg)
 
     End Function
 

@@ -171,6 +171,7 @@ Public Class TableScreensBTests
                 s.Find(Of FuelTextBox)("txtAddress3").ValidText = "TSB ADDRESS"
                 s.Click("toolBar", "btnSave")
                 Assert.Equal("TSB ADDRESS", db.Scalar("Select Address3 From SystemControlTable Where SystemID = 1"))
+                Assert.Equal(saved.Rows(0)("CountryCode"), db.Scalar("Select CountryCode From SystemControlTable Where SystemID = 1"))
 
                 s.Click("toolBar", "btnPreview")
                 Dim report = Application.OpenForms.OfType(Of FuelStdReport.ReportViewer).Last().CrystalReport
@@ -179,7 +180,7 @@ Public Class TableScreensBTests
                 Assert.Empty(s.Boxes)
             End Using
         Finally
-            ' Saving stamps empty last backup/shrink dates with the time and clears CountryCode.
+            ' Saving stamps empty last backup/shrink dates with the time.
             Dim row = saved.Rows(0)
             db.Scalar("Update SystemControlTable Set Address3 = @p0, CountryCode = @p1, LastBackupDate = @p2, LastCompactDate = @p3 Where SystemID = 1",
                                row("Address3"), row("CountryCode"), row("LastBackupDate"), row("LastCompactDate"))
