@@ -470,7 +470,9 @@ Public MustInherit Class StandardClass
     Public Function UndoCommand() As Boolean
         'Reject the underlying datarow. This addresses data centric problems.
         '
-        CurrentRow.Row.RejectChanges()
+        If Not IsNothing(CurrentRow) Then
+            CurrentRow.Row.RejectChanges()
+        End If
         bSource.CancelEdit()
 
         ' This discards every pending change in the table, not only the current row's. Added
