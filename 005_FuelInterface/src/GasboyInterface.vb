@@ -83,7 +83,7 @@ Public Class GasboyInterface
         sw.WriteLine("Col23 = UserField Text Width 30")
         sw.WriteLine("Col24 = Manual Text Width 20")
         sw.WriteLine("Col25 = CFNNos Text Width 3")
-        sw.WriteLine("Col26 = TranType Text Width 1")
+        sw.WriteLine("Col26 = TranType2 Text Width 1")
         sw.WriteLine("Col27 = CFNNo2 Text Width 28")
         sw.WriteLine("Col28 = MPG Text Width 4")
         sw.WriteLine("Col29 = Miles Text Width 4")
