@@ -288,13 +288,16 @@ Public Class PhoenixInterface
     End Sub
 
     ''' <summary>
-    ''' The odometer text is taken as it is, with no scaling applied.
+    ''' The odometer text is divided by ten when OdometerHasTenths is set.
     ''' </summary>
     Private Sub CalcNewReading(ByVal dr As DataRow)
         Dim str As String = Convert.ToString(dr("Odometer"))
 
         If IsNumeric(str) Then
             sngNewReading = Convert.ToSingle(str)
+            If bOdometerHasTenths Then
+                sngNewReading = sngNewReading / 10
+            End If
         Else
             sngNewReading = 0
         End If
