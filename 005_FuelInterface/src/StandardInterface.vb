@@ -188,14 +188,15 @@ Public Class StandardInterface
 		RaiseEvent UpdateProgressBar()
 
 		'Check for duplicate import run
+		bShouldContinue = True
 		RaiseEvent CheckDuplicate()
 
 		'Allow for cancelling import run if user decides to do so
 		'They will be asked if they want to import anyway
 		'Change the Allow value here
 		If bShouldContinue Then
-			' CheckDuplicate handlers can clear ShouldContinue to stop here. Nothing in this class
-			' resets it to True, so a False value carries into the next call on the same instance.
+			' CheckDuplicate handlers can clear ShouldContinue to stop here. It is reset to True
+			' before CheckDuplicate is raised on each call.
 			RaiseEvent ProcessTickets()
 		Else
 			Return False
@@ -241,8 +242,8 @@ Public Class StandardInterface
 				intUnitID = 0
 			End If
 		End If
-		' With an ID of 0 or any unmatched ID, GetUnitRecord finds no row and leaves all unit
-		' fields unchanged.
+		' With an ID of 0 or any unmatched ID, GetUnitRecord finds no row and resets all unit
+		' fields to their defaults.
 		GetUnitRecord()
 	End Sub
 
@@ -293,6 +294,24 @@ Public Class StandardInterface
 			intOtherMeterNo = Convert.ToInt32(drUnit("OtherMeterID"))
 			sngLastOtherMeter = Convert.ToSingle(drUnit("LastOtherMeter"))
 			intUnitTypeFluidID = Convert.ToInt32(drUnit("TypeFluidID"))
+		Else
+			intDepartmentID = 0
+			intLocationID = 0
+			intEmployeeID = 0
+			intTaxID = 0
+			intTypeFluidID = 0
+			strOnOffRoadUse = "ROAD"
+			bFuelTaxReport = False
+			strPrimaryMeter = Space(0)
+			intOdometerNo = 0
+			sngLastOdometer = 0
+			intHourMeterNo = 0
+			sngLastHourMeter = 0
+			intFuelMeterNo = 0
+			sngLastFuelMeter = 0
+			intOtherMeterNo = 0
+			sngLastOtherMeter = 0
+			intUnitTypeFluidID = 0
 		End If
 	End Sub
 
@@ -757,6 +776,8 @@ Public Class StandardInterface
 		CreateGetEmployeeNO()
 		'Create employee code command
 		CreateGetEmployeeCode()
+		'Get the fuel rate command
+		CreateGetRate()
 	End Sub
 
 	Private Sub CreateInsertTicketCommand()
@@ -834,6 +855,7 @@ Public Class StandardInterface
 		  " AND ([UnitMasterTable].[UnitID] = @UnitID);"
 
 		With cmdSelectUnit.Parameters
+			.Clear()
 			.Add(New SqlClient.SqlParameter("@SystemID", SqlDbType.Int, 0, ParameterDirection.Input, 0, 0, "SystemID", DataRowVersion.Current, False, Nothing, "", "", ""))
 			.Add(New SqlClient.SqlParameter("@UnitID", SqlDbType.Int, 0, ParameterDirection.Input, 0, 0, "UnitID", DataRowVersion.Current, False, Nothing, "", "", ""))
 		End With
@@ -851,6 +873,7 @@ Public Class StandardInterface
           "WHERE ([UnitMasterTable].[SystemID] = @SystemID) " & _
           "AND ([UnitMasterTable].[FuelCard] = @FuelCard);"
 		With cmdUnitIDFromFuelCard.Parameters
+			.Clear()
 			.Add(New SqlClient.SqlParameter("@SystemID", SqlDbType.Int))
 			.Add(New SqlClient.SqlParameter("@FuelCard", SqlDbType.VarChar, 15))
 		End With
@@ -863,6 +886,7 @@ Public Class StandardInterface
 		 "WHERE ([UnitMasterTable].[SystemID] = @SystemID) " & _
 		 "AND ([UnitMasterTable].[UnitCode] = @UnitCode);"
 		With cmdUnitIDFromUnitCode.Parameters
+			.Clear()
 			.Add(New SqlClient.SqlParameter("@SystemID", SqlDbType.Int))
 			.Add(New SqlClient.SqlParameter("@UnitCode", SqlDbType.VarChar, 12))
 		End With
@@ -878,6 +902,7 @@ Public Class StandardInterface
 		   "AND ([HoseCodeTable].[HoseNo] = @HoseNo);"
 
 		With cmdSelectHose.Parameters
+			.Clear()
 			.Add(New SqlClient.SqlParameter("@SystemID", SqlDbType.Int))
 			.Add(New SqlClient.SqlParameter("@HoseNo", SqlDbType.Int))
 		End With
@@ -891,6 +916,7 @@ Public Class StandardInterface
 		  "FROM [TankCodeTable] " & _
 		  "WHERE ([TankCodeTable].[TankID] = @TankID);"
 		With cmdSelectTank.Parameters
+			.Clear()
 			.Add(New SqlClient.SqlParameter("@TankID", SqlDbType.Int))
 		End With
 
@@ -901,11 +927,13 @@ Public Class StandardInterface
 			"FROM [TankCodeTable] " & _
 			"WHERE ([TankCodeTable].[TankCode] = @TankCode);"
 		' No size is given, so SqlClient infers the length from each value.
+		cmdSelectTankID.Parameters.Clear()
 		cmdSelectTankID.Parameters.Add(New SqlClient.SqlParameter("@TankCode", SqlDbType.VarChar))
 
 		cmdTankCost.Connection = clsConn.SQLConnection
 		cmdTankCost.CommandText = "Select [TankCodeTable].[FuelCost] From [TankCodeTable] " & _
 		  "Where TankID = @TankID;"
+		cmdTankCost.Parameters.Clear()
 		cmdTankCost.Parameters.Add(New SqlClient.SqlParameter("@TankID", SqlDbType.Int))
 
 
@@ -919,6 +947,7 @@ Public Class StandardInterface
 		  "WHERE ([VendorCodeTable].[VendorCode] = @VendorCode);"
 
 		With cmdSelectVendor.Parameters
+			.Clear()
 			.Add(New SqlClient.SqlParameter("@VendorCode", SqlDbType.VarChar))
 		End With
 
@@ -928,6 +957,7 @@ Public Class StandardInterface
 		  "VALUES (@VendorCode); " & _
 		  "Select @@Identity;"
 		With cmdInsertVendor.Parameters
+			.Clear()
 			.Add(New SqlClient.SqlParameter("@VendorCode", SqlDbType.VarChar))
 		End With
 
@@ -942,6 +972,7 @@ Public Class StandardInterface
 			  "Where (TankID = @TankID) AND (StartDateTime <= @FuelDateTime) AND " & _
 			  "(StopDateTime >= @FuelDateTime);"
 			With .Parameters
+				.Clear()
 				.Add(New SqlClient.SqlParameter("@TankID", SqlDbType.Int, 4, "TankID"))
 				.Add(New SqlClient.SqlParameter("@FuelDateTime", SqlDbType.DateTime, 8, "FuelDateTime"))
 			End With
@@ -956,6 +987,7 @@ Public Class StandardInterface
 			  "Where (EmployeeMasterTable.SystemID = @SystemID) " & _
 			  "AND (EmployeeNumber = @EmployeeNo);"
 			With .Parameters
+				.Clear()
 				.Add(New SqlClient.SqlParameter("@EmployeeNo", SqlDbType.VarChar, 10, "EmployeeNumber"))
 				.Add(New SqlClient.SqlParameter("@SystemID", SqlDbType.Int, 4, "SystemID"))
 			End With
@@ -968,6 +1000,7 @@ Public Class StandardInterface
 			  "Where (EmployeeMasterTable.SystemID = @SystemID) " & _
 			  "AND (EmployeeCode = @EmployeeCode);"
 			With .Parameters
+				.Clear()
 				.Add(New SqlClient.SqlParameter("@EmployeeCode", SqlDbType.VarChar, 30, "EmployeeCode"))
 				.Add(New SqlClient.SqlParameter("@SystemID", SqlDbType.Int, 4, "SystemID"))
 			End With
@@ -981,7 +1014,7 @@ Public Class StandardInterface
 	'FUNCTIONS AND SUBROUTINES FOR BASE CODE CLASS
 	'Here starts the fuel file processing
 	Private Function GetFuelFile() As Boolean
-		Dim OFDMain As New OpenFileDialog
+		Using OFDMain As New OpenFileDialog
 		'Instantiates new object of type filedialog, used for opening files
 		RaiseEvent UpdateProgressBar()
 
@@ -1000,12 +1033,16 @@ Public Class StandardInterface
 		Else
 			Return False
 		End If
+		End Using
 	End Function
 	Private Sub CreateFuelFile()
 		Dim strTempFileName As String
 
 		' The target is the chosen file's folder plus StandardFileName.
 		strTempFileName = strImportFilePath & strStandardFileName
+
+		'The chosen file is already the standard file, so it is used in place
+		If String.Compare(strTempFileName, strFullFileName, True) = 0 Then Exit Sub
 
 		'Deletes current importfile from importfile directory if it is there
 		If File.Exists(strTempFileName) Then DeleteFuelFile(strTempFileName)
