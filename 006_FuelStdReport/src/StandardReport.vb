@@ -97,7 +97,8 @@ Public Class StandardReport
     End Sub
 
     Public Overrides Function PreProcessMessage(ByRef msg As System.Windows.Forms.Message) As Boolean
-        Me.ParentForm.PreProcessMessage(msg)
+        If Me.ParentForm Is Nothing Then Return MyBase.PreProcessMessage(msg)
+        Return Me.ParentForm.PreProcessMessage(msg)
     End Function
 
     Private Sub btnPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPreview.Click
