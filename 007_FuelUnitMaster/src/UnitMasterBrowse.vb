@@ -75,6 +75,7 @@ Public Class UnitMasterBrowse
             dtlCurrent = Nothing
             Me.Cursor = Cursors.Default()
         Catch ex As Exception
+            Me.Cursor = Cursors.Default()
             ' Any failure, including one in SaveRecord, is reported here instead of being raised.
             MessageBox.Show(ex.ToString, clsMessageText.ErrorTitle, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
