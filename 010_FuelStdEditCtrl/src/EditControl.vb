@@ -234,7 +234,8 @@ Public Class EditControl
     End Sub
 
     Public Overrides Function PreProcessMessage(ByRef msg As System.Windows.Forms.Message) As Boolean
-        ParentForm.PreProcessMessage(msg)
+        If ParentForm Is Nothing Then Return MyBase.PreProcessMessage(msg)
+        Return ParentForm.PreProcessMessage(msg)
     End Function
 
     ''' <summary>
@@ -272,7 +273,7 @@ Public Class EditControl
             If clsData.SaveRecord() Then
                 If bIsAddRecord Then
                     ' Extra data is written only for new records. A failure here reports the save
-                    ' as failed but still reaches the commit below.
+                    ' as failed and the transaction is rolled back below.
                     If clsData.SaveAdditionalData() Then
                         bSaved = True
                     Else
@@ -289,7 +290,11 @@ Public Class EditControl
             ' back the whole save.
             RaiseEvent AfterSaveRecord(bIsAddRecord)
             ' end transaction
-            clsConn.CommitSQLTransaction()
+            If bSaved Then
+                clsConn.CommitSQLTransaction()
+            Else
+                clsConn.RollBackTransaction()
+            End If
         Catch sql As SqlException
             ' These are SQL Server error numbers. 2627 and 2601 are unique key or index
             ' violations, and 547 is a constraint conflict.
@@ -484,13 +489,13 @@ Public Class EditControl
                 RaiseEvent ShowBrowseControl()
             End If
 
-            bUndoChanges = False
         Catch ex As Exception
             MessageBox.Show(clsMessageText.ErrorMessage() & ex.ToString, _
                             clsMessageText.ErrorTitle(), MessageBoxButtons.OK, _
                             MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
             Me.Cursor = Cursors.Default
+            bUndoChanges = False
         End Try
     End Sub
 #End Region
