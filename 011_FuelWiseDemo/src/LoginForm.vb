@@ -63,9 +63,11 @@ Public Class LoginForm
                 End If
             End If
         Catch SQLExcept As SqlException
+            Me.Visible = True
             MessageBox.Show(clsMessageText.ConnectionError & vbCrLf & vbCrLf & SQLExcept.ToString, clsMessageText.ErrorTitle, _
                             MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Catch genException As Exception
+            Me.Visible = True
             MessageBox.Show(clsMessageText.ErrorMessage & genException.ToString, clsMessageText.ErrorTitle, _
                             MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
@@ -484,6 +486,7 @@ Public Class LoginForm
 
         objSQLConnection.ConnectionString = objSQLConnectionStringBuilder.ConnectionString
 
+        Try
         ' Open the SQL Connection
         objSQLConnection.Open()
 
@@ -507,6 +510,11 @@ Public Class LoginForm
         End If
 
         Return True
+
+        Finally
+            objSQLCommand.Dispose()
+            objSQLConnection.Dispose()
+        End Try
 
     End Function
 
