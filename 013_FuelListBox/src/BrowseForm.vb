@@ -49,6 +49,7 @@ Public Class BrowseForm
                     If clsListBox.StringCriteria = False Then
                         If IsNumeric(txtCriteria.Text) = False Then
                             txtCriteria.Text = "0"
+                            strCriteria = "0"
                         End If
                     End If
                     clsListBox.Criteria = strCriteria
@@ -115,7 +116,7 @@ Public Class BrowseForm
             nonNumberKeyPressed = False
             'Check for Integer Values from Numeric Keypad or Keyboard
             Select Case e.KeyCode
-                Case Keys.D0, Keys.D1, Keys.D2, Keys.D3, Keys.D4, Keys.D5, Keys.D6, Keys.D7, Keys.D8, Keys.D9, Keys.NumPad0, Keys.NumPad1, Keys.NumPad2, Keys.NumPad3, Keys.NumPad4, Keys.NumPad5, Keys.NumPad6, Keys.NumPad7, Keys.NumPad8, Keys.NumPad9
+                Case Keys.D0, Keys.D1, Keys.D2, Keys.D3, Keys.D4, Keys.D5, Keys.D6, Keys.D7, Keys.D8, Keys.D9, Keys.NumPad0, Keys.NumPad1, Keys.NumPad2, Keys.NumPad3, Keys.NumPad4, Keys.NumPad5, Keys.NumPad6, Keys.NumPad7, Keys.NumPad8, Keys.NumPad9, Keys.Back
                 ' Moving focus away raises Validated, which applies the new row limit.
                 Case Keys.Enter
                     txtCriteria.Focus()
