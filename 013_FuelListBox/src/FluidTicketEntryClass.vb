@@ -157,7 +157,7 @@ Partial Public Class FluidTicketEntryClass
                         & "INNER JOIN [TypeFluidCodeTable] ON [FluidTicketEntryTable].[TypeFluidID] = [TypeFluidCodeTable].[TypeFluidID] "
 
         strCommandText = strCommandText _
-                         & " Where ([FluidTicketEntryTable].[TicketID] >= '" & EscapedCriteria() & "') "
+                         & " Where ([FluidTicketEntryTable].[TicketID] >= " & NumericCriteria() & ") "
 
         strCommandText = strCommandText _
                          & " AND ([FluidTicketEntryTable].[SystemID] = " & ConnectionClass.SystemID & ") "
