@@ -113,6 +113,7 @@ Public Class FuelListBox
 
     Private Sub btnShowBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowBrowse.Click
         Dim frmBrowse As BrowseForm
+        Dim bPriorValidate As Boolean = bShouldValidate
         Try
             bShouldValidate = False
             frmBrowse = New BrowseForm
@@ -133,7 +134,7 @@ Public Class FuelListBox
         Catch ex As Exception
             MessageBox.Show(clsMessageText.ErrorMessage() & ex.ToString, clsMessageText.ErrorTitle(), MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         Finally
-            bShouldValidate = True
+            bShouldValidate = bPriorValidate
         End Try
     End Sub
 
@@ -428,6 +429,7 @@ Public Class FuelListBox
                     clsConn.CommitSQLTransaction()
                     Return True
                 Else
+                    clsConn.RollBackTransaction()
                     intPrimaryKey = 0
                     Return False
                 End If
