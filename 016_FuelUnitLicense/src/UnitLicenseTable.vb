@@ -129,7 +129,7 @@ Public Class UnitLicenseTable
         localDT.Columns.Add("Notes", Type.GetType("System.String"))
         localDT.Columns.Add("LicenseNumber", Type.GetType("System.String"))
         localDT.Columns.Add("ExpirationDate", Type.GetType("System.DateTime"))
-        localDT.Columns.Add("Amount", Type.GetType("System.Single"))
+        localDT.Columns.Add("Amount", Type.GetType("System.Decimal"))
         localDT.Columns.Add("Active", Type.GetType("System.Boolean"))
 
     End Sub
