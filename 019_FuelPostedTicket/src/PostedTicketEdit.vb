@@ -23,6 +23,10 @@ Public Class PostedTicketEdit
         CalculateReading()
     End Sub
 
+    Private Sub numLastReading_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles numLastReading.Validated
+        CalculateReading()
+    End Sub
+
     ''' <summary>
     ''' The editable reading field changes with the checkbox, so the derived value is recomputed to
     ''' match.
