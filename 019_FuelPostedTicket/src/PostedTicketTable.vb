@@ -230,22 +230,21 @@ Public Class PostedTicketTable
         localDT.Columns.Add("OnOffRoadUse", System.Type.GetType("System.String"))
         localDT.Columns.Add("FuelTaxReport", System.Type.GetType("System.Boolean"))
         localDT.Columns.Add("OutsidePurchase", System.Type.GetType("System.Boolean"))
-        ' The database holds CostPerUnit and TotalCost as decimal(18,5), but here they are Single,
-        ' which keeps about seven significant digits. A total of 12345.67891 reads back as roughly
-        ' 12345.68, and that rounded value is what the next update sends and compares.
-        localDT.Columns.Add("CostPerUnit", System.Type.GetType("System.Single"))
-        localDT.Columns.Add("TotalCost", System.Type.GetType("System.Single"))
-        localDT.Columns.Add("Quantity", System.Type.GetType("System.Single"))
+        ' The database holds CostPerUnit and TotalCost as decimal(18,5), and here they are Decimal,
+        ' so the value read back is exactly what the next update sends and compares.
+        localDT.Columns.Add("CostPerUnit", System.Type.GetType("System.Decimal"))
+        localDT.Columns.Add("TotalCost", System.Type.GetType("System.Decimal"))
+        localDT.Columns.Add("Quantity", System.Type.GetType("System.Decimal"))
         localDT.Columns.Add("FluidUnitOfMeasure", System.Type.GetType("System.String"))
         localDT.Columns.Add("CostPerUnitEntered", System.Type.GetType("System.Boolean"))
         localDT.Columns.Add("MeterReading", System.Type.GetType("System.Boolean"))
         localDT.Columns.Add("MeterType", System.Type.GetType("System.String"))
         localDT.Columns.Add("MeterNumber", System.Type.GetType("System.Int32"))
-        ' Readings are decimal(18,1) in the database. A Single stays exact to one decimal place
-        ' only up to about six digits before the point, for example 123456.7.
-        localDT.Columns.Add("NewReading", System.Type.GetType("System.Single"))
-        localDT.Columns.Add("LastReading", System.Type.GetType("System.Single"))
-        localDT.Columns.Add("ReadingChange", System.Type.GetType("System.Single"))
+        ' Readings are decimal(18,1) in the database and are held here as Decimal, so they stay
+        ' exact at every size.
+        localDT.Columns.Add("NewReading", System.Type.GetType("System.Decimal"))
+        localDT.Columns.Add("LastReading", System.Type.GetType("System.Decimal"))
+        localDT.Columns.Add("ReadingChange", System.Type.GetType("System.Decimal"))
         localDT.Columns.Add("MPG", System.Type.GetType("System.Single"))
         localDT.Columns.Add("LocationID", System.Type.GetType("System.Int32"))
         localDT.Columns.Add("LocationCode", System.Type.GetType("System.String"))
@@ -363,6 +362,9 @@ Public Class PostedTicketTable
               Case "FIND FIRST"
                 ' FIND FIRST on TicketID walks downward. For example, criteria 1500 returns 1500,
                 ' 1499, 1498 and so on, up to MaxRecords rows.
+                sCommandText += " <= @Criteria) "
+              ' Any other search type, including CONTAINS, falls back to FIND FIRST for tickets.
+              Case Else
                 sCommandText += " <= @Criteria) "
             End Select
         End Select
