@@ -17,7 +17,7 @@ Public Class CrystalReportColumns
     End Function
 
     Public Function Actual() As String
-        Actual = My.Resources.ColumnHeaders.colActive
+        Actual = My.Resources.ColumnHeaders.colActual
 
     End Function
 
