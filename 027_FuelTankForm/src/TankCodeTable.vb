@@ -217,9 +217,9 @@ Public Class TankCodeTable
         ' parameter maps to it, so editing it in the table is never saved.
         localDT.Columns.Add("TypeFluidCode", Type.GetType("System.String"))
 
-        localDT.Columns.Add("QtyOnHand", Type.GetType("System.Single"))
+        localDT.Columns.Add("QtyOnHand", Type.GetType("System.Decimal"))
 
-        localDT.Columns.Add("FuelCost", Type.GetType("System.Single"))
+        localDT.Columns.Add("FuelCost", Type.GetType("System.Decimal"))
 
     End Sub
 
