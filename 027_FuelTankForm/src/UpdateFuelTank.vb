@@ -182,6 +182,7 @@ Public Class UpdateFuelTank
             numNewCost.ValidText = drvEdit.Item("FuelCost")
             numNewQuantity.ValidText = drvEdit.Item("QtyOnHand")
         End If
+        Call CalculateTotal()
 
         numNewQuantity.Focus()
     End Sub
