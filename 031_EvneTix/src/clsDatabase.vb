@@ -29,6 +29,7 @@ Public Class clsDatabase
     Private strConvertFileName As String = Space(0)
     Private intCurrentServer As Int32
     Private intSystemID As Int32 = 1
+    Private bConverting As Boolean = False
     Private strDBPath As String = Space(0)
 
     'Variables to store events to raise
@@ -431,6 +432,7 @@ Public Class clsDatabase
 
         Dim o As OperatingSystem = System.Environment.OSVersion
 
+        cnSQL.Close()
         cnSQL = New SqlConnection
 
         'Check to see if the Operating system is NT based
@@ -467,6 +469,7 @@ Public Class clsDatabase
     Public Sub CreateDataBase()
         'Subroutine to create the databases and tables
         Dim cmdSQL As New SqlCommand
+        Try
 
         'Calculate the max progress the progress bar will show
         Call CalculateOverallProgress()
@@ -522,6 +525,9 @@ Public Class clsDatabase
 
         'Release the object variable
         cmdSQL = Nothing
+        Finally
+            If Not bConverting Then cnSQL.Close()
+        End Try
     End Sub
 
 #End Region
@@ -529,6 +535,8 @@ Public Class clsDatabase
     Public Sub ConvertDataBase()
         'procedure to convert data from the old database to the new structure
         Dim cmdSQL As New SqlCommand
+        bConverting = True
+        Try
 
         'Reset the progress bar to zero
         RaiseEvent ResetOverallProgress()
@@ -591,6 +599,11 @@ Public Class clsDatabase
 
         'Release the object variable
         cmdSQL = Nothing
+        Finally
+            bConverting = False
+            cnSQL.Close()
+            If cnOle IsNot Nothing Then cnOle.Close()
+        End Try
     End Sub
 
 #End Region
