@@ -243,9 +243,9 @@ Public Class clsFluidTicketTable
                     .Item("@CostPerUnitEntered").Value = FormatBoolean(dtrData.Item("CostPerUnitEntered"))
                     .Item("@MeterReading").Value = FormatBoolean(dtrData.Item("MeterReading"))
                     .Item("@MeterType").Value = FormatText(dtrData.Item("MeterType"))
-                    ' Posted tickets do not look up the unit's meter. They always get meter number
-                    ' 1.
-                    .Item("@MeterNumber").Value = 1
+                    ' The meter ID comes from the unit's record, so intUnitID must be set for this
+                    ' same row before this call.
+                    .Item("@MeterNumber").Value = GetMeterID(intUnitID, dtrData.Item("MeterType"))
                     .Item("@NewReading").Value = FormatNumber(dtrData.Item("NewReading"))
                     .Item("@LastReading").Value = FormatNumber(dtrData.Item("LastReading"))
                     .Item("@ReadingChange").Value = FormatNumber(dtrData.Item("ReadingChange"))
