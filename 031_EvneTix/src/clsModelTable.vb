@@ -127,7 +127,7 @@ Public Class clsModelTable
             "VALUES (@ModelCode, @Active, @MinMPG, @MaxMPG);"
 
         With cmdSQL.Parameters
-            .Add(New SqlClient.SqlParameter("@ModelCode", SqlDbType.NVarChar, 30, "ModelCode"))
+            .Add(New SqlClient.SqlParameter("@ModelCode", SqlDbType.NVarChar, 60, "ModelCode"))
             .Add(New SqlClient.SqlParameter("@Active", SqlDbType.Bit, 1, "Active"))
             .Add(New SqlClient.SqlParameter("@MinMPG", SqlDbType.Int, 4, "MinMPG"))
             .Add(New SqlClient.SqlParameter("@MaxMPG", SqlDbType.Int, 4, "MaxMPG"))
