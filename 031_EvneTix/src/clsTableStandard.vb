@@ -227,8 +227,8 @@ Protected Function FormatTime(ByVal objText As Object) As Object
             dtTemp = CDate(strText)
         Else
             'Problem may be that the text is 2/11/21 00:01:12 AM, should be 00:01:12 AM
-            strText = "#" & strText.Substring(12)
             dtTemp = CDate(strText)
+            dtTemp = New Date(dtTemp.TimeOfDay.Ticks)
         End If
 
         If dtMin <= dtTemp And dtMax >= dtTemp Then
@@ -344,9 +344,9 @@ Protected Function RelatedRecordID(ByVal strName As String, ByVal strCriteria As
 
     If intFoundID = 0 Then
         '/* Add new record, with code, active = 0, and get its ID */
-        cmdSQL.CommandText = "Insert Into " & strTable & " (" & strName & "Code, " & strActive & ") Values (@Code, 0);"
+        cmdSQL.CommandText = "Insert Into " & strTable & " (" & strCode & ", " & strActive & ") Values (@Code, 0);"
         cmdSQL.ExecuteScalar()
-        cmdSQL.CommandText = "Select " & strName & "ID From " & strTable & " Where " & strName & "Code = @Code;"
+        cmdSQL.CommandText = "Select " & strID & " From " & strTable & " Where " & strCode & " = @Code;"
         intFoundID = cmdSQL.ExecuteScalar
         If intFoundID = 0 Then
             intFoundID = 1
@@ -407,6 +407,7 @@ Protected Function RelatedInventoryID(ByVal strLocation As String, ByVal strPart
         Return intFoundID
     Catch ex As Exception
         MessageBox.Show(ex.ToString)
+        Throw
     End Try
 
 End Function
