@@ -51,8 +51,8 @@ Public Class clsTankCodeTable
             .Add(New SqlParameter("@TankCode",              SqlDbType.NVarChar, 30,   "TankCode"))
             .Add(New SqlParameter("@Active",                SqlDbType.Bit,  1,    "Active"))
             .Add(New SqlParameter("@TypeFluidID",           SqlDbType.Int,  4,    "TypeFluidID"))
-            .Add(New SqlParameter("@QtyOnHand",             SqlDbType.Int,  4,    "QtyOnHand"))
-            .Add(New SqlParameter("@FuelCost",              SqlDbType.Int , 4,    "FuelCost"))
+            .Add(New SqlParameter("@QtyOnHand",             SqlDbType.Decimal,  9,    ParameterDirection.Input, False, 18, 3, "QtyOnHand", DataRowVersion.Current, Nothing))
+            .Add(New SqlParameter("@FuelCost",              SqlDbType.Decimal,  9,    ParameterDirection.Input, False, 18, 3, "FuelCost", DataRowVersion.Current, Nothing))
         End With
 
         cmdSelect.Connection = SQLConnection
