@@ -102,9 +102,9 @@ Inherits clsTableStandard
             'Fill auxillary data table.
             daAuxillary.SelectCommand = cmdOLEUnitSupplementTable
             daAuxillary.Fill(dtAuxillary)
-            ' Only the first supplement row is used. A unit with no UnitSupplementTable row makes
-            ' Rows(0) throw, which stops the loop.
-            drAuxillary = dtAuxillary.Rows(0)
+            ' Only the first supplement row is used. A unit with no UnitSupplementTable row gets
+            ' empty notes.
+            If dtAuxillary.Rows.Count > 0 Then drAuxillary = dtAuxillary.Rows(0) Else drAuxillary = Nothing
 
             ' These parameters must already exist from CreateInsertCommand; Item looks them up by
             ' name and fails on a missing one.
@@ -147,7 +147,11 @@ Inherits clsTableStandard
                 .Item("@TitleState").Value = FormatText(drData("TitleState"))
                 .Item("@TitleNumber").Value = FormatText(drData("TitleNumber"))
                 ' Notes come from the supplement row, not from the main unit row.
-                .Item("@Notes").Value = FormatText(drAuxillary("Notes"))
+                If drAuxillary Is Nothing Then
+                    .Item("@Notes").Value = Space(0)
+                Else
+                    .Item("@Notes").Value = FormatText(drAuxillary("Notes"))
+                End If
             End With
             ExecuteInsert()
         Next drData
