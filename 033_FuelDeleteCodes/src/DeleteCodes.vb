@@ -106,11 +106,11 @@ Public Class DeleteCodes
     End Sub
 
     Private Sub listCodeToDelete_SelectedCodeChanged() Handles listCodeToDelete.SelectedCodeChanged
-        ' Two equal codes, including both zero, leave the button disabled.
-        If listCodeToDelete.Value <> listCodeToKeep.Value Then
-            btnDeleteCode.Enabled = True
-        ElseIf listCodeToDelete.Value = 0 Or listCodeToKeep.Value = 0 Then
+        ' A missing code on either side, or two equal codes, leave the button disabled.
+        If listCodeToDelete.Value = 0 Or listCodeToKeep.Value = 0 Then
             btnDeleteCode.Enabled = False
+        ElseIf listCodeToDelete.Value <> listCodeToKeep.Value Then
+            btnDeleteCode.Enabled = True
         Else
             btnDeleteCode.Enabled = False
         End If
