@@ -119,6 +119,7 @@ Public Class Security
                                     ByVal e As System.Windows.Forms.FormClosedEventArgs) _
                                     Handles MyBase.FormClosed
 
+        If cnSQL IsNot Nothing Then cnSQL.Dispose()
         cnSQL = Nothing
         cnBuilder = Nothing
 
@@ -177,6 +178,7 @@ Public Class Security
 
         ' The server text box forces upper case, so the data source is always upper-cased.
         cnBuilder.DataSource = txtServerName.Text
+        If cnSQL IsNot Nothing Then cnSQL.Dispose()
         cnSQL = New SqlClient.SqlConnection
         cnSQL.ConnectionString = cnBuilder.ConnectionString
         cnSQL.Open()
