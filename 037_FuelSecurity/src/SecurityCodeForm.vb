@@ -262,7 +262,7 @@ Public Class SecurityPermissionsTable
               "([SecurityItem] = @Original_SecurityItem) AND " & _
               "([Granted] = @Original_Granted) AND ([ReadOnly] = @Original_ReadOnly));" & _
               GetBasicSelectCommand() & _
-              " WHERE (SecurityID = @SecurityID)"
+              " WHERE (PermissionID = @PermissionID)"
 
 
             With .Parameters
@@ -419,6 +419,8 @@ Public Class SecurityPermissionsTable
                  RelatedID & " AND SecurityItem = '" & aItem & "'"
                 RowsFound = CInt(.ExecuteScalar())
                 If RowsFound = 0 Then
+                    insertCmd.Connection = SQLConnection
+                    insertCmd.Transaction = SQLTransaction
                     insertCmd.Parameters("@SecurityID").Value = RelatedID
                     insertCmd.Parameters("@SecurityItem").Value = aItem
                     insertCmd.Parameters("@Granted").Value = 1
