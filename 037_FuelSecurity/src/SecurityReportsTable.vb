@@ -199,8 +199,9 @@ Public Class SecurityReportsTable
                 ' leads to the insert.
                 rowCount = .ExecuteScalar()
                 If rowCount = 0 Then
-                    ' insertCmd keeps whatever connection and transaction were last set on it,
-                    ' because this method does not assign them.
+                    ' insertCmd runs on the same connection and transaction as the select.
+                    insertCmd.Connection = ConnectionClass.SQLConnection
+                    insertCmd.Transaction = ConnectionClass.SQLTransaction
                     insertCmd.Parameters("@SecurityID").Value = RelatedID
                     insertCmd.Parameters("@SecurityItem").Value = strReportName
                     ' Missing items are added as granted. An item added to the list later
