@@ -185,8 +185,9 @@ Public Class SecurityUtilitiesTable
                 ' which triggers the insert.
                 rowCount = .ExecuteScalar()
                 If rowCount = 0 Then
-                    ' This method sets no connection or transaction on insertCmd, so it uses
-                    ' whatever was last assigned there.
+                    ' The insert uses the same connection and transaction as the check above.
+                    insertCmd.Connection = ConnectionClass.SQLConnection
+                    insertCmd.Transaction = ConnectionClass.SQLTransaction
                     insertCmd.Parameters("@SecurityID").Value = RelatedID
                     insertCmd.Parameters("@SecurityItem").Value = strUtilityName
                     ' New utilities are inserted as granted, so adding a name to the list grants
