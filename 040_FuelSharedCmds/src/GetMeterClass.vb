@@ -198,7 +198,7 @@ Public Class GetMeterClass
                            "Where ([FluidTicketEntryTable].[MPG] > [ModelCodeTable].[MaxMPG] AND " & _
                            "[ModelCodeTable].[MaxMPG] <> 0) OR " & _
                            "([FluidTicketEntryTable].[MPG] < [ModelCodeTable].[MinMPG] AND " & _
-                           "[ModelCodeTable].[MaxMPG] <> 0) OR " & _
+                           "[ModelCodeTable].[MinMPG] <> 0) OR " & _
                            "([FluidTicketEntryTable].[NewReading] < [UnitMasterTable].[LastOdometer] AND " & _
                            "[FluidTicketEntryTable].[MeterType] = 'ODOMETER') OR " & _
                            "([FluidTicketEntryTable].[NewReading] < [UnitMasterTable].[LastHourMeter] AND " & _
