@@ -68,6 +68,7 @@ Public Class SystemControlTable
             With localDT.Rows(0)
                 ' Only the two date columns are checked for DBNull. A null in any other column
                 ' raises an InvalidCastException on its assignment.
+                intSystemID = .Item("SystemID")
                 strSystemCode = .Item("SystemCode")
                 strCompanyName = .Item("CompanyName")
                 strAddress1 = .Item("Address1")
