@@ -224,11 +224,11 @@ Public Class UnitStandardListClass
         ' label, matching GroupCode1 and GroupCode2 in the query.
         Select Case CurrentSortOrder
             Case clsSortOrders.DepartmentLocation()
-                ReportTitleText = clsReportNames.UnitList() & clsCrystalReportLabels.BY() & " " & clsSortOrders.DepartmentLocation()
+                ReportTitleText = clsReportNames.UnitList() & " " & clsCrystalReportLabels.BY() & " " & clsSortOrders.DepartmentLocation()
                 LocationTitle = clsCrystalReportLabels.Department()
                 DepartmentTitle = clsCrystalReportLabels.LocationCode()
             Case Else
-                ReportTitleText = clsReportNames.UnitList() & clsCrystalReportLabels.BY() & " " & clsSortOrders.LocationDepartment()
+                ReportTitleText = clsReportNames.UnitList() & " " & clsCrystalReportLabels.BY() & " " & clsSortOrders.LocationDepartment()
                 LocationTitle = clsCrystalReportLabels.LocationCode()
                 DepartmentTitle = clsCrystalReportLabels.Department()
         End Select
@@ -573,6 +573,9 @@ Public Class UnitStandardListClass
             Case clsSortOrders.ModelCode()
                 SQLCommand = SQLCommand & _
                     "Order By ModelCodeTable.ModelCode, UnitMasterTable.UnitCode;"
+            Case clsSortOrders.ModelYear()
+                SQLCommand = SQLCommand & _
+                    "Order By UnitMasterTable.ModelYear, UnitMasterTable.UnitCode;"
             Case clsSortOrders.TaxCode()
                 SQLCommand = SQLCommand & _
                     "Order By TaxCodeTable.TaxCode, UnitMasterTable.UnitCode;"
