@@ -47,6 +47,8 @@ Public Class FuelCheckBox
     Set(ByVal Value As Object)
       If Value.GetType.Equals(GetType(Boolean)) Then
         Checked = CBool(Value)
+      ElseIf IsNumeric(Value) Then
+        Checked = (CDbl(Value) <> 0)
       Else
         Checked = True
       End If
