@@ -137,6 +137,7 @@ Public Class FuelDate
       dDateValue = Nothing
       MyBase.Text = Microsoft.VisualBasic.Space(0)
       ErrorProvider1.SetError(Me, Microsoft.VisualBasic.Space(0))
+      bIsValidDate = True
       Return True
     End If
 
@@ -166,6 +167,7 @@ Public Class FuelDate
     Else
       ErrorProvider1.SetError(Me, Microsoft.VisualBasic.Space(0))
     End If
+    bIsValidDate = bSuccess
     Return bSuccess
   End Function
 
