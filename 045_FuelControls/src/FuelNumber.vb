@@ -81,8 +81,8 @@ Public Class FuelNumber
         Case Keys.Right
         Case Else
           bValidKeyPressed = False
-          ' Suppressing the key also marks it handled and stops its KeyPress event.
-          e.SuppressKeyPress = True
+          ' The key is left to KeyPress, which marks it handled and shows the message.
+          e.SuppressKeyPress = False
       End Select
     End If
 
@@ -119,9 +119,9 @@ Public Class FuelNumber
         Exit Sub
       End If
 
-      If TypeNumber = 0 Then
-        ' CInt rounds to the nearest whole number, halves going to the even one: 2.5 becomes 2.
-        dblValue = CInt(strText)
+      If TypeNumber = 0 Or TypeNumber = 5 Then
+        ' Rounds to the nearest whole number, halves going to the even one: 2.5 becomes 2.
+        dblValue = Math.Round(CDbl(strText), MidpointRounding.ToEven)
       ElseIf TypeNumber = 3 Then
         ' Typed figures are percents: 15 is stored as 0.15 and shown again as a percent by the
         ' Text setter.
