@@ -58,7 +58,7 @@ Public Class FuelPhoneNumber
                 Case Keys.Back, Keys.Delete, _
                 Keys.NumPad0, Keys.NumPad1, Keys.NumPad2, Keys.NumPad3, Keys.NumPad4, Keys.NumPad5, Keys.NumPad6, Keys.NumPad7, Keys.NumPad8, Keys.NumPad9, _
                 Keys.D0, Keys.D1, Keys.D2, Keys.D3, Keys.D4, Keys.D5, Keys.D6, Keys.D7, Keys.D8, Keys.D9, _
-                Keys.Decimal, Keys.Space, Keys.Subtract, Keys.Divide, Keys.Enter
+                Keys.Decimal, Keys.Space, Keys.Subtract, Keys.Divide, Keys.Enter, Keys.OemMinus, Keys.OemPeriod
                     bValidKeyPressed = True
                 Case Else
                     bValidKeyPressed = False
