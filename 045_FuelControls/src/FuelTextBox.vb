@@ -33,7 +33,7 @@ Public Class FuelTextBox
             Return Me.Text
         End Get
         Set(ByVal Value As Object)
-            Me.Text = Value.ToString
+            Me.Text = If(Value Is Nothing, Nothing, Value.ToString)
         End Set
     End Property
 
