@@ -209,7 +209,7 @@ Public Class FuelTime
                 'User enters hours, but no minutes -- return "09:00 AM"
                 strText = strText & "00 AM"
             ElseIf strText.Length = 3 And Not strText.Contains(":") Then
-                strText = strText & "0 AM"
+                strText = strText.Substring(0, 1) & ":" & strText.Substring(1) & " AM"
             End If
 
         ElseIf strText.Contains("P") Then
@@ -232,7 +232,9 @@ Public Class FuelTime
                 'User enters hours, but no minutes -- return "09:00 PM"
                 strText = strText & "00 PM"
             ElseIf strText.Length = 3 And strText.Contains(":") Then
-                strText = strText & "00 PM"
+                strText = strText & "0 PM"
+            ElseIf strText.Length = 3 Then
+                strText = strText.Substring(0, 1) & ":" & strText.Substring(1) & " PM"
             End If
 
         Else
@@ -259,14 +261,14 @@ Public Class FuelTime
             ElseIf strText.Length >= 3 And Not strText.Contains(":") Then
                 'Test for hours > 12 for default settings
                 Dim iHours As Integer = 0
-                ' When the first two digits read 12 through 24 they are taken as the hour,
-                ' otherwise only the first digit is.
+                ' When the first two digits read 12 through 24, or 10 or 11 with four or more
+                ' digits, they are taken as the hour, otherwise only the first digit is.
                 Dim strHours As String = strText.Substring(0, 2)
                 If IsNumeric(strHours) Then
                     iHours = CInt(strHours)
                 End If
                 'Test for 24-hour time
-                If iHours >= 12 And iHours <= 24 Then
+                If (iHours >= 12 Or (iHours >= 10 And strText.Length >= 4)) And iHours <= 24 Then
                     ' "1430" becomes "14:30".
                     strText = strText.Substring(0, 2) & ":" & strText.Substring(2)
                 Else
@@ -277,11 +279,7 @@ Public Class FuelTime
             End If
         End If
 
-        'Test if the minimum text -- thus relying in lower validation method
-        If Not IsDate(strText) Then
-            strText = constMinTime.ToShortDateString
-        End If
-
+        ' Text that still does not parse is returned as it is, and ValidTime flags it.
         Return strText
     End Function
 
