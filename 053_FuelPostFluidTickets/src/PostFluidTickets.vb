@@ -194,8 +194,8 @@ Public Class PostFluidTickets
 
         pbPost.PerformStep()
         ' The insert must run before the delete because it copies from the entry rows. Both
-        ' statements select on Tagged = 1, so history receives the readings and costs written by
-        ' the per-ticket updates above.
+        ' statements select this system's rows with Tagged = 1, so history receives the
+        ' readings and costs written by the per-ticket updates above.
         cmdInsertTickets.ExecuteNonQuery()
 
         pbPost.PerformStep()
@@ -248,6 +248,7 @@ Public Class PostFluidTickets
                 End Select
             End If
 
+            sngReadingChange = drSelectTickets.Item("ReadingChange")
             sngNewReading = sngReadingChange + sngLastReading
         End If
 
@@ -453,7 +454,9 @@ Public Class PostFluidTickets
 
         cmdDeleteTickets.Connection = clsConn.SQLConnection
         cmdDeleteTickets.Transaction = clsConn.SQLTransaction
-        cmdDeleteTickets.CommandText = "Delete From [FluidTicketEntryTable] Where [FluidTicketEntryTable].[Tagged] = 1;"
+        cmdDeleteTickets.CommandText = "Delete From [FluidTicketEntryTable] Where ([FluidTicketEntryTable].[Tagged] = 1) " & _
+        "AND ([FluidTicketEntryTable].[SystemID] = @SystemID);"
+        cmdDeleteTickets.Parameters.Add("@SystemID", SqlDbType.Int).Value = clsConn.SystemID
     End Sub
 
     Private Sub PostedTicketInsertCommand()
@@ -519,7 +522,9 @@ Public Class PostFluidTickets
         "[FluidTicketEntryTable].[ReadingChange], " & _
         "[FluidTicketEntryTable].[MPG], " & _
         "[FluidTicketEntryTable].[LocationID] " & _
-        "FROM [FluidTicketEntryTable] Where [FluidTicketEntryTable].[Tagged] = 1;"
+        "FROM [FluidTicketEntryTable] Where ([FluidTicketEntryTable].[Tagged] = 1) " & _
+        "AND ([FluidTicketEntryTable].[SystemID] = @SystemID);"
+        cmdInsertTickets.Parameters.Add("@SystemID", SqlDbType.Int).Value = clsConn.SystemID
     End Sub
 
     Private Sub UpdateUnitMetersCommand()

@@ -325,6 +325,9 @@ Public Class TableScreenTests
             s.Click("toolEdit", "btnSave")
             Assert.Equal(1, Count("SELECT COUNT(*) FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID))
 
+            ' A tagged outside purchase on another unit, with no meter reading, posted after it.
+            Dim otherID = NewUnit("T7 NOREAD")
+            db.Scalar("INSERT INTO FluidTicketEntryTable (UnitID, ReadingDate, TicketDate, MeterType, Quantity, MeterReading, ReadingChange, Tagged) VALUES (@p0, @p1, @p1, 'ODOMETER', 5, 0, 100, 1)", otherID, Date.Today)
             SelectRow(s, CStr(db.Scalar("SELECT TicketID FROM FluidTicketEntryTable WHERE UnitID = @p0", unitID)), "UnitCode", "T7 FUELED")
             s.OnDialog = Sub(f) CType(f.Controls.Find("btnPostTickets", True)(0), Button).PerformClick()
             s.Click("toolBrowse", "btnSpecial")
@@ -332,6 +335,7 @@ Public Class TableScreenTests
             Assert.Equal(1, Count("SELECT COUNT(*) FROM PostedFluidTicketTable WHERE UnitID = @p0 AND Quantity = 20", unitID))
             Assert.Equal(980.0, CDbl(db.Scalar("SELECT QtyOnHand FROM TankCodeTable WHERE TankID = @p0", tankID)), 2)
             Assert.Equal(1500.0, CDbl(db.Scalar("SELECT LastOdometer FROM UnitMasterTable WHERE UnitID = @p0", unitID)), 1)
+            Assert.Equal(100.0, CDbl(db.Scalar("SELECT NewReading FROM PostedFluidTicketTable WHERE UnitID = @p0", otherID)), 1)
         End Using
     End Sub
 
