@@ -189,7 +189,7 @@ Public Class RecoverFuel
             pbBar.Step = 1
             pbBar.Value = 0
 
-            ' Rows arrive ordered by unit, reading date, fluid type, meter type, meter number and
+            ' Rows arrive ordered by unit, fluid type, meter type, meter number, reading date and
             ' new reading. The chaining below depends on that order.
             For Each row In dt.Rows
 
@@ -325,7 +325,7 @@ Public Class RecoverFuel
 
         cmdSelectTickets = New SqlCommand
 
-        cmdSelectTickets.CommandText = "SELECT [PostedFluidTicketTable].[TicketID], [PostedFluidTicketTable].[SystemID], [PostedFluidTicketTable].[UnitID], [PostedFluidTicketTable].[ReadingDate], [PostedFluidTicketTable].[Quantity], [PostedFluidTicketTable].[TypeFluidID], [PostedFluidTicketTable].[MeterType], [PostedFluidTicketTable].[MeterNumber], [PostedFluidTicketTable].[NewReading], [PostedFluidTicketTable].[LastReading]  FROM [PostedFluidTicketTable] WHERE ([PostedFluidTicketTable].[SystemID] = @SystemID) AND ([PostedFluidTicketTable].[ReadingDate] >= @ReadingDate) ORDER BY [PostedFluidTicketTable].[UnitID], [PostedFluidTicketTable].[ReadingDate], [PostedFluidTicketTable].[TypeFluidID], [PostedFluidTicketTable].[MeterType], [PostedFluidTicketTable].[MeterNumber], [PostedFluidTicketTable].[NewReading];"
+        cmdSelectTickets.CommandText = "SELECT [PostedFluidTicketTable].[TicketID], [PostedFluidTicketTable].[SystemID], [PostedFluidTicketTable].[UnitID], [PostedFluidTicketTable].[ReadingDate], [PostedFluidTicketTable].[Quantity], [PostedFluidTicketTable].[TypeFluidID], [PostedFluidTicketTable].[MeterType], [PostedFluidTicketTable].[MeterNumber], [PostedFluidTicketTable].[NewReading], [PostedFluidTicketTable].[LastReading]  FROM [PostedFluidTicketTable] WHERE ([PostedFluidTicketTable].[SystemID] = @SystemID) AND ([PostedFluidTicketTable].[ReadingDate] >= @ReadingDate) ORDER BY [PostedFluidTicketTable].[UnitID], [PostedFluidTicketTable].[TypeFluidID], [PostedFluidTicketTable].[MeterType], [PostedFluidTicketTable].[MeterNumber], [PostedFluidTicketTable].[ReadingDate], [PostedFluidTicketTable].[NewReading];"
 
         With cmdSelectTickets.Parameters
 

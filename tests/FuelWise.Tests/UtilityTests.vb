@@ -126,6 +126,9 @@ Public Class UtilityTests
         AddPostedTicket(conn, intUnitID, Today.AddDays(-3), 100)
         AddPostedTicket(conn, intUnitID, Today.AddDays(-2), 150)
         AddPostedTicket(conn, intUnitID, Today.AddDays(-1), 220)
+        ' An hour meter ticket dated between them does not break the odometer's chain.
+        db.Scalar("Insert Into PostedFluidTicketTable (SystemID, UnitID, ReadingDate, TicketDate, MeterType, NewReading) Values (@p0, @p1, @p2, @p2, 'HOUR METER', 5)",
+               conn.SystemID, intUnitID, Today.AddDays(-2).AddHours(6))
 
         ' As the main window opens it; the window closes after its one message, and the program runs on.
         Dim frm As New FuelRecoverFuel.RecoverFuel With {.ConnectionClass = conn}
