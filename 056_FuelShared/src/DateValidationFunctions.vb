@@ -163,7 +163,7 @@ Public Class DateValidationFunctions
     ''' <returns>String</returns>
     Public ReadOnly Property UniversalDate() As String
         Get
-            If Not IsNothing(dDateValue) Then
+            If dDateValue <> Nothing Then
                 ' There is no zero padding: 5 March 2025 gives "2025-3-5".
                 Return CStr(dDateValue.Year) & "-" & CStr(dDateValue.Month) & "-" & CStr(dDateValue.Day)
             Else
@@ -208,6 +208,7 @@ Public Class DateValidationFunctions
         ' state set before the failure.
         Try
             bIsValidDate = False
+            strErrorMessage = Space(0)
             dDateValue = Nothing
 
             'Return nothing if there is no date
