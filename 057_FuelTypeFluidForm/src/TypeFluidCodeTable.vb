@@ -13,7 +13,7 @@ Public Class TypeFluidCodeTable
         aTypeSearches.Add("EXACT")
         aTypeSearches.Add("CONTAINS")
 
-        PrimaryKeyFieldName = "TyepFluidID"
+        PrimaryKeyFieldName = "TypeFluidID"
         PrimaryKeyCodeName = "TypeFluidCode"
 
     End Sub
