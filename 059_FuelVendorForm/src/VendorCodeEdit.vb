@@ -57,7 +57,7 @@ Public Class VendorCodeEdit
             txtVendorCode.Enabled = value
             chkActive.Enabled = value
         Else
-            ' While PrimaryCode is "UNKNOWN" no record exists, so the code and active flag stay
+            ' The UNKNOWN default record keeps its code and active flag
             ' locked even when value is True.
             txtVendorCode.Enabled = False
             chkActive.Enabled = False
