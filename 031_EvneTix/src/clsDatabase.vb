@@ -29,7 +29,6 @@ Public Class clsDatabase
     Private strConvertFileName As String = Space(0)
     Private intCurrentServer As Int32
     Private intSystemID As Int32 = 1
-    Private bConverting As Boolean = False
     Private strDBPath As String = Space(0)
 
     'Variables to store events to raise
@@ -526,7 +525,7 @@ Public Class clsDatabase
         'Release the object variable
         cmdSQL = Nothing
         Finally
-            If Not bConverting Then cnSQL.Close()
+            If CreateEmptyDatabase Then cnSQL.Close()
         End Try
     End Sub
 
@@ -535,7 +534,6 @@ Public Class clsDatabase
     Public Sub ConvertDataBase()
         'procedure to convert data from the old database to the new structure
         Dim cmdSQL As New SqlCommand
-        bConverting = True
         Try
 
         'Reset the progress bar to zero
@@ -600,7 +598,6 @@ Public Class clsDatabase
         'Release the object variable
         cmdSQL = Nothing
         Finally
-            bConverting = False
             cnSQL.Close()
             If cnOle IsNot Nothing Then cnOle.Close()
         End Try
