@@ -359,12 +359,10 @@ Public Class PostedTicketTable
             Select Case TypeSearch
               Case "EXACT"
                 sCommandText += " = @Criteria) "
-              Case "FIND FIRST"
+              ' Any search type other than EXACT, including CONTAINS, is FIND FIRST for tickets.
+              Case Else
                 ' FIND FIRST on TicketID walks downward. For example, criteria 1500 returns 1500,
                 ' 1499, 1498 and so on, up to MaxRecords rows.
-                sCommandText += " <= @Criteria) "
-              ' Any other search type, including CONTAINS, falls back to FIND FIRST for tickets.
-              Case Else
                 sCommandText += " <= @Criteria) "
             End Select
         End Select
