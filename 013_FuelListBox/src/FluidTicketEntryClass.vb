@@ -41,10 +41,6 @@ Partial Public Class FluidTicketEntryClass
         Return Val(Criteria).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 
-    Private Function EscapedCriteria() As String
-        Return Replace(Criteria, "'", "''")
-    End Function
-
     Public Overrides Function FirstCommand() As String
 
         ' TicketID serves as both ID and Code, and Active is the constant 1, so every ticket reads
