@@ -75,14 +75,13 @@ Public Class FuelNumber
         Case Keys.OemMinus
         Case Keys.Oemplus
         Case Keys.Return
-        ' Tab, Left and Right are listed so navigation keys are not suppressed.
+        ' Tab, Left and Right are listed so navigation keys are not refused.
         Case Keys.Tab
         Case Keys.Left
         Case Keys.Right
         Case Else
           bValidKeyPressed = False
           ' The key is left to KeyPress, which marks it handled and shows the message.
-          e.SuppressKeyPress = False
       End Select
     End If
 
