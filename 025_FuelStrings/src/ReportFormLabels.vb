@@ -111,7 +111,7 @@ Public Class ReportFormLabels
     End Function
 
     Public Function Percent() As String
-        Return My.Resources.ReportFormLabels.levelTotals
+        Return My.Resources.ReportFormLabels.lblPercent
     End Function
 
     Public Function ReportDate() As String
